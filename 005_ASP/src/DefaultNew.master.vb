@@ -1,0 +1,4 @@
+Partial Class DefaultNew
+    Inherits System.Web.UI.MasterPage
+
+End Class

@@ -1,0 +1,10 @@
+<%@ Page Title="" Language="VB" MasterPageFile="~/JALVIRIOConsole.master" AutoEventWireup="false" EnableSessionState="True"
+	CodeFile="Documentation.aspx.vb" Inherits="Admin_Documentation" %>
+
+<%@ Register src="~/documentation.ascx" tagname="doco" tagprefix="uc1" %>
+
+<asp:Content ID="Content1" ContentPlaceHolderID="cphHead" Runat="Server">
+</asp:Content>
+<asp:Content ID="Content2" ContentPlaceHolderID="cphMain" Runat="Server">
+    <uc1:doco ID="Doc" runat="server" />
+</asp:Content>

@@ -1,0 +1,6 @@
+Namespace recentRunTableAdapters
+    
+    Partial Public Class spGSJobTableAdapter
+    End Class
+    
+End Namespace
