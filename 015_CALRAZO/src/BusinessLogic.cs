@@ -14,7 +14,10 @@ using System.Security.Cryptography;
 using System.Xml;
 using CALRAZO;
 
-public class BusinessLogic
+namespace CALRAZO
+{
+// The tree calls this class CALRAZO.BL (the web service's TestGetADUsers).
+public class BL
 {
     string EncKey = "ENCRYPTION_KEY_PLACEHOLDER";
     //-------------------------------------
@@ -483,4 +486,5 @@ public class BusinessLogic
         return getNextStringRet;
     }
 
+}
 }
