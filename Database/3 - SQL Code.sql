@@ -81,7 +81,7 @@ BEGIN
             DeviceName, `Interval`, TRUE, ADSync);
         SET UID = LAST_INSERT_ID();
     WHEN 'UPDATE' THEN
-        UPDATE JALVIRIOUser u SET u.UserName = UserName, u.DisplayName = IFNULL(DisplayName, u.DisplayName),
+        UPDATE JALVIRIOUser u SET u.UserName = IF(UserName = '', u.UserName, UserName), u.DisplayName = IFNULL(DisplayName, u.DisplayName),
             u.Email = IFNULL(Email, u.Email), u.ConsolePassword = IFNULL(ConsolePassword, u.ConsolePassword),
             u.RFDataPath = IFNULL(RFDataPath, u.RFDataPath), u.RFMasterPassword = IFNULL(RFMasterPassword, u.RFMasterPassword),
             u.GSPassword = IFNULL(GSPassword, u.GSPassword), u.LastConnectDate = fnToDate(LastConnectDate),
@@ -92,6 +92,12 @@ BEGIN
         WHERE u.CID = CID AND u.DeletedDate IS NULL AND (u.ADSync IS NULL OR u.ADSync <> ADSync);
     WHEN 'Login' THEN
         UPDATE JALVIRIOUser u SET u.LastConnectDate = NOW() WHERE u.UID = UID;
+    WHEN 'LoginRaw' THEN
+        SELECT u.UID, u.ConsolePassword FROM JALVIRIOUser u WHERE u.Email = UserName OR u.UserName = UserName;
+    WHEN 'Password' THEN
+        UPDATE JALVIRIOUser u SET u.ConsolePassword = IFNULL(ConsolePassword, u.ConsolePassword),
+            u.GSPassword = IFNULL(GSPassword, u.GSPassword), u.DeviceName = IF(DeviceName = '', u.DeviceName, DeviceName)
+        WHERE u.UID = UID;
     WHEN 'Status' THEN
         SELECT u.RFStatus, u.RFStatusDate, u.GSStatus, u.GSStatusDate FROM JALVIRIOUser u WHERE u.UID = UID;
     WHEN 'getGSJobList' THEN
@@ -767,3 +773,104 @@ CREATE PROCEDURE spDashboardGsJobsLastRunStat(IN CID INT)
     FROM GSDistribution d
     WHERE d.CID = CID AND d.JSID = 3 AND d.GSDID = (SELECT MAX(e.GSDID) FROM GSDistribution e WHERE e.JID = d.JID AND e.JSID = 3)
     GROUP BY Result ORDER BY Result;
+
+DROP PROCEDURE IF EXISTS spJALVIRIOList;
+-- The items of the console's drop-downs, check lists and paired My/NotMy lists: TextField,
+-- ValueField and Selected ('True' for the item that ID chooses or owns). Filter is a LIKE pattern.
+CREATE PROCEDURE spJALVIRIOList(IN Kind VARCHAR(50), IN CID INT, IN ID INT, IN Filter VARCHAR(255))
+BEGIN
+    SET Filter = IFNULL(NULLIF(Filter, ''), '%'), ID = IFNULL(ID, 0);
+    CASE Kind
+    WHEN 'Company' THEN
+        SELECT c.CompanyName AS TextField, c.CID AS ValueField, IF(c.CID = ID, 'True', 'False') AS Selected
+        FROM Company c WHERE c.DeletedDate IS NULL ORDER BY c.CompanyName;
+    WHEN 'AuthType' THEN
+        SELECT a.AuthType AS TextField, a.ATID AS ValueField, IF(a.ATID = ID, 'True', 'False') AS Selected FROM AuthType a ORDER BY a.ATID;
+    WHEN 'UserAuthType' THEN
+        SELECT 'Company Default' AS TextField, 0 AS ValueField, IF(ID = 0, 'True', 'False') AS Selected
+        UNION ALL SELECT a.AuthType, a.ATID, IF(a.ATID = ID, 'True', 'False') FROM AuthType a;
+    WHEN 'FCFile_FileType' THEN
+        SELECT t.FileType AS TextField, t.FTID AS ValueField,
+            IF(EXISTS(SELECT 1 FROM FCFile c WHERE c.FCID = ID AND c.FTID = t.FTID), 'True', 'False') AS Selected
+        FROM FCFileType t ORDER BY t.FileType;
+    WHEN 'FCFile_DataType' THEN
+        SELECT 'File' AS TextField, 1 AS ValueField, IF(ID = 1, 'True', 'False') AS Selected
+        UNION ALL SELECT 'Folder', 2, IF(ID = 2, 'True', 'False');
+    WHEN 'User_Admin' THEN
+        SELECT r.RightName AS TextField, r.RightID AS ValueField,
+            IF(EXISTS(SELECT 1 FROM UserRight ur WHERE ur.UID = ID AND ur.RightID = r.RightID), 'True', 'False') AS Selected
+        FROM ConsoleRight r ORDER BY r.RightID;
+    WHEN 'User_Group' THEN
+        SELECT g.GroupName AS TextField, g.GID AS ValueField,
+            IF(EXISTS(SELECT 1 FROM UserGroup ug WHERE ug.UID = ID AND ug.GID = g.GID), 'True', 'False') AS Selected
+        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL ORDER BY g.GroupName;
+    WHEN 'RFFile_Group' THEN
+        SELECT g.GroupName AS TextField, g.GID AS ValueField,
+            IF(EXISTS(SELECT 1 FROM GroupRFFile gf WHERE gf.FID = ID AND gf.GID = g.GID), 'True', 'False') AS Selected
+        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL ORDER BY g.GroupName;
+    WHEN 'FCFile_Group' THEN
+        SELECT g.GroupName AS TextField, g.GID AS ValueField,
+            IF(EXISTS(SELECT 1 FROM GroupFCFile gc WHERE gc.FCID = ID AND gc.GID = g.GID), 'True', 'False') AS Selected
+        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL ORDER BY g.GroupName;
+    WHEN 'User_List' THEN
+        SELECT u.UserName AS TextField, u.UID AS ValueField, IF(u.UID = ID, 'True', 'False') AS Selected
+        FROM JALVIRIOUser u WHERE u.CID = CID AND u.DeletedDate IS NULL AND u.UserName LIKE Filter ORDER BY u.UserName;
+    WHEN 'RFFile_List' THEN
+        SELECT f.FileName AS TextField, f.FID AS ValueField, IF(f.FID = ID, 'True', 'False') AS Selected
+        FROM RFFile f WHERE f.CID = CID AND f.RevokeDate IS NULL AND f.FileName LIKE Filter ORDER BY f.FileName;
+    WHEN 'Passcard_List' THEN
+        SELECT f.FileName AS TextField, f.FID AS ValueField, IF(f.FID = ID, 'True', 'False') AS Selected
+        FROM RFFile f WHERE f.CID = CID AND f.RevokeDate IS NULL AND f.FileName LIKE '%.rfp' ORDER BY f.FileName;
+    WHEN 'User_MyRFFile' THEN
+        SELECT f.FileName AS TextField, f.FID AS ValueField, 'False' AS Selected FROM RFFile f JOIN UserRFFile uf ON uf.FID = f.FID
+        WHERE uf.UID = ID AND f.RevokeDate IS NULL ORDER BY f.FileName;
+    WHEN 'User_NotMyRFFile' THEN
+        SELECT f.FileName AS TextField, f.FID AS ValueField, 'False' AS Selected FROM RFFile f
+        WHERE f.CID = CID AND f.RevokeDate IS NULL AND f.FileName LIKE Filter
+            AND NOT EXISTS(SELECT 1 FROM UserRFFile uf WHERE uf.UID = ID AND uf.FID = f.FID) ORDER BY f.FileName;
+    WHEN 'User_MyGSJob' THEN
+        SELECT j.JobName AS TextField, j.JID AS ValueField, 'False' AS Selected FROM GSJob j JOIN UserGSJob uj ON uj.JID = j.JID
+        WHERE uj.UID = ID AND j.DeletedDate IS NULL ORDER BY j.JobName;
+    WHEN 'User_NotMyGSJob' THEN
+        SELECT j.JobName AS TextField, j.JID AS ValueField, 'False' AS Selected FROM GSJob j
+        WHERE j.CID = CID AND j.DeletedDate IS NULL AND j.JobName LIKE Filter
+            AND NOT EXISTS(SELECT 1 FROM UserGSJob uj WHERE uj.UID = ID AND uj.JID = j.JID) ORDER BY j.JobName;
+    WHEN 'User_MyFCFile' THEN
+        SELECT c.FileName AS TextField, c.FCID AS ValueField, 'False' AS Selected FROM FCFile c JOIN UserFCFile uc ON uc.FCID = c.FCID
+        WHERE uc.UID = ID AND c.DeletedDate IS NULL ORDER BY c.FileName;
+    WHEN 'User_NotMyFCFile' THEN
+        SELECT c.FileName AS TextField, c.FCID AS ValueField, 'False' AS Selected FROM FCFile c
+        WHERE c.CID = CID AND c.DeletedDate IS NULL AND c.FileName LIKE Filter
+            AND NOT EXISTS(SELECT 1 FROM UserFCFile uc WHERE uc.UID = ID AND uc.FCID = c.FCID) ORDER BY c.FileName;
+    WHEN 'Group_MyRFFile' THEN
+        SELECT f.FileName AS TextField, f.FID AS ValueField, 'False' AS Selected FROM RFFile f JOIN GroupRFFile gf ON gf.FID = f.FID
+        WHERE gf.GID = ID AND f.RevokeDate IS NULL ORDER BY f.FileName;
+    WHEN 'Group_NotMyRFFile' THEN
+        SELECT f.FileName AS TextField, f.FID AS ValueField, 'False' AS Selected FROM RFFile f
+        WHERE f.CID = CID AND f.RevokeDate IS NULL AND f.FileName LIKE Filter
+            AND NOT EXISTS(SELECT 1 FROM GroupRFFile gf WHERE gf.GID = ID AND gf.FID = f.FID) ORDER BY f.FileName;
+    WHEN 'Group_MyJob' THEN
+        SELECT j.JobName AS TextField, j.JID AS ValueField, 'False' AS Selected FROM GSJob j JOIN GroupGSJob gj ON gj.JID = j.JID
+        WHERE gj.GID = ID AND j.DeletedDate IS NULL ORDER BY j.JobName;
+    WHEN 'Group_NotMyJob' THEN
+        SELECT j.JobName AS TextField, j.JID AS ValueField, 'False' AS Selected FROM GSJob j
+        WHERE j.CID = CID AND j.DeletedDate IS NULL AND j.JobName LIKE Filter
+            AND NOT EXISTS(SELECT 1 FROM GroupGSJob gj WHERE gj.GID = ID AND gj.JID = j.JID) ORDER BY j.JobName;
+    WHEN 'Group_MyFCFile' THEN
+        SELECT c.FileName AS TextField, c.FCID AS ValueField, 'False' AS Selected FROM FCFile c JOIN GroupFCFile gc ON gc.FCID = c.FCID
+        WHERE gc.GID = ID AND c.DeletedDate IS NULL ORDER BY c.FileName;
+    WHEN 'Group_NotMyFCFile' THEN
+        SELECT c.FileName AS TextField, c.FCID AS ValueField, 'False' AS Selected FROM FCFile c
+        WHERE c.CID = CID AND c.DeletedDate IS NULL AND c.FileName LIKE Filter
+            AND NOT EXISTS(SELECT 1 FROM GroupFCFile gc WHERE gc.GID = ID AND gc.FCID = c.FCID) ORDER BY c.FileName;
+    WHEN 'Group_MyJALVIRIOUser' THEN
+        SELECT u.UserName AS TextField, u.UID AS ValueField, 'False' AS Selected FROM JALVIRIOUser u JOIN UserGroup ug ON ug.UID = u.UID
+        WHERE ug.GID = ID AND u.DeletedDate IS NULL ORDER BY u.UserName;
+    WHEN 'Group_NotMyJALVIRIOUser' THEN
+        SELECT u.UserName AS TextField, u.UID AS ValueField, 'False' AS Selected FROM JALVIRIOUser u
+        WHERE u.CID = CID AND u.DeletedDate IS NULL AND u.UserName LIKE Filter
+            AND NOT EXISTS(SELECT 1 FROM UserGroup ug WHERE ug.GID = ID AND ug.UID = u.UID) ORDER BY u.UserName;
+    ELSE
+        SIGNAL SQLSTATE '45000' SET MESSAGE_TEXT = 'spJALVIRIOList: unknown Kind';
+    END CASE;
+END;

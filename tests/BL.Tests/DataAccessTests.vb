@@ -1,5 +1,8 @@
 Imports Xunit
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+
 ''' <summary>
 ''' BL.DataAccess, ReportBuilder and PlotDataAcessor against the JALVIRIO_TEST database that
 ''' dev.sh loads from Database/ before the tests run.

@@ -1,0 +1,86 @@
+Imports System.IO
+Imports System.Web.UI.WebControls
+Imports Xunit
+
+''' <summary>The rules of JALVIRIOConsoleBL and JALVIRIOCommon that the pages rest on.</summary>
+Public Class ConsoleBLTests
+
+    <Fact>
+    Public Sub DuplicateNamesAreFoundInTheCompanyButNotForTheSameRecord()
+        Dim bl As New JALVIRIOConsoleBL
+        bl.updJALVIRIOGroup(0, 1, "Sales", "", "", "", "", "", "", "")
+        Dim gid As Integer = bl.findDupJALVIRIOGroup(0, 1, "Sales").Tables(0).Rows(0)("GID")
+        Assert.Equal(0, bl.findDupJALVIRIOGroup(gid, 1, "Sales").Tables(0).Rows.Count)
+        bl.updJALVIRIOUser(0, 1, "dup", "Dup", "dup@valrabex.test", "Pw1", "", "Master", "", "", "", gid.ToString, "", "", "", "", 0)
+        Dim byEmail As DataTable = bl.findDupJALVIRIOUser(0, 1, "other", "dup@valrabex.test").Tables(0)
+        Assert.Equal("dup", byEmail.Rows(0)("UserName"))
+        Assert.Equal("Master", byEmail.Rows(0)("RFMasterPassword"))
+        Assert.Equal(0, bl.findDupJALVIRIOUser(byEmail.Rows(0)("UID"), 1, "dup", "dup@valrabex.test").Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ListsMoveSelectedItemsAndDropWhatTheOtherSideHolds()
+        Dim bl As New JALVIRIOConsoleBL
+        Dim notMine As New ListBox, mine As New ListBox
+        notMine.Items.Add(New ListItem("a", "1"))
+        notMine.Items.Add(New ListItem("b", "2"))
+        notMine.Items(1).Selected = True
+        bl.moveSelectedValues(notMine, mine)
+        Assert.Equal("2", bl.getSelectedValues(mine, True))
+        Assert.Equal("", bl.getSelectedValues(notMine, False))
+        notMine.Items.Add(New ListItem("b", "2"))
+        bl.DeDupList(notMine, mine)
+        Assert.Equal("1", bl.getSelectedValues(notMine, True))
+    End Sub
+
+    <Fact>
+    Public Sub PasswordRulesCountLengthAndEachKindOfCharacter()
+        Dim blC As New JALVIRIOCommon
+        Assert.True(blC.ValidatePassword("Abc1", 4, 1, 1, 1, 0))
+        Assert.False(blC.ValidatePassword("abc1", 4, 1, 1, 1, 0))
+        Assert.False(blC.ValidatePassword("Ab1", 4, 1, 1, 1, 0))
+        Assert.False(blC.ValidatePassword("Abc1", 4, 1, 1, 1, 1))
+        Assert.Equal("****", blC.obfuscatePassword("Abc1"))
+    End Sub
+
+    <Fact>
+    Public Sub TimesRoundTripThroughTheCompanyTimeZoneAndBlanksStayBlank()
+        Dim blC As New JALVIRIOCommon
+        Dim serverTime As New Date(2026, 7, 1, 12, 0, 0)
+        Dim shown As String = blC.displayUserTimeZone(serverTime, 1)
+        Assert.Equal(serverTime, CDate(blC.saveTime(shown, 1)))
+        Assert.Equal(TimeZoneInfo.FindSystemTimeZoneById("America/New_York").GetUtcOffset(serverTime),
+                     CDate(shown) - serverTime.ToUniversalTime())
+        Assert.Equal("", blC.displayUserTimeZone("", 1))
+        Assert.Equal("", blC.saveTime("", 1))
+    End Sub
+
+    <Fact>
+    Public Sub AMissingOrEditedLicenseIsRefused()
+        Dim bl As New JALVIRIOConsoleBL
+        Dim TB, RF, GS, FC, PWAudit, PWChanger, PWSync, SecureLogin, FormFiller, x3 As Boolean
+        Dim company As String = "Valrabex Systems Inc.", domain, serverID, dbServer, database, x1, x2 As String
+        Dim cals As Integer
+        Dim paidTill As Date
+        Dim missing As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".xml")
+        Assert.False(bl.ParseConsoleLicense(missing, "JALVIRIO Enterprise Managed Console", TB, RF, GS, FC, PWAudit, PWChanger, PWSync, SecureLogin, FormFiller, 1, company, domain, serverID, dbServer, database, cals, paidTill, x1, x2, x3, False, ""))
+        Assert.Equal(0, cals)
+        Dim edited As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString & ".xml")
+        File.WriteAllText(edited, "<JALVIRIO><Licenses><License product=""JALVIRIO Enterprise Managed Console"" Company=""Valrabex Systems Inc.""><Package>bm90IGEgbGljZW5zZQ==</Package></License></Licenses></JALVIRIO>")
+        Assert.False(bl.ParseConsoleLicense(edited, "JALVIRIO Enterprise Managed Console", TB, RF, GS, FC, PWAudit, PWChanger, PWSync, SecureLogin, FormFiller, 1, company, domain, serverID, dbServer, database, cals, paidTill, x1, x2, x3, False, ""))
+        Assert.False(bl.RunCompany("GalraTro", 1, "Valrabex Systems Inc.", edited, False, ""))
+        File.Delete(edited)
+    End Sub
+
+    <Fact>
+    Public Sub GSStatusWritesReachTheUserAndTheGuidCheck()
+        Dim bl As New JALVIRIOConsoleBL
+        Dim guid As String = System.Guid.NewGuid.ToString
+        bl.updGSStatus("1", 7, 1, 1, guid, False, "")
+        bl.updGSStatus("1", -4, 1, 4, "getGSJobList", False, "")
+        Assert.True(bl.findGSDistGUID(1, "1", 7, guid))
+        Assert.False(bl.findGSDistGUID(1, "1", 8, guid))
+        Assert.Equal("getGSJobList", New DataAccess().JALVIRIOUser("Status", 1, 1).Tables(0).Rows(0)("GSStatus"))
+    End Sub
+
+End Class
