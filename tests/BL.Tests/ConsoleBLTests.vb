@@ -31,6 +31,10 @@ Public Class ConsoleBLTests
         notMine.Items.Add(New ListItem("b", "2"))
         bl.DeDupList(notMine, mine)
         Assert.Equal("1", bl.getSelectedValues(notMine, True))
+        Dim rights As New CheckBoxList
+        rights.Items.Add(New ListItem("stale", "0"))
+        bl.loadChildObject(1, rights, "User_Admin", 1, "")
+        Assert.Equal("1,2,3,4,5,6,7,8,9", bl.getSelectedValues(rights, False))
     End Sub
 
     <Fact>
