@@ -352,6 +352,44 @@ Public Class JALVIRIOConsoleBL
         Return da.RFFile("FindDup", FID, CID, , strFileName)
     End Function
 
+    ''' <summary>
+    ''' Opens the passcard with the password, or with the company's server master password when
+    ''' the password is empty. On failure the validator gets the text that the pages look for.
+    ''' </summary>
+    Public Function ValidateFile(ByVal CID As Integer, ByVal validator As CustomValidator, ByVal strDirectory As String, ByVal strFileName As String, ByRef strPassword As String) As Boolean
+        Dim strTry As String = blC.nz(strPassword, selJALVIRIOCompany(CID).Tables(0).Rows(0)("RFServerMP").ToString)
+        Try
+            Dim passcard As New ROBOFORMLib.RfPasscard
+            passcard.LoadFromFile(blC.updateFolderName(strDirectory) & strFileName, strTry)
+            Return True
+        Catch ex As Runtime.InteropServices.COMException
+            validator.ErrorMessage = "Can not open file '" & strDirectory & strFileName & "' Reason: The system cannot find the file specified or invalid Server Master Password."
+            validator.IsValid = False
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Copies the passcard from one folder to another under a new master password. boolMove
+    ''' deletes the source when the folders differ, boolKeepDate gives the copy the file date, and
+    ''' without boolOverwrite an existing copy in another folder is left alone.
+    ''' </summary>
+    Public Sub transferFile(ByVal strSourceDirectory As String, ByVal strTargetDirectory As String, ByVal strFileName As String, ByVal fileDate As Object, ByVal strOldPassword As String, ByVal strNewPassword As String, ByVal boolMove As Boolean, ByVal boolKeepDate As Boolean, ByVal boolOverwrite As Boolean, ByVal boolDebug As Boolean, ByVal strDebugLocation As String)
+        Dim strSource As String = blC.updateFolderName(strSourceDirectory) & strFileName
+        Dim strTarget As String = blC.updateFolderName(strTargetDirectory) & strFileName
+        Dim boolSameFile As Boolean = Path.GetFullPath(strSource.Replace("\", "/")) = Path.GetFullPath(strTarget.Replace("\", "/"))
+        If File.Exists(strTarget) And Not boolOverwrite And Not boolSameFile Then
+            blC.trace("  transferFile - " & strTarget & " exists and is kept", boolDebug, strDebugLocation)
+            Return
+        End If
+        Dim passcard As New ROBOFORMLib.RfPasscard
+        passcard.LoadFromFile(strSource, strOldPassword)
+        passcard.SaveToFile(strTarget, strNewPassword)
+        If boolKeepDate And IsDate(fileDate) Then File.SetLastWriteTime(strTarget, CDate(fileDate))
+        If boolMove And Not boolSameFile Then File.Delete(strSource)
+        blC.trace("  transferFile - " & strSource & " to " & strTarget, boolDebug, strDebugLocation)
+    End Sub
+
     Public Sub updRFFile(ByVal FID As Integer, ByVal CID As Integer, ByVal FilePath As String, ByVal FileName As String, ByVal Description As String, ByVal LatestFileDate As String, ByVal IssueDate As String, ByVal RevokeDate As String, ByVal GIDs As String)
         da.RFFile(IIf(FID = 0, "INSERT", "UPDATE"), FID, CID, FilePath, FileName, Description, LatestFileDate, IssueDate, RevokeDate, GIDs)
     End Sub

@@ -230,7 +230,7 @@ namespace ROBOFORMLib
         
         public void Dispose()
         {
-            Finalize();
+            Cleanup();
             global::System.GC.SuppressFinalize(this);
         }
         

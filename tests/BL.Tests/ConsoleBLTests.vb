@@ -77,6 +77,44 @@ Public Class ConsoleBLTests
     End Sub
 
     <Fact>
+    Public Sub PasscardsOpenOnlyWithTheirMasterPasswordAndTransferUnderTheNewOne()
+        Dim bl As New JALVIRIOConsoleBL
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString) & "/"
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(folder & "bank.rfp", "[Passcard]" & vbLf & "MasterPassword=" & Sha256Hex("Old1") & vbLf & "login=jane" & vbLf)
+        Dim validator As New CustomValidator
+        Assert.False(bl.ValidateFile(1, validator, folder, "bank.rfp", "Wrong1"))
+        Assert.Equal("Can not open file '" & folder & "bank.rfp' Reason: The system cannot find the file specified or invalid Server Master Password.", validator.ErrorMessage)
+        Assert.True(bl.ValidateFile(1, New CustomValidator, folder, "bank.rfp", "Old1"))
+        bl.transferFile(folder, folder, "bank.rfp", "1/2/2025", "Old1", "New1", False, True, True, False, "")
+        Assert.True(bl.ValidateFile(1, New CustomValidator, folder, "bank.rfp", "New1"))
+        Assert.False(bl.ValidateFile(1, New CustomValidator, folder, "bank.rfp", "Old1"))
+        Assert.Equal(New Date(2025, 1, 2), File.GetLastWriteTime(folder & "bank.rfp"))
+    End Sub
+
+    <Fact>
+    Public Sub MasterPasswordIsRecoveredFromTheNewestEnpFile()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString) & "/"
+        Directory.CreateDirectory(folder)
+        Using rsa As New Security.Cryptography.RSACryptoServiceProvider(1024)
+            File.WriteAllText(folder & "pvt.rfk", CALRAZO.Encryption.Encrypt(rsa.ToXmlString(True), "KeyPass1"))
+            File.WriteAllText(folder & "acme-jane_1.enp", Convert.ToBase64String(rsa.Encrypt(Text.Encoding.UTF8.GetBytes("JaneMP1"), True)))
+        End Using
+        Dim sbMP As New Text.StringBuilder
+        Dim rf As New RFLib
+        rf.RecoverUserPassword(folder, "acme", folder & "pvt.rfk", "KeyPass1", "jane", sbMP, False, "")
+        Assert.Equal("JaneMP1", sbMP.ToString)
+        rf.RecoverUserPassword(folder, "acme", folder & "pvt.rfk", "WrongPass", "jane", sbMP, False, "")
+        Assert.Equal("", sbMP.ToString)
+    End Sub
+
+    Private Shared Function Sha256Hex(ByVal value As String) As String
+        Using sha As Security.Cryptography.SHA256 = Security.Cryptography.SHA256.Create()
+            Return BitConverter.ToString(sha.ComputeHash(Text.Encoding.UTF8.GetBytes(value))).Replace("-", "")
+        End Using
+    End Function
+
+    <Fact>
     Public Sub GSStatusWritesReachTheUserAndTheGuidCheck()
         Dim bl As New JALVIRIOConsoleBL
         Dim guid As String = System.Guid.NewGuid.ToString
