@@ -4,6 +4,8 @@
 #   ./dev.sh test    builds, loads Database/ into a fresh JALVIRIO_TEST and runs every test library
 #                    under tests/ with xUnit's console runner
 #   ./dev.sh db      starts MariaDB on loopback and loads Database/ into JALVIRIO when it is absent
+#   ./dev.sh start   builds, readies the database, lays out the site in out/Web and serves it on
+#                    http://127.0.0.1:8080/ (fastcgi-mono-server4 behind nginx); ./dev.sh stop ends it
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
@@ -54,9 +56,74 @@ run_tests() {
     return $status
 }
 
+SITE=out/Web
+PORT=${PORT:-8080}
+
+# The site folder: Web.config and the written markup, the first commit's markup at its virtual
+# paths, bin/, and a .compiled file that joins each compiled page class (namespace ASP) to the
+# virtual path its constructor names.
+lay_out_site() {
+    rm -rf "$SITE"
+    mkdir -p "$SITE/bin" "$SITE/Management"
+    cp ConsoleSite/bin/Debug/*.dll "$SITE/bin/"
+    cp -r ConsoleSite/Site/. "$SITE/"
+    cp 001_ASP/src/Management/Dashboard.aspx "$SITE/Management/"
+    cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
+    local type path
+    for type in $(ikdasm "$SITE/bin/JALVIRIOConsole.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)$/\1/p'); do
+        path=$(grep -rlE --include=*.vb --include=*.cs "Class $type\b" 0*_*/src | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
+        [ -n "$path" ] || continue
+        printf '<?xml version="1.0" encoding="utf-8"?>\n<preserve resultType="3" virtualPath="%s" hash="1" filehash="1" flags="110000" assembly="JALVIRIOConsole" type="ASP.%s" />\n' \
+            "$path" "$type" > "$SITE/bin/$type.compiled"
+        # The build manager looks for the file before it takes the compiled class.
+        [ -e "$SITE$path" ] || { mkdir -p "$(dirname "$SITE$path")"; echo "This is a marker file: the page is precompiled into bin/." > "$SITE$path"; }
+    done
+}
+
+stop_site() {
+    [ -f out/nginx.pid ] && nginx -c "$PWD/out/nginx.conf" -s stop 2>/dev/null || true
+    pkill -f "fastcgi-mono-server4.exe /applications=/:$PWD/$SITE/" 2>/dev/null || true
+    sleep 1
+}
+
+start_site() {
+    stop_site
+    mkdir -p out/nginx
+    cat > out/nginx.conf <<CONF
+worker_processes 1;
+pid $PWD/out/nginx.pid;
+error_log $PWD/out/nginx/error.log;
+events { worker_connections 64; }
+http {
+    access_log $PWD/out/nginx/access.log;
+    client_body_temp_path $PWD/out/nginx/body;
+    fastcgi_temp_path $PWD/out/nginx/fastcgi;
+    proxy_temp_path $PWD/out/nginx/proxy;
+    uwsgi_temp_path $PWD/out/nginx/uwsgi;
+    scgi_temp_path $PWD/out/nginx/scgi;
+    client_max_body_size 50m;
+    server {
+        listen 127.0.0.1:$PORT;
+        location = / { return 302 /index.aspx; }
+        location / {
+            fastcgi_pass 127.0.0.1:$((PORT + 1000));
+            include /etc/nginx/fastcgi_params;
+            fastcgi_param PATH_INFO "";
+            fastcgi_param SCRIPT_FILENAME $PWD/$SITE\$fastcgi_script_name;
+        }
+    }
+}
+CONF
+    nohup fastcgi-mono-server4 /applications=/:$PWD/$SITE/ /socket=tcp:127.0.0.1:$((PORT + 1000)) > out/fastcgi.log 2>&1 &
+    nginx -c "$PWD/out/nginx.conf"
+    echo "The console is served on http://127.0.0.1:$PORT/"
+}
+
 case "${1:-build}" in
     build) build ;;
     test) build && run_tests ;;
     db) ensure_db JALVIRIO ;;
-    *) echo "usage: $0 build|test|db" >&2; exit 2 ;;
+    start) build && ensure_db JALVIRIO && lay_out_site && start_site ;;
+    stop) stop_site ;;
+    *) echo "usage: $0 build|test|db|start|stop" >&2; exit 2 ;;
 esac

@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/Default.master" AutoEventWireup="false" CodeFile="Default.aspx.vb" Inherits="_Default" Title="" %>
+<%@ Page Language="C#" MasterPageFile="~/Default.master" AutoEventWireup="false" Inherits="DefaultNew" Title="" %>
 
 <asp:Content ID="Content3" ContentPlaceHolderID="cphHead" runat="server">
 

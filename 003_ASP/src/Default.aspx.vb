@@ -101,7 +101,7 @@ Public Class DefaultNew
 
             CompanyValue = Session("CompanyName")
             sPath = Trim(System.Reflection.Assembly.GetExecutingAssembly().Location)
-            nIndex = sPath.LastIndexOf("\")
+            nIndex = sPath.LastIndexOf(IO.Path.DirectorySeparatorChar)
             sPath = sPath.Substring(0, nIndex)
 
             boolReturn = True

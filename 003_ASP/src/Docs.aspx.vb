@@ -1,5 +1,6 @@
 Public Class Docs
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     ''' <summary>
     ''' Assigned by the generated page build code when the Documentation control is created.

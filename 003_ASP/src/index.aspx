@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/DefaultNew.master" AutoEventWireup="false" CodeFile="index.aspx.vb" Inherits="DefaultNew" %>
+<%@ Page Language="C#" MasterPageFile="~/DefaultNew.master" AutoEventWireup="false" Inherits="DefaultNew" %>
 <asp:Content ID="Content2" ContentPlaceHolderID="cphMain" runat="server">
 
 <div class="col-lg-6">

@@ -1,4 +1,4 @@
-Partial Public Class DefaultNew
+Partial Public Class DefaultNew_Master
 
     '''<summary>
     '''cphHead control.

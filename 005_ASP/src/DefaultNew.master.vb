@@ -1,4 +1,4 @@
-Partial Class DefaultNew
+Partial Class DefaultNew_Master
     Inherits System.Web.UI.MasterPage
 
 End Class

@@ -37,9 +37,9 @@ Partial Class Default_Master
         clsCommon.trace("  Check License File:", blnDebugMode, strDebugLocation)
         Dim clsJALVIRIOConsoleBL As New BL.JALVIRIOConsoleBL
         Dim xmlDoc As New XmlDocument
-        ' A missing or malformed license file throws here, which stops every page that uses this
-        ' master.
-        xmlDoc.Load(Server.MapPath("JALVIRIOConsoleLicense.xml"))
+        ' A missing license file sets no flags, as a file with no License node does; a malformed one
+        ' throws here, which stops every page that uses this master.
+        If File.Exists(Server.MapPath("JALVIRIOConsoleLicense.xml")) Then xmlDoc.Load(Server.MapPath("JALVIRIOConsoleLicense.xml"))
         Dim nodeList As XmlNodeList = xmlDoc.SelectNodes("JALVIRIO/Licenses/License")
         ' With zero or several License nodes, no flags are set here and any values already in the
         ' session stay as they were.

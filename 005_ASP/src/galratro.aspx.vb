@@ -120,7 +120,7 @@ Partial Class galratro : Inherits System.Web.UI.Page : Implements System.Web.Ses
 			'Get the path and filename for the executing assembly
 			sPath = Trim$(System.Reflection.Assembly.GetExecutingAssembly.Location)
 			'Find the last \
-			nIndex = sPath.LastIndexOf("\")
+			nIndex = sPath.LastIndexOf(IO.Path.DirectorySeparatorChar)
 			' Get just the path
 			sPath = sPath.Substring(0, nIndex)
 

@@ -266,7 +266,7 @@ Public Class JALVIRIOConsoleBL
                 Dim user As DataRow = selJALVIRIOUser(CInt(strUID), CID, "").Tables(0).Rows(0)
                 Dim strErr As Object = ""
                 blC.SendMailMessage(user("Email").ToString, "", "", "GalraTro device confirmation",
-                    "Your GalraTro client on " & strDeviceName & " asks to be confirmed. Open ConfirmUser.aspx?UID=" & strUID & "&CID=" & CID & " on the console to confirm it.",
+                    "Your GalraTro client on " & strDeviceName & " asks to be confirmed. Open ConfirmUser.aspx?UID=" & strUID & "&CID=" & CID & "&Key=" & Uri.EscapeDataString(strPassword) & " on the console to confirm it.",
                     strErr, "String", boolDebug, strDebugLocation)
             End If
             Return "newUserSetup Started - Password: " & strPassword

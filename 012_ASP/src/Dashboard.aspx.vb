@@ -1,6 +1,6 @@
 Imports Microsoft.VisualBasic
 
-Partial Class Dashboard
+Partial Public Class Dashboard
     Inherits System.Web.UI.Page
 
 End Class

@@ -153,7 +153,7 @@ namespace Web
 
 					// Parse License
 					licPath = Assembly.GetExecutingAssembly().Location.Trim();
-					intH = licPath.LastIndexOf("\\");
+					intH = licPath.LastIndexOf(System.IO.Path.DirectorySeparatorChar);
 					licPath = licPath.Substring(0, intH);
 
 					blC.trace("  ParseConsoleLicense", boolDebug, strDebugLocation);

@@ -1,6 +1,4 @@
-Namespace ASP
-Partial Public Class management_dashboard_aspx
-    Inherits Dashboard
+Partial Public Class Dashboard
 
     '''<summary>
     '''lblExpirationDate2 control.
@@ -209,4 +207,3 @@ Partial Public Class management_dashboard_aspx
     '''</remarks>
     Protected WithEvents pnlGalraTro As Global.System.Web.UI.WebControls.Panel
 End Class
-End Namespace

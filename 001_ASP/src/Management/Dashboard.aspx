@@ -1,4 +1,4 @@
-<%@ page language="vb" masterpagefile="~/JALVIRIOConsoleNew.master" autoeventwireup="false" inherits="Dashboard" CodeFile="Dashboard.aspx.vb" %>
+<%@ page language="C#" masterpagefile="~/JALVIRIOConsoleNew.master" autoeventwireup="false" inherits="Dashboard" %>
 
 <asp:Content ID="Content2" ContentPlaceHolderID="cphMain" runat="Server">
     <asp:Label ID="lblExpirationDate2" runat="server" Visible="false"></asp:Label>

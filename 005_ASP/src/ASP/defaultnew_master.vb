@@ -8,7 +8,14 @@ Namespace ASP
     ''' head, body start, server form, then closing scripts and tags.
     ''' </summary>
     Public Class defaultnew_master
-        Inherits Global.DefaultNew
+        Inherits Global.DefaultNew_Master
+
+        ' Handlers are wired by Handles clauses, so Page_Load must not be bound a second time.
+        Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
+            Get
+                Return False
+            End Get
+        End Property
 
         Private m_Template_cphHead As ITemplate
         Private m_Template_cphMain As ITemplate

@@ -6,6 +6,13 @@ Namespace ASP
     Public Class segconsole_master
         Inherits JALVIRIOConsole
 
+        ' Handlers are wired by Handles clauses, so Page_Load must not be bound a second time.
+        Protected Overrides ReadOnly Property SupportAutoEvents As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
         Private _templateCphHead As ITemplate
         Private _templateCphMain As ITemplate
 
