@@ -67,6 +67,7 @@ lay_out_site() {
     mkdir -p "$SITE/bin" "$SITE/Management"
     cp ConsoleSite/bin/Debug/*.dll "$SITE/bin/"
     cp -r ConsoleSite/Site/. "$SITE/"
+    cp ConsoleSite/ReadMe.txt "$SITE/.."
     cp 001_ASP/src/Management/Dashboard.aspx "$SITE/Management/"
     cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
     local type path
@@ -83,6 +84,7 @@ lay_out_site() {
 stop_site() {
     [ -f out/nginx.pid ] && nginx -c "$PWD/out/nginx.conf" -s stop 2>/dev/null || true
     pkill -f "fastcgi-mono-server4.exe /applications=/:$PWD/$SITE/" 2>/dev/null || true
+    pkill -f "MailStandIn.exe 2525" 2>/dev/null || true
     sleep 1
 }
 
@@ -102,6 +104,7 @@ http {
     uwsgi_temp_path $PWD/out/nginx/uwsgi;
     scgi_temp_path $PWD/out/nginx/scgi;
     client_max_body_size 50m;
+    charset utf-8;
     server {
         listen 127.0.0.1:$PORT;
         location = / { return 302 /index.aspx; }
@@ -114,9 +117,11 @@ http {
     }
 }
 CONF
+    # The mail the console sends lands in out/mail (stubs/Mail).
+    nohup mono stubs/Mail/bin/Debug/MailStandIn.exe 2525 "$PWD/out/mail" > out/mail.log 2>&1 &
     nohup fastcgi-mono-server4 /applications=/:$PWD/$SITE/ /socket=tcp:127.0.0.1:$((PORT + 1000)) > out/fastcgi.log 2>&1 &
     nginx -c "$PWD/out/nginx.conf"
-    echo "The console is served on http://127.0.0.1:$PORT/"
+    echo "The console is served on http://127.0.0.1:$PORT/ (mail it sends: out/mail)"
 }
 
 case "${1:-build}" in

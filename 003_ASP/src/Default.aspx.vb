@@ -298,6 +298,9 @@ Public Class DefaultNew
         If ValidateUser() Then
             'Parse the Local machine
             Login()
+        Else
+            valLogin.ErrorMessage = strErr
+            valLogin.IsValid = False
         End If
     End Sub
 

@@ -29,10 +29,10 @@ Partial Public Class cntlDocumentation
                 btnReleaseNotes.Text = "View Latest Release Notes"
 
                 Dim infoFile As New System.IO.FileInfo(HttpContext.Current.Request.Url.AbsolutePath)
-                ' FileInfo resolves the URL path against the current drive, so dropping three
-                ' characters removes the drive prefix, e.g. "C:\JALVIRIOConsoleWeb\Docs.aspx" becomes
+                ' FileInfo resolves the URL path against the current drive, so dropping the root
+                ' removes the drive prefix, e.g. "C:\JALVIRIOConsoleWeb\Docs.aspx" becomes
                 ' "JALVIRIOConsoleWeb\Docs.aspx".
-                Dim strPage As String = Mid(infoFile.FullName, 4)
+                Dim strPage As String = Mid(infoFile.FullName, Len(IO.Path.GetPathRoot(infoFile.FullName)) + 1)
 
 
                 ' Only the main documentation page shows every panel, and only when the session is
