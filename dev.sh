@@ -44,6 +44,11 @@ run_tests() {
     start_db
     mysql -e "DROP DATABASE IF EXISTS JALVIRIO_TEST"
     load_db JALVIRIO_TEST
+    # The site's tests talk to their own instance over HTTP.
+    instance test
+    lay_out_site
+    start_site >/dev/null
+    export SITE_URL="http://127.0.0.1:$PORT/" MAIL_DIR="$PWD/$OUT/mail"
 
     local runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
     local log=$(mktemp)
@@ -53,11 +58,17 @@ run_tests() {
     awk '/Total: +[0-9]+, Errors:/ { gsub(/[^0-9 ]/, " "); split($0, n, " +"); t += n[2]; e += n[3]; f += n[4]; s += n[5] }
          END { print t - e - f - s " passed, " e + f " failed, " s " skipped" }' "$log"
     rm -f "$log"
+    stop_site
     return $status
 }
 
-SITE=out/Web
-PORT=${PORT:-8080}
+# A served instance of the site: out/ for ./dev.sh start, out/test/ for the tests, each with its
+# own port, mail port and database.
+instance() {
+    if [ "$1" = test ]; then OUT=out/test PORT=8180 MAILPORT=2625 DB=JALVIRIO_TEST
+    else OUT=out PORT=${PORT:-8080} MAILPORT=2525 DB=JALVIRIO; fi
+    SITE=$OUT/Web
+}
 
 # The site folder: Web.config and the written markup, the first commit's markup at its virtual
 # paths, bin/, and a .compiled file that joins each compiled page class (namespace ASP) to the
@@ -67,7 +78,8 @@ lay_out_site() {
     mkdir -p "$SITE/bin" "$SITE/Management"
     cp ConsoleSite/bin/Debug/*.dll "$SITE/bin/"
     cp -r ConsoleSite/Site/. "$SITE/"
-    cp ConsoleSite/ReadMe.txt "$SITE/.."
+    sed -i "s/database=JALVIRIO;/database=$DB;/; s/port=\"2525\"/port=\"$MAILPORT\"/" "$SITE/Web.config"
+    cp ConsoleSite/ReadMe.txt "$OUT/"
     cp 001_ASP/src/Management/Dashboard.aspx "$SITE/Management/"
     cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
     local type path
@@ -82,27 +94,27 @@ lay_out_site() {
 }
 
 stop_site() {
-    [ -f out/nginx.pid ] && nginx -c "$PWD/out/nginx.conf" -s stop 2>/dev/null || true
+    [ -f "$OUT/nginx.pid" ] && nginx -c "$PWD/$OUT/nginx.conf" -s stop 2>/dev/null || true
     pkill -f "fastcgi-mono-server4.exe /applications=/:$PWD/$SITE/" 2>/dev/null || true
-    pkill -f "MailStandIn.exe 2525" 2>/dev/null || true
+    pkill -f "MailStandIn.exe $MAILPORT" 2>/dev/null || true
     sleep 1
 }
 
 start_site() {
     stop_site
-    mkdir -p out/nginx
-    cat > out/nginx.conf <<CONF
+    mkdir -p "$OUT/nginx"
+    cat > "$OUT/nginx.conf" <<CONF
 worker_processes 1;
-pid $PWD/out/nginx.pid;
-error_log $PWD/out/nginx/error.log;
+pid $PWD/$OUT/nginx.pid;
+error_log $PWD/$OUT/nginx/error.log;
 events { worker_connections 64; }
 http {
-    access_log $PWD/out/nginx/access.log;
-    client_body_temp_path $PWD/out/nginx/body;
-    fastcgi_temp_path $PWD/out/nginx/fastcgi;
-    proxy_temp_path $PWD/out/nginx/proxy;
-    uwsgi_temp_path $PWD/out/nginx/uwsgi;
-    scgi_temp_path $PWD/out/nginx/scgi;
+    access_log $PWD/$OUT/nginx/access.log;
+    client_body_temp_path $PWD/$OUT/nginx/body;
+    fastcgi_temp_path $PWD/$OUT/nginx/fastcgi;
+    proxy_temp_path $PWD/$OUT/nginx/proxy;
+    uwsgi_temp_path $PWD/$OUT/nginx/uwsgi;
+    scgi_temp_path $PWD/$OUT/nginx/scgi;
     client_max_body_size 50m;
     charset utf-8;
     server {
@@ -117,13 +129,20 @@ http {
     }
 }
 CONF
-    # The mail the console sends lands in out/mail (stubs/Mail).
-    nohup mono stubs/Mail/bin/Debug/MailStandIn.exe 2525 "$PWD/out/mail" > out/mail.log 2>&1 &
-    nohup fastcgi-mono-server4 /applications=/:$PWD/$SITE/ /socket=tcp:127.0.0.1:$((PORT + 1000)) > out/fastcgi.log 2>&1 &
-    nginx -c "$PWD/out/nginx.conf"
-    echo "The console is served on http://127.0.0.1:$PORT/ (mail it sends: out/mail)"
+    # The mail the console sends lands in $OUT/mail (stubs/Mail).
+    nohup mono stubs/Mail/bin/Debug/MailStandIn.exe $MAILPORT "$PWD/$OUT/mail" > "$OUT/mail.log" 2>&1 &
+    nohup fastcgi-mono-server4 /applications=/:$PWD/$SITE/ /socket=tcp:127.0.0.1:$((PORT + 1000)) > "$OUT/fastcgi.log" 2>&1 &
+    nginx -c "$PWD/$OUT/nginx.conf"
+    # The first request compiles the markup; the site is up once it answers.
+    local i
+    for i in $(seq 1 60); do
+        curl -s -o /dev/null -m 60 "http://127.0.0.1:$PORT/index.aspx" && break
+        sleep 1
+    done
+    echo "The console is served on http://127.0.0.1:$PORT/ (mail it sends: $OUT/mail)"
 }
 
+instance web
 case "${1:-build}" in
     build) build ;;
     test) build && run_tests ;;

@@ -164,19 +164,21 @@ END;
 
 DROP PROCEDURE IF EXISTS spJALVIRIOUserLogin;
 -- The first result counts the users that the name or e-mail and password fit; the second is the
--- user with the company and the console rights, empty when the credentials are wrong.
+-- user with the company and the console rights, empty when the credentials are wrong or the name
+-- is empty.
 CREATE PROCEDURE spJALVIRIOUserLogin(IN Email VARCHAR(255), IN ConsolePassword VARCHAR(255))
 BEGIN
     SELECT COUNT(*) AS UserCount FROM JALVIRIOUser u
-    WHERE (u.Email = Email OR u.UserName = Email) AND u.ConsolePassword = ConsolePassword AND u.DeletedDate IS NULL;
+    WHERE IFNULL(Email, '') <> '' AND (u.Email = Email OR u.UserName = Email) AND u.ConsolePassword = ConsolePassword
+        AND u.DeletedDate IS NULL;
     SELECT u.UID, u.CID, c.CompanyName, u.DisplayName, fnUserRight(u.UID, 'Administrator') AS Administrator,
         fnUserRight(u.UID, 'Company') AS Company, fnUserRight(u.UID, 'User') AS `User`, fnUserRight(u.UID, 'Group') AS `Group`,
         fnUserRight(u.UID, 'Report') AS Report, fnUserRight(u.UID, 'RFFile') AS RFFile,
         fnUserRight(u.UID, 'TemplateBuilder') AS TemplateBuilder, fnUserRight(u.UID, 'GSJob') AS GSJob,
         fnUserRight(u.UID, 'FCFile') AS FCFile
     FROM JALVIRIOUser u JOIN Company c ON c.CID = u.CID
-    WHERE (u.Email = Email OR u.UserName = Email) AND u.ConsolePassword = ConsolePassword AND u.DeletedDate IS NULL
-        AND c.DeletedDate IS NULL
+    WHERE IFNULL(Email, '') <> '' AND (u.Email = Email OR u.UserName = Email) AND u.ConsolePassword = ConsolePassword
+        AND u.DeletedDate IS NULL AND c.DeletedDate IS NULL
     LIMIT 1;
 END;
 

@@ -1,0 +1,80 @@
+Imports System.Net
+Imports System.Net.Http
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' One visitor of the test instance of the site: keeps the session cookie, and posts a page's
+''' form back with its hidden fields, as a browser does.
+''' </summary>
+Public Class SiteSession
+
+    Private ReadOnly client As HttpClient
+    Public Property Html As String = ""
+    Public Property Url As Uri
+
+    Public Sub New()
+        client = New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer})
+        client.BaseAddress = New Uri(Environment.GetEnvironmentVariable("SITE_URL"))
+        client.Timeout = TimeSpan.FromMinutes(3)
+    End Sub
+
+    Public Function [Get](ByVal path As String) As SiteSession
+        Return Take(client.GetAsync(path).Result)
+    End Function
+
+    ''' <summary>Posts the form with the fields whose names end as given, pressing the button whose name ends so.</summary>
+    Public Function Post(ByVal button As String, ParamArray fields() As String) As SiteSession
+        Dim values As Dictionary(Of String, String) = HiddenFields()
+        For i As Integer = 0 To fields.Length - 1 Step 2
+            values(FieldName(fields(i))) = fields(i + 1)
+        Next
+        values(FieldName(button)) = "x"
+        Return Send(values)
+    End Function
+
+    ''' <summary>Follows a postback link (a LinkButton) by the ending of its control name.</summary>
+    Public Function PostBack(ByVal control As String) As SiteSession
+        Dim values As Dictionary(Of String, String) = HiddenFields()
+        values("__EVENTTARGET") = Regex.Match(Html, "__doPostBack\(&#39;([^&]*" & Regex.Escape(control) & ")&#39;|__doPostBack\('([^']*" & Regex.Escape(control) & ")'").Groups.Cast(Of Group).Skip(1).First(Function(g) g.Success).Value
+        values("__EVENTARGUMENT") = ""
+        Return Send(values)
+    End Function
+
+    Private Function HiddenFields() As Dictionary(Of String, String)
+        Dim values As New Dictionary(Of String, String)
+        For Each input As Match In Regex.Matches(Html, "<input[^>]*type=""hidden""[^>]*>")
+            values(Attribute(input.Value, "name")) = WebUtility.HtmlDecode(Attribute(input.Value, "value"))
+        Next
+        Return values
+    End Function
+
+    Private Function Send(ByVal values As Dictionary(Of String, String)) As SiteSession
+        Dim action As String = WebUtility.HtmlDecode(Regex.Match(Html, "<form[^>]*action=""([^""]*)""").Groups(1).Value)
+        Return Take(client.PostAsync(New Uri(Url, action), New FormUrlEncodedContent(values)).Result)
+    End Function
+
+    ''' <summary>The page's text without its tags.</summary>
+    Public ReadOnly Property Text As String
+        Get
+            Return WebUtility.HtmlDecode(Regex.Replace(Regex.Replace(Html, "<(script|style)[^>]*>.*?</\1>", "", RegexOptions.Singleline), "<[^>]+>", " "))
+        End Get
+    End Property
+
+    Private Function Take(ByVal response As HttpResponseMessage) As SiteSession
+        Html = response.Content.ReadAsStringAsync().Result
+        Url = response.RequestMessage.RequestUri
+        Return Me
+    End Function
+
+    Private Function FieldName(ByVal ending As String) As String
+        For Each m As Match In Regex.Matches(Html, "name=""([^""]*)""")
+            If m.Groups(1).Value.EndsWith(ending) Then Return WebUtility.HtmlDecode(m.Groups(1).Value)
+        Next
+        Throw New InvalidOperationException("No field ending in " & ending & " on " & Url.ToString)
+    End Function
+
+    Private Shared Function Attribute(ByVal tag As String, ByVal name As String) As String
+        Return Regex.Match(tag, "\b" & name & "=""([^""]*)""").Groups(1).Value
+    End Function
+
+End Class
