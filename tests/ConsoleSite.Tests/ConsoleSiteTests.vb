@@ -62,6 +62,26 @@ Public Class ConsoleSiteTests
     End Sub
 
     <Fact>
+    Public Sub ASiteAdministratorSwitchesTheCompanyInTheFrame()
+        Using connection As New MySqlConnector.MySqlConnection(Configuration.ConfigurationManager.ConnectionStrings("JALVIRIO").ConnectionString)
+            connection.Open()
+            Dim sql As New MySqlConnector.MySqlCommand("SET SESSION sql_mode = 'NO_AUTO_VALUE_ON_ZERO'; " &
+                "INSERT IGNORE INTO Company (CID, CompanyName) VALUES (@CID, @Name)", connection)
+            sql.Parameters.AddWithValue("@CID", 0)
+            sql.Parameters.AddWithValue("@Name", "Valrabex Hosting")
+            sql.ExecuteNonQuery()
+        End Using
+        Dim bl As New BL.JALVIRIOConsoleBL
+        bl.updJALVIRIOUser(0, 0, "siteadmin", "Site Admin", "siteadmin@valrabex.test", "SiteAdmin1", "", "", "", "", "", "", "", "", "", "", 0)
+        bl.updJALVIRIOUserAdmin(bl.selJALVIRIOUser(0, 0, "siteadmin").Tables(0).Rows(0)("UID"), "1")
+        Dim admin As SiteSession = LogIn("index.aspx", "siteadmin", "SiteAdmin1").Get("Management/Dashboard.aspx")
+        Assert.Contains("Valrabex Hosting", admin.Text)
+        admin.Change("ddlCompanyList", "1")
+        Assert.EndsWith("/Admin/Admin.aspx", admin.Url.AbsolutePath)
+        Assert.Contains("Valrabex Systems Inc.", admin.Get("Management/Dashboard.aspx").Text)
+    End Sub
+
+    <Fact>
     Public Sub ANewDeviceIsConfirmedByItsUsersConsoleLogin()
         Dim da As New BL.DataAccess
         da.JALVIRIOUser("INSERT", 0, 1, "device", "Device Owner", "device@valrabex.test", "Device1")

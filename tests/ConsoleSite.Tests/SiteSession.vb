@@ -40,6 +40,15 @@ Public Class SiteSession
         Return Send(values)
     End Function
 
+    ''' <summary>Chooses a value in an AutoPostBack list, whose name ends as given.</summary>
+    Public Function Change(ByVal list As String, ByVal value As String) As SiteSession
+        Dim values As Dictionary(Of String, String) = HiddenFields()
+        values("__EVENTTARGET") = FieldName(list)
+        values("__EVENTARGUMENT") = ""
+        values(FieldName(list)) = value
+        Return Send(values)
+    End Function
+
     Private Function HiddenFields() As Dictionary(Of String, String)
         Dim values As New Dictionary(Of String, String)
         For Each input As Match In Regex.Matches(Html, "<input[^>]*type=""hidden""[^>]*>")
