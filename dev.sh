@@ -75,13 +75,14 @@ instance() {
 # virtual path its constructor names.
 lay_out_site() {
     rm -rf "$SITE"
-    mkdir -p "$SITE/bin" "$SITE/Management"
+    mkdir -p "$SITE/bin" "$SITE/Management" "$SITE/Admin"
     cp ConsoleSite/bin/Debug/*.dll "$SITE/bin/"
     cp -r ConsoleSite/Site/. "$SITE/"
     sed -i "s/database=JALVIRIO;/database=$DB;/; s/port=\"2525\"/port=\"$MAILPORT\"/" "$SITE/Web.config"
     cp ConsoleSite/ReadMe.txt "$OUT/"
     cp 001_ASP/src/Management/Dashboard.aspx "$SITE/Management/"
     cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
+    cp 006_ASP/src/Documentation.aspx "$SITE/Admin/"
     local type path
     for type in $(ikdasm "$SITE/bin/JALVIRIOConsole.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)$/\1/p'); do
         path=$(grep -rlE --include=*.vb --include=*.cs "Class $type\b" 0*_*/src | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')

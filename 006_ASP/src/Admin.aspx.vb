@@ -8,6 +8,7 @@ Imports System.Web.Services
 
 Partial Class Admin_Admin
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     Dim bl As New BL.JALVIRIOConsoleBL()
     Dim blC As New BL.JALVIRIOCommon()

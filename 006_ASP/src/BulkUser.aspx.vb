@@ -9,6 +9,7 @@ Imports Microsoft.VisualBasic.FileIO
 
 Public Partial Class Admin_BulkUser
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     Dim blC As New JALVIRIOCommon
     Dim bl As New JALVIRIOConsoleBL

@@ -4,6 +4,7 @@ Imports System.Web.UI.WebControls
 
 Partial Class Admin_Company
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     Dim blC As New BL.JALVIRIOCommon
     Dim bl As New BL.JALVIRIOConsoleBL

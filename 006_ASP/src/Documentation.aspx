@@ -1,7 +1,7 @@
-<%@ Page Title="" Language="VB" MasterPageFile="~/JALVIRIOConsole.master" AutoEventWireup="false" EnableSessionState="True"
-	CodeFile="Documentation.aspx.vb" Inherits="Admin_Documentation" %>
+<%@ Page Title="" Language="C#" MasterPageFile="~/JALVIRIOConsole.master" AutoEventWireup="false" EnableSessionState="True"
+	Inherits="Admin_Documentation" %>
 
-<%@ Register src="~/documentation.ascx" tagname="doco" tagprefix="uc1" %>
+<%@ Register src="~/Documentation.ascx" tagname="doco" tagprefix="uc1" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="cphHead" Runat="Server">
 </asp:Content>

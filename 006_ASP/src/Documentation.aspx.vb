@@ -1,6 +1,6 @@
 Imports System.Web.SessionState
 
-Partial Class Admin_Documentation
+Partial Public Class Admin_Documentation
 	Inherits System.Web.UI.Page
 	Implements IRequiresSessionState
 

@@ -3,6 +3,7 @@ Imports BL
 
 Partial Public Class Admin_Group
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
     ''' <summary>
     ''' A new page instance serves each request, so strErr starts empty every time; handlers append
     ''' to it and their Finally blocks show it through valUser.

@@ -1,6 +1,7 @@
 Imports System.Windows, System.Web, System.Web.UI.WebControls, BL, System.Configuration
 Partial Class Admin_Purge
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
     Dim blC As New BL.JALVIRIOCommon
     Dim bl As New BL.JALVIRIOConsoleBL
     Dim da As New BL.DataAccess

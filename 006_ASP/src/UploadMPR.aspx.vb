@@ -8,6 +8,7 @@ Imports System.Data
 
 Public Class Admin_UploadMPR
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     ' Declares.
     Dim boolDebug As Boolean

@@ -1,0 +1,77 @@
+// Stand-in for AjaxControlToolkit's tab controls and script manager, which no registry serves.
+// The tabs render without script: every visible tab as a titled section, the active one first
+// marked as such, so that each tab's content is there to use.
+using System.Collections.Generic;
+using System.Linq;
+using System.Web.UI;
+using System.Web.UI.WebControls;
+
+namespace AjaxControlToolkit
+{
+    public class ToolkitScriptManager : ScriptManager
+    {
+    }
+
+    [ParseChildren(true)]
+    public class TabPanel : WebControl
+    {
+        public string HeaderText { get; set; }
+
+        [TemplateInstance(TemplateInstance.Single)]
+        [PersistenceMode(PersistenceMode.InnerProperty)]
+        public ITemplate ContentTemplate { get; set; }
+
+        protected override void OnInit(System.EventArgs e)
+        {
+            // The template's controls exist from Init on, as the page's fields expect.
+            if (ContentTemplate != null)
+            {
+                ContentTemplate.InstantiateIn(this);
+            }
+            base.OnInit(e);
+        }
+
+        protected override HtmlTextWriterTag TagKey
+        {
+            get { return HtmlTextWriterTag.Fieldset; }
+        }
+
+        protected override void RenderContents(HtmlTextWriter writer)
+        {
+            writer.RenderBeginTag(HtmlTextWriterTag.Legend);
+            writer.WriteEncodedText(HeaderText ?? "");
+            writer.RenderEndTag();
+            base.RenderContents(writer);
+        }
+    }
+
+    public class TabContainer : WebControl
+    {
+        public int ActiveTabIndex { get; set; }
+
+        /// <summary>The tab panels, in the order they were added.</summary>
+        public IList<TabPanel> Tabs
+        {
+            get { return Controls.OfType<TabPanel>().ToList(); }
+        }
+
+        public TabPanel ActiveTab
+        {
+            get { return ActiveTabIndex >= 0 && ActiveTabIndex < Tabs.Count ? Tabs[ActiveTabIndex] : null; }
+            set { ActiveTabIndex = Tabs.IndexOf(value); }
+        }
+
+        protected override void RenderContents(HtmlTextWriter writer)
+        {
+            foreach (Control child in Controls)
+            {
+                TabPanel tab = child as TabPanel;
+                if (tab != null && tab == ActiveTab)
+                {
+                    tab.CssClass = (tab.CssClass + " active").Trim();
+                }
+                child.RenderControl(writer);
+            }
+        }
+    }
+}
