@@ -11,7 +11,7 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 
 build() {
-    dotnet build Valrabex.slnx -nologo -v q -clp:ErrorsOnly
+    dotnet build Valrabex.slnx -nologo -v q -clp:ErrorsOnly -nodeReuse:false -p:UseSharedCompilation=false
 }
 
 # MariaDB on loopback, with the console's login (see README, "The database").
@@ -132,7 +132,9 @@ http {
 CONF
     # The mail the console sends lands in $OUT/mail (stubs/Mail).
     nohup mono stubs/Mail/bin/Debug/MailStandIn.exe $MAILPORT "$PWD/$OUT/mail" > "$OUT/mail.log" 2>&1 &
-    nohup fastcgi-mono-server4 /applications=/:$PWD/$SITE/ /socket=tcp:127.0.0.1:$((PORT + 1000)) > "$OUT/fastcgi.log" 2>&1 &
+    # Relative data paths (the users' RoboForm folders of the first data) land under $OUT.
+    local root=$PWD
+    (cd "$OUT" && nohup fastcgi-mono-server4 /applications=/:$root/$SITE/ /socket=tcp:127.0.0.1:$((PORT + 1000)) > fastcgi.log 2>&1 &)
     nginx -c "$PWD/$OUT/nginx.conf"
     # The first request compiles the markup; the site is up once it answers.
     local i
