@@ -771,7 +771,7 @@ CREATE PROCEDURE spDashboardPopularGsJobsTop10(IN CID INT)
 
 DROP PROCEDURE IF EXISTS spDashboardGsJobsLastRunStat;
 CREATE PROCEDURE spDashboardGsJobsLastRunStat(IN CID INT)
-    SELECT IF(d.NumErrors > 0 OR IFNULL(d.ExitCode, '0') <> '0', 'Failed', 'Succeeded') AS Result, COUNT(*) AS Jobs
+    SELECT IF(d.NumErrors > 0 OR IFNULL(NULLIF(d.ExitCode, ''), '0') <> '0', 'Failed', 'Succeeded') AS Result, COUNT(*) AS Jobs
     FROM GSDistribution d
     WHERE d.CID = CID AND d.JSID = 3 AND d.GSDID = (SELECT MAX(e.GSDID) FROM GSDistribution e WHERE e.JID = d.JID AND e.JSID = 3)
     GROUP BY Result ORDER BY Result;

@@ -40,6 +40,27 @@ Public Class SiteSession
         Return Send(values)
     End Function
 
+    ''' <summary>Posts the form as multipart data with one file in the upload field whose name ends as given.</summary>
+    Public Function Upload(ByVal button As String, ByVal fileField As String, ByVal fileName As String, ByVal content As Byte(), ParamArray fields() As String) As SiteSession
+        Dim form As New MultipartFormDataContent
+        For Each pair As KeyValuePair(Of String, String) In HiddenFields()
+            form.Add(New StringContent(pair.Value), pair.Key)
+        Next
+        For i As Integer = 0 To fields.Length - 1 Step 2
+            form.Add(New StringContent(fields(i + 1)), FieldName(fields(i)))
+        Next
+        form.Add(New StringContent("x"), FieldName(button))
+        form.Add(New ByteArrayContent(content), FieldName(fileField), fileName)
+        Dim action As String = WebUtility.HtmlDecode(Regex.Match(Html, "<form[^>]*action=""([^""]*)""").Groups(1).Value)
+        Return Take(client.PostAsync(New Uri(Url, action), form).Result)
+    End Function
+
+    ''' <summary>Calls a page method of the page, as its script does, and gives its answer ("d").</summary>
+    Public Function PageMethod(ByVal page As String, ByVal method As String) As String
+        Dim answer As HttpResponseMessage = client.PostAsync(New Uri(Url, method.Insert(0, page & "/")), New StringContent("{}", System.Text.Encoding.UTF8, "application/json")).Result
+        Return Regex.Match(answer.Content.ReadAsStringAsync().Result, "^\{""d"":(.*)\}$").Groups(1).Value
+    End Function
+
     ''' <summary>Chooses a value in an AutoPostBack list, whose name ends as given.</summary>
     Public Function Change(ByVal list As String, ByVal value As String) As SiteSession
         Dim values As Dictionary(Of String, String) = HiddenFields()
