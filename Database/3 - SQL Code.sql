@@ -795,6 +795,9 @@ BEGIN
         SELECT t.FileType AS TextField, t.FTID AS ValueField,
             IF(EXISTS(SELECT 1 FROM FCFile c WHERE c.FCID = ID AND c.FTID = t.FTID), 'True', 'False') AS Selected
         FROM FCFileType t ORDER BY t.FileType;
+    WHEN 'FilePath' THEN
+        SELECT '(server folder)' AS TextField, '' AS ValueField, 'False' AS Selected
+        UNION SELECT DISTINCT f.FilePath, f.FilePath, 'False' FROM RFFile f WHERE f.CID = CID AND f.FilePath <> '';
     WHEN 'FCFile_DataType' THEN
         SELECT 'File' AS TextField, 1 AS ValueField, IF(ID = 1, 'True', 'False') AS Selected
         UNION ALL SELECT 'Folder', 2, IF(ID = 2, 'True', 'False');

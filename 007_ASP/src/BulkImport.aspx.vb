@@ -6,6 +6,7 @@ Imports System.Configuration
 
 Partial Class Admin_BulkImport
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     Dim bl As New BL.JALVIRIOConsoleBL
     Dim blC As New BL.JALVIRIOCommon

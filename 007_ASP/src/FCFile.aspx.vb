@@ -6,8 +6,9 @@ Imports System.Web.UI.WebControls
 Imports System.Configuration
 Imports System.Web.UI
 
-Partial Class Admin_FCFile
+Partial Public Class Admin_FCFile
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     Dim blC As New BL.JALVIRIOCommon
     Dim bl As New BL.JALVIRIOConsoleBL

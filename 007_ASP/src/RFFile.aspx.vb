@@ -8,6 +8,7 @@ Imports System.IO
 
 Partial Public Class Admin_RFFile
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     Dim blC As New BL.JALVIRIOCommon
     Dim bl As New BL.JALVIRIOConsoleBL

@@ -1,6 +1,7 @@
 Imports System.Data.SqlClient
 Partial Public Class Admin_Report
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
     Dim bl As New BL.JALVIRIOConsoleBL
     Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Sections are only ever shown here, never hidden, so without the flag they keep the

@@ -1,4 +1,4 @@
-Partial Class Admin_TemplateBuilder
+Partial Public Class Admin_TemplateBuilder
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
 

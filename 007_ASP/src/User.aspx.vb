@@ -10,6 +10,7 @@ Imports BL
 
 Partial Class Admin_User
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
 #Region " Declarations, etc. "
 

@@ -538,6 +538,8 @@ Public Class JALVIRIOConsoleBL
                 table = da.Reports.GetRfFileHistoryReport(id1).Tables(0)
             Case "FCFile_History"
                 table = da.FCFile("History", id1, CID).Tables(0)
+            Case "TemplateBuilder"
+                table = PasscardFields(CID, id1, id2)
             Case Else
                 table = selRFFile(id2, CID, "").Tables(0)
         End Select
@@ -549,6 +551,24 @@ Public Class JALVIRIOConsoleBL
             view.Sort = "[" & strSortExpression & "] " & IIf(UCase(strSortDirection) = "DESC", "DESC", "ASC")
         End If
         Return view
+    End Function
+
+    ''' <summary>The fields of the passcard (an RF file) that the template builder edits for the user, opened with the server master password.</summary>
+    Private Function PasscardFields(ByVal CID As Integer, ByVal UID As Integer, ByVal FID As Integer) As DataTable
+        Dim table As New DataTable("TemplateBuilder")
+        table.Columns.Add("UID", GetType(Integer))
+        table.Columns.Add("PID", GetType(Integer))
+        table.Columns.Add("FieldName", GetType(String))
+        table.Columns.Add("FieldValue", GetType(String))
+        Dim files As DataTable = selRFFile(FID, CID, "").Tables(0)
+        If FID = 0 Or files.Rows.Count = 0 Then Return table
+        Dim company As DataRow = selJALVIRIOCompany(CID).Tables(0).Rows(0)
+        Dim passcard As New ROBOFORMLib.RfPasscard
+        passcard.LoadFromFile(blC.updateFolderName(company("RFServerFilePath").ToString) & files.Rows(0)("FileName").ToString, company("RFServerMP").ToString)
+        For Each field As ROBOFORMLib.RfPasscardField In passcard.Fields
+            table.Rows.Add(UID, FID, field.Name, field.Value)
+        Next
+        Return table
     End Function
 
 #End Region

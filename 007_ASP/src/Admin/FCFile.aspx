@@ -1,4 +1,4 @@
-<%@ Page Language="VB" MasterPageFile="~/JALVIRIOConsole.master" AutoEventWireup="false" Inherits="Admin_FCFile" Title="" CodeFile="FCFile.aspx.vb" %>
+<%@ Page Language="C#" MasterPageFile="~/JALVIRIOConsole.master" AutoEventWireup="false" Inherits="Admin_FCFile" Title="" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="cphHead" Runat="Server">
         <script type="text/javascript">
