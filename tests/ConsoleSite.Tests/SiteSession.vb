@@ -33,10 +33,10 @@ Public Class SiteSession
     End Function
 
     ''' <summary>Follows a postback link (a LinkButton) by the ending of its control name.</summary>
-    Public Function PostBack(ByVal control As String) As SiteSession
+    Public Function PostBack(ByVal control As String, Optional ByVal argument As String = "") As SiteSession
         Dim values As Dictionary(Of String, String) = HiddenFields()
         values("__EVENTTARGET") = Regex.Match(Html, "__doPostBack\(&#39;([^&]*" & Regex.Escape(control) & ")&#39;|__doPostBack\('([^']*" & Regex.Escape(control) & ")'").Groups.Cast(Of Group).Skip(1).First(Function(g) g.Success).Value
-        values("__EVENTARGUMENT") = ""
+        values("__EVENTARGUMENT") = argument
         Return Send(values)
     End Function
 
@@ -70,10 +70,27 @@ Public Class SiteSession
         Return Send(values)
     End Function
 
+    ''' <summary>The values the form sends as a browser would: its inputs, checked boxes, chosen options and text areas.</summary>
     Private Function HiddenFields() As Dictionary(Of String, String)
         Dim values As New Dictionary(Of String, String)
-        For Each input As Match In Regex.Matches(Html, "<input[^>]*type=""hidden""[^>]*>")
-            values(Attribute(input.Value, "name")) = WebUtility.HtmlDecode(Attribute(input.Value, "value"))
+        For Each input As Match In Regex.Matches(Html, "<input[^>]*>")
+            Dim type As String = Attribute(input.Value, "type").ToLowerInvariant
+            Dim name As String = Attribute(input.Value, "name")
+            If name = "" Then Continue For
+            If type = "hidden" Or type = "text" Or type = "password" Or type = "" Then
+                values(name) = WebUtility.HtmlDecode(Attribute(input.Value, "value"))
+            ElseIf (type = "checkbox" Or type = "radio") And input.Value.Contains("checked") Then
+                values(name) = If(Attribute(input.Value, "value") = "", "on", WebUtility.HtmlDecode(Attribute(input.Value, "value")))
+            End If
+        Next
+        For Each list As Match In Regex.Matches(Html, "<select[^>]*name=""([^""]*)""[^>]*>(.*?)</select>", RegexOptions.Singleline)
+            Dim options As MatchCollection = Regex.Matches(list.Groups(2).Value, "<option[^>]*>")
+            Dim chosen As Match = options.Cast(Of Match).FirstOrDefault(Function(o) o.Value.Contains("selected"))
+            If chosen Is Nothing And Not list.Value.Contains("multiple") And options.Count > 0 Then chosen = options(0)
+            If chosen IsNot Nothing Then values(WebUtility.HtmlDecode(list.Groups(1).Value)) = WebUtility.HtmlDecode(Attribute(chosen.Value, "value"))
+        Next
+        For Each area As Match In Regex.Matches(Html, "<textarea[^>]*name=""([^""]*)""[^>]*>(.*?)</textarea>", RegexOptions.Singleline)
+            values(WebUtility.HtmlDecode(area.Groups(1).Value)) = WebUtility.HtmlDecode(area.Groups(2).Value.TrimStart(ChrW(13), ChrW(10)))
         Next
         Return values
     End Function
@@ -98,7 +115,7 @@ Public Class SiteSession
 
     Private Function FieldName(ByVal ending As String) As String
         For Each m As Match In Regex.Matches(Html, "name=""([^""]*)""")
-            If m.Groups(1).Value.EndsWith(ending) Then Return WebUtility.HtmlDecode(m.Groups(1).Value)
+            If m.Groups(1).Value = ending Or m.Groups(1).Value.EndsWith("$" & ending) Then Return WebUtility.HtmlDecode(m.Groups(1).Value)
         Next
         Throw New InvalidOperationException("No field ending in " & ending & " on " & Url.ToString)
     End Function
