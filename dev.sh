@@ -82,7 +82,7 @@ lay_out_site() {
     cp ConsoleSite/ReadMe.txt "$OUT/"
     cp 001_ASP/src/Management/Dashboard.aspx "$SITE/Management/"
     cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
-    cp 006_ASP/src/Documentation.aspx 007_ASP/src/Admin/FCFile.aspx "$SITE/Admin/"
+    cp 006_ASP/src/Documentation.aspx 006_ASP/src/Admin/ReportViewer.aspx 007_ASP/src/Admin/FCFile.aspx "$SITE/Admin/"
     local type path
     for type in $(ikdasm "$SITE/bin/JALVIRIOConsole.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)$/\1/p'); do
         path=$(grep -rlE --include=*.vb --include=*.cs "Class $type\b" 0*_*/src | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')

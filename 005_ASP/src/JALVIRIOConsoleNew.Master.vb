@@ -229,9 +229,9 @@ Public Partial Class JALVIRIOConsoleNew
             Case "Report"
                 ' strLinkDetail is inserted unencoded into a quoted onclick attribute. It must be
                 ' a plain page or report name without quotes.
-                strLink = "<input type=button value='Go' class='details_button' onclick='location.href=&#39;Report.aspx?rptToRun=" & strLinkDetail & "&#39;'>"
+                strLink = "<input type=button value='Go' class='details_button' onclick='location.href=&#39;../Admin/ReportViewer.aspx?rptName=" & strLinkDetail & "&#39;'>"
             Case "AdminPage"
-                strLink = "<input type=button value='Go' class='details_button' onclick='location.href=&#39;" & strLinkDetail & ".aspx&#39;'>"
+                strLink = "<input type=button value='Go' class='details_button' onclick='location.href=&#39;../Admin/" & strLinkDetail & ".aspx&#39;'>"
             Case Else
                 strLink = ""
                 strErr = strErr & " (This Link Type is not yet configured)"

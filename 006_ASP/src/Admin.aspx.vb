@@ -99,7 +99,7 @@ Partial Class Admin_Admin
         ' empty string and appends a note to strErr.
         Select Case strLinkType
             Case "Report"
-                strTmp = "<input type=button value='Go' class='details_button' onclick='location.href=&#39;Report.aspx?rptToRun=" + strLinkDetail + "&#39;'>"
+                strTmp = "<input type=button value='Go' class='details_button' onclick='location.href=&#39;ReportViewer.aspx?rptName=" + strLinkDetail + "&#39;'>"
             Case "AdminPage"
                 strTmp = "<input type=button value='Go' class='details_button' onclick='location.href=&#39;" + strLinkDetail + ".aspx&#39;'>"
             Case Else

@@ -66,8 +66,8 @@ Public Class admin_reports_segreport_aspx
         Return pnl
     End Function
 
-    Private Function BuildReportViewer() As ReportViewer
-        Dim rv As New ReportViewer()
+    Private Function BuildReportViewer() As Microsoft.Reporting.WebForms.ReportViewer
+        Dim rv As New Microsoft.Reporting.WebForms.ReportViewer()
         rptViewer = rv
         rv.ApplyStyleSheetSkin(Me)
         rv.ID = "rptViewer"

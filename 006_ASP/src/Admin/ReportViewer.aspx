@@ -1,4 +1,4 @@
-<%@ Page Title="" Language="VB" AutoEventWireup="false" MasterPageFile="~/JALVIRIOConsole.master" CodeFile="ReportViewer.aspx.vb" Inherits="ReportViewer" %>
+<%@ Page Title="" Language="C#" AutoEventWireup="false" MasterPageFile="~/JALVIRIOConsole.master" Inherits="ReportViewer" %>
 
 <asp:Content ID="Content1" ContentPlaceHolderID="cphHead" runat="server">
      <style type="text/css">
