@@ -1,0 +1,38 @@
+Imports Xunit
+
+''' <summary>The three report pages, as the report menu and the dashboards link to them.</summary>
+Public Class ReportsTests
+
+    Private Shared Function Admin(ByVal page As String) As SiteSession
+        Return New SiteSession().Get("index.aspx").Post("btnLogin", "Email", "admin", "Password", "Admin123").Get(page)
+    End Function
+
+    <Fact>
+    Public Sub TheReportGridShowsTheCompanysRowsOrNone()
+        Dim users As SiteSession = Admin("Admin/ReportViewer.aspx?rptName=JALVIRIOUser_RF&.aspx")
+        Assert.Contains("Roboform users", users.Text)
+        Assert.Contains("admin@valrabex.test", users.Text)
+        Dim runs As SiteSession = users.Get("Admin/ReportViewer.aspx?rptName=CurrentlyRunning&.aspx")
+        Assert.Contains("Currently Running", runs.Text)
+        Assert.DoesNotContain("<td>", runs.Html.Substring(runs.Html.IndexOf("JobStatusValue")).Split({"</table>"}, StringSplitOptions.None)(0))
+        Assert.Contains("This report is not yet configured", runs.Get("Admin/ReportViewer.aspx?rptName=Nothing&.aspx").Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheReportViewerLaysOutEachDataSourceUnderTheReportsTitle()
+        Dim report As SiteSession = Admin("Admin/reports/JALVIRIOReport.aspx?rptName=JALVIRIOUser_RF")
+        Assert.Contains("RoboForm Users", report.Text)
+        Assert.Matches("<td>admin</td>", report.Html)
+        Dim missed As SiteSession = report.Get("Admin/reports/JALVIRIOReport.aspx?rptName=MissedRun")
+        Assert.Contains("Missed Job Runs", missed.Text)
+        Assert.DoesNotContain("<td>", missed.Html)
+    End Sub
+
+    <Fact>
+    Public Sub TheSimpleReportShowsRowsOrSaysTheReportIsNotReady()
+        Dim users As SiteSession = Admin("Admin/reports/JALVIRIOReportSimple.aspx?rptName=GsUser")
+        Assert.Matches("<td>admin</td>", users.Html)
+        Assert.Contains("this report is not yet ready", users.Get("Admin/reports/JALVIRIOReportSimple.aspx?rptName=Nothing").Text)
+    End Sub
+
+End Class
