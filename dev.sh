@@ -4,6 +4,8 @@
 #   ./dev.sh test    builds, loads Database/ into a fresh JALVIRIO_TEST and runs every test library
 #                    under tests/ with xUnit's console runner
 #   ./dev.sh db      starts MariaDB on loopback and loads Database/ into JALVIRIO when it is absent
+#   ./dev.sh example runs CALRAZO's jobs (the CRM import into MailChimp, the directory user sync)
+#                    against their stand-ins
 #   ./dev.sh start   builds, readies the database, lays out the site in out/Web and serves it on
 #                    http://127.0.0.1:8080/ (fastcgi-mono-server4 behind nginx); ./dev.sh stop ends it
 set -euo pipefail
@@ -22,7 +24,9 @@ start_db() {
     mysql -e "CREATE USER IF NOT EXISTS 'jalvirio'@'localhost' IDENTIFIED BY 'jalvirio';
               CREATE USER IF NOT EXISTS 'jalvirio'@'127.0.0.1' IDENTIFIED BY 'jalvirio';
               GRANT ALL ON \`JALVIRIO%\`.* TO 'jalvirio'@'localhost';
-              GRANT ALL ON \`JALVIRIO%\`.* TO 'jalvirio'@'127.0.0.1';"
+              GRANT ALL ON \`JALVIRIO%\`.* TO 'jalvirio'@'127.0.0.1';
+              GRANT ALL ON \`SplendidCRM%\`.* TO 'jalvirio'@'localhost';
+              GRANT ALL ON \`SplendidCRM%\`.* TO 'jalvirio'@'127.0.0.1';"
 }
 
 # Loads the scripts of Database/ into a new database; each script runs as one batch.
@@ -35,6 +39,35 @@ load_db() {
     done
 }
 
+# The CRM's stand-in database (stubs/CRM), made anew.
+load_crm() {
+    mysql -e "DROP DATABASE IF EXISTS \`$1\`; CREATE DATABASE \`$1\`"
+    mysql --delimiter='$$$$' "$1" < stubs/CRM/SplendidCRM.sql
+}
+
+# README's example of CALRAZO's jobs: the CRM import into the MailChimp stand-in, then the
+# directory user sync, on a fresh JALVIRIO_EXAMPLE whose company has its AD link on.
+run_example() {
+    start_db
+    load_crm SplendidCRM
+    mysql -e "DROP DATABASE IF EXISTS JALVIRIO_EXAMPLE"
+    load_db JALVIRIO_EXAMPLE
+    mysql JALVIRIO_EXAMPLE -e "UPDATE Company SET EnableADLink = TRUE WHERE CID = 1"
+    mono stubs/MailChimp/bin/Debug/MailChimpStandIn.exe 8099 YOUR_MAILCHIMP_ACCOUNT_ID "Valrabex Systems Inc." \
+        b3eba9b041 b137346ebc 1513d7ca29 8cd4a2a16e > /dev/null &
+    local mailchimp=$! list
+    sleep 2
+    mono examples/CalrazoJobs/bin/Debug/CalrazoJobs.exe import
+    # A lead that has become an account leaves the lead list at the next import.
+    mysql SplendidCRM -e "UPDATE Leads SET KIND = 'Account' WHERE EMAIL1 = 'ann.lee@prospect.test'"
+    mono examples/CalrazoJobs/bin/Debug/CalrazoJobs.exe import
+    for list in b3eba9b041 b137346ebc 1513d7ca29 8cd4a2a16e; do
+        echo "MailChimp list $list: $(curl -s http://127.0.0.1:8099/3.0/lists/$list/members | grep -o '"email_address": "[^"]*"' | cut -d'"' -f4 | tr '\n' ' ')"
+    done
+    kill $mailchimp
+    mono examples/CalrazoJobs/bin/Debug/CalrazoJobs.exe adsync JALVIRIOConsoleLicense.xml ConsoleSite/Site/Web.config || true
+}
+
 ensure_db() {
     start_db
     mysql -e "USE \`$1\`" 2>/dev/null || load_db "$1"
@@ -42,8 +75,10 @@ ensure_db() {
 
 run_tests() {
     start_db
-    mysql -e "DROP DATABASE IF EXISTS JALVIRIO_TEST"
+    mysql -e "DROP DATABASE IF EXISTS JALVIRIO_TEST; DROP DATABASE IF EXISTS JALVIRIO_EXAMPLE"
     load_db JALVIRIO_TEST
+    load_db JALVIRIO_EXAMPLE
+    load_crm SplendidCRM_TEST
     # The site's tests talk to their own instance over HTTP.
     instance test
     lay_out_site
@@ -152,5 +187,6 @@ case "${1:-build}" in
     db) ensure_db JALVIRIO ;;
     start) build && ensure_db JALVIRIO && lay_out_site && start_site ;;
     stop) stop_site ;;
-    *) echo "usage: $0 build|test|db|start|stop" >&2; exit 2 ;;
+    example) build && run_example ;;
+    *) echo "usage: $0 build|test|db|start|stop|example" >&2; exit 2 ;;
 esac

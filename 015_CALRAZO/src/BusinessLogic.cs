@@ -157,9 +157,8 @@ public class BL
             string strADSync = System.DateTime.Now.ToString();
             foreach (DataRow row in dt.Rows)
             {
-                // A null or empty EnableADLink reads as "0", so AD sync stays off unless the
-                // column holds something else.
-                if (Common.nz(row["EnableADLink"].ToString(), "0") == "0")
+                // A null, empty or False EnableADLink keeps AD sync off.
+                if (!System.Convert.ToBoolean(Common.nz(row["EnableADLink"].ToString(), "False")))
                 {
                     Common.trace("  EnableADLink: OFF", boolDebug, strDebugLocation);
                 }

@@ -17,6 +17,8 @@ namespace CALRAZO
     public class ThirdParty
     {
         string mailChilpApiKey = "YOUR_MAILCHIMP_API_KEY";
+        // The API's address, data centre "us8" unless the MailChimpAPI setting names another.
+        string mailChimpApiUrl = System.Configuration.ConfigurationManager.AppSettings["MailChimpAPI"] ?? "https://us8.api.mailchimp.com/3.0/";
         
 		string MCLeadListID = "b3eba9b041", MCAccountListID = "b137346ebc", MCRFListID = "1513d7ca29", MCGSListID = "8cd4a2a16e";
         Common blC = new Common();
@@ -306,21 +308,21 @@ namespace CALRAZO
 
                 if (requestMethod == "GET")
                 {
-                    // The data-center prefix is fixed to "us8". GetStringAsync throws on a
-                    // non-success status, unlike PostAsync and DeleteAsync.
-                    result = await client.GetStringAsync(string.Format("https://{0}.api.mailchimp.com/3.0/{1}", "us8", method));
+                    // GetStringAsync throws on a non-success status, unlike PostAsync and
+                    // DeleteAsync.
+                    result = await client.GetStringAsync(mailChimpApiUrl + method);
                     Common.trace("   GetStringAsync - Result.Length: " + result.Length, boolDebug, strDebugLocation);
                     return result;
                 }
                 else if (requestMethod == "POST")
                 {
-                    var httpResponse = await client.PostAsync(string.Format("https://{0}.api.mailchimp.com/3.0/{1}", "us8", method), new StringContent(requestData, Encoding.UTF8, "application/json"));
+                    var httpResponse = await client.PostAsync(mailChimpApiUrl + method, new StringContent(requestData, Encoding.UTF8, "application/json"));
                     Common.trace("   PostAsync - Result: " + httpResponse.IsSuccessStatusCode.ToString(), boolDebug, strDebugLocation);
                     return httpResponse.IsSuccessStatusCode.ToString();
                 }
                 else if (requestMethod == "DELETE")
                 {
-                    var httpResponse = await client.DeleteAsync(string.Format("https://{0}.api.mailchimp.com/3.0/{1}", "us8", method));
+                    var httpResponse = await client.DeleteAsync(mailChimpApiUrl + method);
                     Common.trace("   DeleteAsync - Result: " + httpResponse.IsSuccessStatusCode.ToString(), boolDebug, strDebugLocation);
                     return httpResponse.IsSuccessStatusCode.ToString();
                 }
