@@ -110,7 +110,7 @@ instance() {
 # virtual path its constructor names.
 lay_out_site() {
     rm -rf "$SITE"
-    mkdir -p "$SITE/bin" "$SITE/Management" "$SITE/Admin"
+    mkdir -p "$SITE/bin" "$SITE/Management" "$SITE/Admin" "$SITE/API"
     cp ConsoleSite/bin/Debug/*.dll "$SITE/bin/"
     cp -r ConsoleSite/Site/. "$SITE/"
     sed -i "s/database=JALVIRIO;/database=$DB;/; s/port=\"2525\"/port=\"$MAILPORT\"/" "$SITE/Web.config"
@@ -118,6 +118,7 @@ lay_out_site() {
     cp 001_ASP/src/Management/Dashboard.aspx "$SITE/Management/"
     cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
     cp 006_ASP/src/Documentation.aspx 006_ASP/src/Admin/ReportViewer.aspx 007_ASP/src/Admin/FCFile.aspx "$SITE/Admin/"
+    cp 011_ASP/src/*.aspx "$SITE/API/"
     local type path
     for type in $(ikdasm "$SITE/bin/JALVIRIOConsole.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)$/\1/p'); do
         path=$(grep -rlE --include=*.vb --include=*.cs "Class $type\b" 0*_*/src | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
@@ -174,7 +175,7 @@ CONF
     # The first request compiles the markup; the site is up once it answers.
     local i
     for i in $(seq 1 60); do
-        curl -s -o /dev/null -m 60 "http://127.0.0.1:$PORT/index.aspx" && break
+        [ "$(curl -s -o /dev/null -w '%{http_code}' -m 60 "http://127.0.0.1:$PORT/index.aspx")" = 200 ] && break
         sleep 1
     done
     echo "The console is served on http://127.0.0.1:$PORT/ (mail it sends: $OUT/mail)"

@@ -2,7 +2,7 @@ Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
-Partial Class API_default
+Partial Public Class API_default
     Inherits System.Web.UI.Page
 
     ''' <summary>

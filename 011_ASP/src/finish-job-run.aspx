@@ -1,1 +1,1 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="finish-job-run.aspx.vb" Inherits="finish_job_run" %>
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="finish_job_run" %>

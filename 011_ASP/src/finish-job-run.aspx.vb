@@ -2,7 +2,7 @@ Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
-Partial Class finish_job_run
+Partial Public Class finish_job_run
     Inherits System.Web.UI.Page
 
     ''' <summary>

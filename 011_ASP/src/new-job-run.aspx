@@ -1,1 +1,1 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="new-job-run.aspx.vb" Inherits="new_job_run" %>
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="new_job_run" %>

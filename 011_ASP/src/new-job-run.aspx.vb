@@ -2,7 +2,7 @@ Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
-Partial Class new_job_run
+Partial Public Class new_job_run
     Inherits System.Web.UI.Page
 
     ''' <summary>

@@ -1,1 +1,1 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="new-user.aspx.vb" Inherits="API_api_new_user" %>
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="API_api_new_user" %>

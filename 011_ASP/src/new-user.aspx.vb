@@ -2,7 +2,7 @@ Imports System.Web
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
-Partial Class API_api_new_user
+Partial Public Class API_api_new_user
     Inherits System.Web.UI.Page
 
     ''' <summary>

@@ -1,1 +1,1 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="update-job-run.aspx.vb" Inherits="API_update_job" %>
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="API_update_job" %>

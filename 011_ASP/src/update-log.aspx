@@ -1,1 +1,1 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="update-log.aspx.vb" Inherits="API_update_log" %>
+<%@ Page Language="C#" AutoEventWireup="false" Inherits="API_update_log" %>
