@@ -446,7 +446,7 @@ Public Class JALVIRIOToolbox
 
         dv.Table = dt
 
-        dv.RowFilter = "[FCID] = " & intFileID
+        dv.RowFilter = "[" & IIf(dt.Columns.Contains("FCID"), "FCID", "FID") & "] = " & intFileID
         For Each drv As DataRowView In dv
             Return True
         Next
