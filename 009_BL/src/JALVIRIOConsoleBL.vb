@@ -256,10 +256,7 @@ Public Class JALVIRIOConsoleBL
     ''' </summary>
     Public Function newUserSetup(ByVal strUID As String, ByVal CID As Integer, ByVal strDeviceName As String, ByVal boolSendEmail As Boolean, ByVal boolDebug As Boolean, ByVal strDebugLocation As String) As String
         Try
-            Dim cipher As New CALRAZO.SharedEncryption
-            cipher.keyGenerator()
-            cipher.setupCipher()
-            Dim strPassword As String = cipher.encrypt(Guid.NewGuid.ToString("N").Substring(0, 12))
+            Dim strPassword As String = SharedCipher().encrypt(Guid.NewGuid.ToString("N").Substring(0, 12))
             RunUserProcedure("Password", CInt(strUID), "", Nothing, strPassword, strDeviceName)
             updGSStatus(strUID, JALVIRIOConstants.AccountStatus.accountCreated, CID, 4, "newUserSetup - " & strDeviceName, boolDebug, strDebugLocation)
             If boolSendEmail Then
@@ -280,13 +277,18 @@ Public Class JALVIRIOConsoleBL
     Public Function ConfirmUser(ByVal strUID As String, ByVal CID As Integer, ByVal strUserName As String, ByVal strPassword As String, ByVal strExtra As String, ByVal boolDebug As Boolean, ByVal strDebugLocation As String) As String
         Dim users As DataTable = selJALVIRIOUser(CInt(strUID), CID, "").Tables(0)
         If users.Rows.Count <> 1 OrElse users.Rows(0)("UserName").ToString <> strUserName Then Return "ConfirmUser Failed"
+        Dim strStored As String = users.Rows(0)("GSPassword").ToString
+        If strStored = "" Or (strPassword <> strStored And strPassword <> SharedCipher().decrypt(strStored)) Then Return "ConfirmUser Failed"
+        updGSStatus(strUID, JALVIRIOConstants.AccountStatus.accountCreated, CID, 4, "Confirmed", boolDebug, strDebugLocation)
+        Return "ConfirmUser Complete"
+    End Function
+
+    ''' <summary>The cipher shared with the GalraTro client, ready for use.</summary>
+    Private Function SharedCipher() As CALRAZO.SharedEncryption
         Dim cipher As New CALRAZO.SharedEncryption
         cipher.keyGenerator()
         cipher.setupCipher()
-        Dim strStored As String = users.Rows(0)("GSPassword").ToString
-        If strStored = "" Or (strPassword <> strStored And strPassword <> cipher.decrypt(strStored)) Then Return "ConfirmUser Failed"
-        updGSStatus(strUID, JALVIRIOConstants.AccountStatus.accountCreated, CID, 4, "Confirmed", boolDebug, strDebugLocation)
-        Return "ConfirmUser Complete"
+        Return cipher
     End Function
 
     ''' <summary>

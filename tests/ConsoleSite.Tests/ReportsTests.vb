@@ -4,7 +4,7 @@ Imports Xunit
 Public Class ReportsTests
 
     Private Shared Function Admin(ByVal page As String) As SiteSession
-        Return New SiteSession().Get("index.aspx").Post("btnLogin", "Email", "admin", "Password", "Admin123").Get(page)
+        Return SiteSession.Administrator().Get(page)
     End Function
 
     <Fact>

@@ -18,6 +18,11 @@ Public Class SiteSession
         client.Timeout = TimeSpan.FromMinutes(3)
     End Sub
 
+    ''' <summary>A visitor who has logged in on index.aspx as the first data's administrator.</summary>
+    Public Shared Function Administrator() As SiteSession
+        Return New SiteSession().Get("index.aspx").Post("btnLogin", "Email", "admin", "Password", "Admin123")
+    End Function
+
     Public Function [Get](ByVal path As String) As SiteSession
         Return Take(client.GetAsync(path).Result)
     End Function

@@ -7,7 +7,7 @@ Imports Xunit
 Public Class UserAndFilePagesTests
 
     Private Shared Function Admin(ByVal page As String) As SiteSession
-        Return New SiteSession().Get("index.aspx").Post("btnLogin", "Email", "admin", "Password", "Admin123").Get("Admin/" & page)
+        Return SiteSession.Administrator().Get("Admin/" & page)
     End Function
 
     <Fact>
