@@ -119,14 +119,21 @@ lay_out_site() {
     cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
     cp 006_ASP/src/Documentation.aspx 006_ASP/src/Admin/ReportViewer.aspx 007_ASP/src/Admin/FCFile.aspx "$SITE/Admin/"
     cp 011_ASP/src/*.aspx "$SITE/API/"
-    local type path
-    for type in $(ikdasm "$SITE/bin/JALVIRIOConsole.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)$/\1/p'); do
-        path=$(grep -rlE --include=*.vb --include=*.cs "Class $type\b" 0*_*/src | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
+    mkdir -p "$SITE/UserControls"
+    cp 003_ASP/src/GSCommand.aspx "$SITE/"
+    cp 008_Web/src/Web/folder-builder.ascx "$SITE/UserControls/"
+    local assembly type path
+    for assembly in JALVIRIOConsole JALVIRIOConsole.Web; do
+    for type in $(ikdasm "$SITE/bin/$assembly.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)\( .*\)\?$/\1/p'); do
+        path=$(grep -rliE --include=*.vb --include=*.cs "Class $type\b" 0*_*/src | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
         [ -n "$path" ] || continue
-        printf '<?xml version="1.0" encoding="utf-8"?>\n<preserve resultType="3" virtualPath="%s" hash="1" filehash="1" flags="110000" assembly="JALVIRIOConsole" type="ASP.%s" />\n' \
-            "$path" "$type" > "$SITE/bin/$type.compiled"
+        # The folder builder's compiled class takes its controls from its markup, compiled at run time.
+        [ "$type" = usercontrols_folder_builder_ascx ] && continue
+        printf '<?xml version="1.0" encoding="utf-8"?>\n<preserve resultType="3" virtualPath="%s" hash="1" filehash="1" flags="110000" assembly="%s" type="ASP.%s" />\n' \
+            "$path" "$assembly" "$type" > "$SITE/bin/$type.compiled"
         # The build manager looks for the file before it takes the compiled class.
         [ -e "$SITE$path" ] || { mkdir -p "$(dirname "$SITE$path")"; echo "This is a marker file: the page is precompiled into bin/." > "$SITE$path"; }
+    done
     done
 }
 

@@ -1,4 +1,4 @@
-<%@ Page Title="" Language="VB" MasterPageFile="~/Default.master" AutoEventWireup="false" CodeFile="GSCommand.aspx.vb" Inherits="GSCommand" EnableSessionState="True" %>
+<%@ Page Title="" Language="C#" MasterPageFile="~/Default.master" AutoEventWireup="false" Inherits="GSCommand" EnableSessionState="True" %>
 <%@ Register Src="~/UserControls/command-line-builder.ascx" TagPrefix="uc" TagName="command_line_builder" %>
 
 

@@ -3,7 +3,7 @@ Imports System.Web.SessionState
 Imports System.Web.Profile
 Imports System.Web
 
-Partial Class GSCommand
+Partial Public Class GSCommand
     Inherits System.Web.UI.Page
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -195,7 +195,7 @@ Public Class JALVIRIOConsole
                 Response.Redirect("../default.aspx")
             Else
                 ' safety to confirm
-                Dim fiFile As IO.FileInfo = New IO.FileInfo(Web.HttpContext.Current.Request.Url.AbsolutePath)
+                Dim fiFile As IO.FileInfo = New IO.FileInfo(System.Web.HttpContext.Current.Request.Url.AbsolutePath)
                 ' Drops the ".aspx" suffix, so "/Admin/User.aspx" gives "User". That name is used
                 ' as the session permission key and as the menu item value.
                 Dim strFileName As String = Left(fiFile.Name, Len(fiFile.Name) - 5)

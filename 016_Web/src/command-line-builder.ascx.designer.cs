@@ -16,11 +16,11 @@ namespace Web
         protected global::AjaxControlToolkit.TabPanel tbpnLeftFolder;
         protected global::System.Web.UI.WebControls.Image Image1;
         protected global::System.Web.UI.UpdatePanel UpdatePanel1;
-        protected global::folder_builder folderbuilderLeft;
+        protected global::Web.folder_builder folderbuilderLeft;
         protected global::AjaxControlToolkit.TabPanel tbpnRightFolder;
         protected global::System.Web.UI.WebControls.Image Image2;
         protected global::System.Web.UI.UpdatePanel UpdatePanel2;
-        protected global::folder_builder folderbuilderRight;
+        protected global::Web.folder_builder folderbuilderRight;
         protected global::AjaxControlToolkit.TabPanel tbpnGeneral;
         protected global::System.Web.UI.WebControls.Image Image3;
         protected global::System.Web.UI.UpdatePanel pnlGeneral;

@@ -19,11 +19,22 @@ namespace AjaxControlToolkit
 
         [TemplateInstance(TemplateInstance.Single)]
         [PersistenceMode(PersistenceMode.InnerProperty)]
+        public ITemplate HeaderTemplate { get; set; }
+
+        private readonly PlaceHolder header = new PlaceHolder();
+
+        [TemplateInstance(TemplateInstance.Single)]
+        [PersistenceMode(PersistenceMode.InnerProperty)]
         public ITemplate ContentTemplate { get; set; }
 
         protected override void OnInit(System.EventArgs e)
         {
             // The template's controls exist from Init on, as the page's fields expect.
+            if (HeaderTemplate != null)
+            {
+                HeaderTemplate.InstantiateIn(header);
+                Controls.Add(header);
+            }
             if (ContentTemplate != null)
             {
                 ContentTemplate.InstantiateIn(this);
@@ -40,14 +51,27 @@ namespace AjaxControlToolkit
         {
             writer.RenderBeginTag(HtmlTextWriterTag.Legend);
             writer.WriteEncodedText(HeaderText ?? "");
+            header.RenderControl(writer);
             writer.RenderEndTag();
-            base.RenderContents(writer);
+            foreach (Control child in Controls)
+            {
+                if (child != header)
+                {
+                    child.RenderControl(writer);
+                }
+            }
         }
     }
 
     public class TabContainer : WebControl
     {
         public int ActiveTabIndex { get; set; }
+        public ScrollBars ScrollBars { get; set; }
+
+#pragma warning disable 67
+        /// <summary>Raised when the user picks another tab; the tabs here are never switched, so never raised.</summary>
+        public event System.EventHandler ActiveTabChanged;
+#pragma warning restore 67
 
         /// <summary>The tab panels, in the order they were added.</summary>
         public IList<TabPanel> Tabs

@@ -50,6 +50,16 @@ Public Class ConsoleSiteTests
     End Sub
 
     <Fact>
+    Public Sub TheCommandLineBuilderBuildsAJobsCommandFromItsFolders()
+        Dim builder As SiteSession = SiteSession.Administrator().Get("GSCommand.aspx").Change("folderbuilderRight$ddlFileSystem", "FTP")
+        Assert.Contains(">ftp://<", builder.Html)
+        builder.Post("btnCapture", "txtJobName", "Nightly", "folderbuilderLeft$txtFileSystem", "C:\Data", "folderbuilderRight$txtFileSystem", "host/dir")
+        Assert.Contains("job &quot;Nightly&quot; /sync ", builder.Html)
+        Assert.Contains("/f1=&quot;file:///C:\Data&quot;", builder.Html)
+        Assert.Contains("/f2=&quot;ftp://host/dir&quot;", builder.Html)
+    End Sub
+
+    <Fact>
     Public Sub TheDashboardCountsTheCompanysUsersAndLogoutEndsTheSession()
         Dim users As Integer = New BL.JALVIRIOConsoleBL().selJALVIRIOConsoleSummary(1, False, False).Tables(0).Rows(0)("UserCount")
         Dim admin As SiteSession = LogIn("index.aspx", "admin", "Admin123").Get("Management/Dashboard.aspx")

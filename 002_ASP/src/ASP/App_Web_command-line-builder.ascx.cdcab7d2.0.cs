@@ -12,17 +12,13 @@ namespace ASP {
     using System.Web.UI.WebControls;
     using System.Web.UI.WebControls.WebParts;
     using System.Web.UI.HtmlControls;
-    using System.Web.UI.WebControls.Expressions;
     using AjaxControlToolkit;
-    using eWorld.UI;
 
     
     [System.Runtime.CompilerServices.CompilerGlobalScopeAttribute()]
     public partial class usercontrols_command_line_builder_ascx : Web.command_line_builder {
         
         static bool __initialized;
-        
-        static System.Reflection.MethodInfo __PageInspector_SetTraceDataMethod;
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]
         public usercontrols_command_line_builder_ascx() {

@@ -1,7 +1,6 @@
 namespace ASP {
     
     
-    [global::System.Runtime.CompilerServices.CompilerGlobalScopeAttribute()]
     public partial class usercontrols_command_line_builder_ascx : global::Web.command_line_builder {
         
         [global::System.Diagnostics.DebuggerNonUserCodeAttribute()]

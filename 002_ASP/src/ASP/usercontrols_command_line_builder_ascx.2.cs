@@ -9,7 +9,6 @@ namespace ASP {
     using System.Web.UI.HtmlControls;
     using System.Web.UI.WebControls;
     using System.Web.UI.WebControls.WebParts;
-    using System.Web.UI.WebControls.Expressions;
     
     
     public partial class usercontrols_command_line_builder_ascx : Web.command_line_builder {

@@ -11,7 +11,6 @@ namespace ASP {
     //------------------------------------------------------------------------------
     
     
-    [System.Runtime.CompilerServices.CompilerGlobalScopeAttribute()]
     public partial class usercontrols_command_line_builder_ascx : Web.command_line_builder {
         
         [System.Diagnostics.DebuggerNonUserCodeAttribute()]

@@ -2,9 +2,11 @@ using System.Web.UI;
 using System.Web.UI.WebControls;
 using AjaxControlToolkit;
 
-namespace Web
+namespace ASP
 {
-    public partial class command_line_builder
+    // The end of the Auto tab and the Scripts tab of the compiled command-line builder control,
+    // the slice of its control tree that its other pieces call.
+    public partial class usercontrols_command_line_builder_ascx
     {
         /// <summary>
         /// Closes the current cell and row and opens a new full-width row spanning three columns,
@@ -33,7 +35,7 @@ namespace Web
             ddlConflicts.Width = Unit.Pixel(200);
             // Items are added here when the list is built, and Page_Init adds the conflicts
             // entries again on the first request, so both paths fill the same Items collection.
-            AddConflictItems(ddlConflicts.Items);
+            __BuildControl__control196(ddlConflicts.Items);
             return ddlConflicts;
         }
 
@@ -59,29 +61,29 @@ namespace Web
         /// </summary>
         private void BuildAutoContent(Control container)
         {
-            container.Controls.Add(CreateMarkupBeforeJobType());
-            container.Controls.Add(CreateJobTypeLabel());
-            container.Controls.Add(CreateMarkupBeforeJobTypeList());
-            container.Controls.Add(CreateJobTypeList());
-            container.Controls.Add(CreateMarkupBeforeRunOptions());
-            container.Controls.Add(CreateSchedulingRunOptionsPanel());
-            container.Controls.Add(CreateMarkupBeforeSchedulingGui());
-            container.Controls.Add(CreateSchedulingGuiPanel());
-            container.Controls.Add(CreateMarkupBeforeSchedulerConfig());
-            container.Controls.Add(CreateSchedulerConfigPanel());
-            container.Controls.Add(CreateMarkupBeforeUnattended());
-            container.Controls.Add(CreateUnattendedCheckBox());
-            container.Controls.Add(CreateMarkupBeforeWaitLocks());
-            container.Controls.Add(CreateWaitLocksCheckBox());
-            container.Controls.Add(CreateMarkupBeforeWaitLocksText());
-            container.Controls.Add(CreateWaitLocksTextBox());
-            container.Controls.Add(CreateMarkupBeforeSyncPercent());
-            container.Controls.Add(CreateSyncPercentCheckBox());
-            container.Controls.Add(CreateMarkupBeforeSyncPercentText());
-            container.Controls.Add(CreateSyncPercentTextBox());
-            container.Controls.Add(CreateMarkupBeforeConflictsLabel());
-            container.Controls.Add(CreateConflictsLabel());
-            container.Controls.Add(CreateMarkupBeforeConflictsList());
+            container.Controls.Add(__BuildControl__control120());
+            container.Controls.Add(__BuildControllblJobType());
+            container.Controls.Add(__BuildControl__control121());
+            container.Controls.Add(__BuildControlddlJTID());
+            container.Controls.Add(__BuildControl__control128());
+            container.Controls.Add(__BuildControlpnlSchedulingRunOptions());
+            container.Controls.Add(__BuildControl__control138());
+            container.Controls.Add(__BuildControlpnlSchedulingGUI());
+            container.Controls.Add(__BuildControl__control182());
+            container.Controls.Add(__BuildControlpnlSchedulerConfig());
+            container.Controls.Add(__BuildControl__control189());
+            container.Controls.Add(__BuildControlchkUnattended());
+            container.Controls.Add(__BuildControl__control190());
+            container.Controls.Add(__BuildControlchkWaitLocks());
+            container.Controls.Add(__BuildControl__control191());
+            container.Controls.Add(__BuildControltxtWaitLocks());
+            container.Controls.Add(__BuildControl__control192());
+            container.Controls.Add(__BuildControlchkSyncPercent());
+            container.Controls.Add(__BuildControl__control193());
+            container.Controls.Add(__BuildControltxtSyncPercent());
+            container.Controls.Add(__BuildControl__control194());
+            container.Controls.Add(__BuildControllblConflicts());
+            container.Controls.Add(__BuildControl__control195());
             container.Controls.Add(CreateConflictsList());
             container.Controls.Add(new LiteralControl(AutoOptionRowBreak));
             container.Controls.Add(CreateConflictResolutionCheckBox());
@@ -109,7 +111,7 @@ namespace Web
 
         private void BuildAutoTabContent(Control container)
         {
-            container.Controls.Add(CreateMarkupBeforeAutoPanel());
+            container.Controls.Add(__BuildControl__control118());
             container.Controls.Add(CreateAutoPanel());
             container.Controls.Add(new LiteralControl("\r\n            "));
         }
@@ -118,10 +120,10 @@ namespace Web
         /// The header and content are templates, so the fields of their controls stay null until
         /// the tab container instantiates them.
         /// </summary>
-        private TabPanel CreateAutoTab()
+        private TabPanel __BuildControltpnlAuto()
         {
             tpnlAuto = new TabPanel();
-            tpnlAuto.HeaderTemplate = new CompiledTemplateBuilder(BuildAutoTabHeader);
+            tpnlAuto.HeaderTemplate = new CompiledTemplateBuilder(__BuildControl__control114);
             tpnlAuto.ContentTemplate = new CompiledTemplateBuilder(BuildAutoTabContent);
             tpnlAuto.ID = "tpnlAuto";
             tpnlAuto.Visible = true;
@@ -131,6 +133,21 @@ namespace Web
         private LiteralControl CreateTabSeparator()
         {
             return new LiteralControl("\r\n        ");
+        }
+
+        private LiteralControl __BuildControl__control206()
+        {
+            return CreateTabSeparator();
+        }
+
+        private LiteralControl __BuildControl__control207()
+        {
+            return CreateTabSeparator();
+        }
+
+        private LiteralControl __BuildControl__control223()
+        {
+            return CreateTabSeparator();
         }
 
         private Image CreateScriptsImage()
@@ -258,7 +275,7 @@ namespace Web
             container.Controls.Add(new LiteralControl("\r\n            "));
         }
 
-        private TabPanel CreateScriptsTab()
+        private TabPanel __BuildControltpnlScripts()
         {
             tpnlScripts = new TabPanel();
             tpnlScripts.HeaderTemplate = new CompiledTemplateBuilder(BuildScriptsTabHeader);

@@ -41,7 +41,7 @@
         </td>
         <td class ="fs_label">
             <asp:Label ID="lblFS_label" runat="server" Text="file:///"></asp:Label>
-        </td width="10%">
+        </td>
         <td>
             <asp:TextBox ID="txtFileSystem" runat="server" Height="19px" Width="99%"></asp:TextBox><br />
         </td>
