@@ -76,7 +76,8 @@ namespace Web
 
         /// <summary>
         /// After a command line has been parsed into txtFileSystem, picks the file system its
-        /// scheme names and leaves the path after the scheme in the text box.
+        /// scheme names and leaves the path after the scheme in the text box. My Computer's file:///
+        /// comes before Windows Shares' file:// in the table, so it is tried first.
         /// </summary>
         public void updateFSFromPath()
         {
@@ -85,7 +86,7 @@ namespace Web
             {
                 for (int i = 0; i < 2; i++)
                 {
-                    if (path.StartsWith(fileSystem.Value[i], StringComparison.OrdinalIgnoreCase) && fileSystem.Value[i] != "file://")
+                    if (path.StartsWith(fileSystem.Value[i], StringComparison.OrdinalIgnoreCase))
                     {
                         ddlFileSystem.SelectedValue = fileSystem.Key;
                         chkSecure.Checked = i == 1 && fileSystem.Value[1] != fileSystem.Value[0];
