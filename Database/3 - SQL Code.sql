@@ -452,7 +452,9 @@ BEGIN
         SELECT j.JID, j.CID, j.JobName, j.Description, j.Command, j.DeletedDate FROM GSJob j
         WHERE j.CID = CID AND j.DeletedDate IS NOT NULL AND (JID = 0 OR j.JID = JID) ORDER BY j.JobName;
     WHEN 'FindDup' THEN
-        SELECT j.JID, j.JobName, j.DeletedDate FROM GSJob j WHERE j.CID = CID AND j.JobName = JobName AND j.JID <> JID;
+        SELECT j.JID, j.CID, j.JobName, j.Description, j.NumRuns, j.FirstTime, j.Freq, j.JTID, j.Command, j.DeletedDate,
+            j.NumRetry, j.Filter
+        FROM GSJob j WHERE j.CID = CID AND j.JobName = JobName AND j.JID <> JID;
     WHEN 'Details' THEN
         SELECT j.JID, j.JobName, IFNULL(SUM(d.NumErrors), 0) AS NumErrors, MAX(d.JobStatusDate) AS JobStatusDate
         FROM GSJob j LEFT JOIN GSDistribution d ON d.JID = j.JID AND d.JSID = 3

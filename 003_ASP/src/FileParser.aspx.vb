@@ -1,5 +1,6 @@
 Public Class FileParser
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     ''' <summary>
     ''' Assigned by the generated page build code, which creates the user control with ID "tix".

@@ -7,6 +7,7 @@ Imports BL
 
 Partial Class Admin_GSJob
     Inherits System.Web.UI.Page
+    Implements IRequiresSessionState
 
     Dim blC As New BL.JALVIRIOCommon
     Dim bl As New BL.JALVIRIOConsoleBL
@@ -376,6 +377,7 @@ Partial Class Admin_GSJob
             drTest = bl.findDupGSJob(Session("currentJID"), Session("CID"), dicGSJobItems("JobName")).Tables(0).Rows.Item(0)
             dsGroupsData = bl.getGroupsData(Session("CID"), drTest.Item("JID").ToString)
 
+            Session("CurrentJID") = drTest.Item("JID")
             builder1.loadJobFromJobList(drTest, dsGroupsData)
 
             'hide undelete option
@@ -407,12 +409,13 @@ Partial Class Admin_GSJob
             drTest = bl.findDupGSJob(Session("currentJID"), Session("CID"), dicGSJobItems("JobName")).Tables(0).Rows.Item(0)
             dsGroupsData = bl.getGroupsData(Session("CID"), drTest.Item("JID").ToString)
 
-            'reset deleted date to nothing
+            'reset deleted date to nothing; the next save brings the archived job back
             Session("DeletedDate") = ""
+            Session("CurrentJID") = drTest.Item("JID")
 
             builder1.loadJobFromJobList(drTest, dsGroupsData)
 
-            pnlList.Visible = True
+            pnlGSCommand.Visible = True
 
             'hide undelete option
             pnlUndelete.Visible = False

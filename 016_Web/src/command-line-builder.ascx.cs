@@ -211,7 +211,7 @@ namespace Web
 
             foreach (GridViewRow oRow in grd.Rows)
             {
-                oReturn.Rows.Add(oRow.Cells[0].Text);
+                oReturn.Rows.Add(System.Web.HttpUtility.HtmlDecode(oRow.Cells[0].Text.Replace("&nbsp;", "")));
             }
 
             return oReturn;
@@ -368,7 +368,7 @@ namespace Web
 
                                 foreach (DataRow oRow in oTable.Rows)
                                 {
-                                    if (oRow["Filter"].ToString() != "&nbsp;")
+                                    if (oRow["Filter"].ToString() != "")
                                     {
                                         strFilters = strFilters + oRow["Filter"].ToString() + "|";
                                     }
@@ -579,7 +579,7 @@ namespace Web
                         if (intPos > 0)
                         {
                             strValue.Trim();
-                            strValue = strValue.Substring(intPos + 1, tempArgs.Trim().Length - intPos);
+                            strValue = strValue.Substring(intPos + 1);
                             strValue = strValue.Replace("\"", "");
                             txtJobName.Text = strValue;
                             boolFound = true;

@@ -8,7 +8,8 @@ INSERT INTO ConsoleRight (RightID, RightName) VALUES
     (1, 'Administrator'), (2, 'Company'), (3, 'User'), (4, 'Group'), (5, 'Report'),
     (6, 'RFFile'), (7, 'TemplateBuilder'), (8, 'GSJob'), (9, 'FCFile');
 
-INSERT INTO GSJobType (JTID, JobType) VALUES (1, 'Sync'), (2, 'Backup'), (3, 'Script');
+INSERT INTO GSJobType (JTID, JobType) VALUES (1, 'Scheduled Job'), (2, 'Scheduled Job with GSClient Startup'), (3, 'On GSClient Startup'),
+    (4, 'Create in GalraTro Enterprise GUI'), (5, 'Create and Keep Updated in GalraTro Enterprise GUI');
 
 INSERT INTO GSJobStatus (JSID, JobStatus) VALUES
     (1, 'Sent'), (2, 'Running'), (3, 'Finished'), (4, 'Status'), (5, 'Invalid Config');

@@ -29,7 +29,8 @@ namespace AjaxControlToolkit
 
         protected override void OnInit(System.EventArgs e)
         {
-            // The template's controls exist from Init on, as the page's fields expect.
+            // The template's controls exist from Init on, as the page's fields expect, inside one
+            // container control under the tab, where the command-line builder looks for them.
             if (HeaderTemplate != null)
             {
                 HeaderTemplate.InstantiateIn(header);
@@ -37,7 +38,9 @@ namespace AjaxControlToolkit
             }
             if (ContentTemplate != null)
             {
-                ContentTemplate.InstantiateIn(this);
+                Control content = new Control();
+                ContentTemplate.InstantiateIn(content);
+                Controls.Add(content);
             }
             base.OnInit(e);
         }
