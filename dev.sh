@@ -164,6 +164,13 @@ http {
     server {
         listen 127.0.0.1:$PORT;
         location = / { return 302 /index.aspx; }
+        # The newer skin links to addresses without .aspx (/login, /app, /app/settings/): each is
+        # sent on to its .aspx, or to index.aspx in its folder, as the pages' rights table names them.
+        root $PWD/$SITE;
+        location ~ ^/(login|app|support)(/[^.]*)?\$ {
+            if (-f \$document_root\$uri.aspx) { rewrite ^(.*?)/?\$ \$1.aspx redirect; }
+            rewrite ^(.*?)/?\$ \$1/index.aspx redirect;
+        }
         location / {
             fastcgi_pass 127.0.0.1:$((PORT + 1000));
             include /etc/nginx/fastcgi_params;

@@ -116,7 +116,7 @@ namespace Web
 
             // This tests for null only, so a flag stored as "False" still shows the panel. A
             // missing flag would already have failed in the bool.Parse of the summary call.
-            if (Session["RFConsole"] != null)
+            if (Convert.ToBoolean(Session["RFConsole"]))
             {
                 pnlRF.Visible = true;
                 lblActiveRFFile.Text = drJALVIRIOConsoleSummary["RFFileCount"].ToString();
@@ -182,7 +182,7 @@ namespace Web
                 lblActiveRFTemplate.Text = drJALVIRIOConsoleSummary["RFTemplateCount"].ToString();
             }
 
-            if (Session["GSConsole"] != null)
+            if (Convert.ToBoolean(Session["GSConsole"]))
             {
                 pnlGS.Visible = true;
                 lblActiveGSJob.Text = drJALVIRIOConsoleSummary["GSJobCount"].ToString();
@@ -296,7 +296,7 @@ namespace Web
 
             lblCompany.Text = Session["CompanyName"].ToString();
 
-            if ((Session["TrialLicense"] != null))
+            if ((Convert.ToBoolean(Session["TrialLicense"])))
             {
                 lblErrCompany.Text += "<br /> - This is a trial License. Please contact Valrabex to get the Production license file for your organization";
             }
@@ -304,7 +304,7 @@ namespace Web
             DataRow dr = bl.selJALVIRIOCompany(int.Parse(Session["CID"].ToString())).Tables[0].Rows[0];
             // The non-short-circuit & and | make every VerifyInfo call run, even when RFConsole is
             // off or an earlier check has failed.
-            if ((Session["RFConsole"] != null) &
+            if ((Convert.ToBoolean(Session["RFConsole"])) &
                 ((bl.VerifyInfo("File", dr["RFMPRPath"].ToString(), "pub.rfk") == "*** NOT VERIFIED") |
                  (bl.VerifyInfo("File", dr["RFPVTPath"].ToString(), "pvt.rfk") == "*** NOT VERIFIED") |
                  (bl.VerifyInfo("Directory", dr["RFServerFilePath"].ToString(), "") == "*** NOT VERIFIED") |

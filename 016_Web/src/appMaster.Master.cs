@@ -56,7 +56,7 @@ namespace Web
 
         /// <summary>
         /// Walks the control tree and enables each hyperlink whose ID has a row in tblRights whose
-        /// right key is set in Session. Links are only ever switched on here, never off, so their
+        /// right is on ("True") in Session. Links are only ever switched on here, never off, so their
         /// disabled state must come from markup.
         /// </summary>
         private void EnableLinks(ControlCollection Cs, DataTable tblRights)
@@ -78,7 +78,7 @@ namespace Web
                         for(int i = 0; i < drRights.Length; i++)
                         {
                             DataRow R = drRights[i];
-                            if(Session[R["AdminRight"].ToString()] != null)
+                            if(Convert.ToBoolean(Session[R["AdminRight"].ToString()]))
                             {
                                 HyperLink Ctrl = (HyperLink)C;
                                 Ctrl.Enabled = true;
@@ -142,7 +142,7 @@ namespace Web
                     for(int i = 0; i < drRights.Length; i++)
                     {
                         DataRow R = drRights[i];
-                        if(Session[R["AdminRight"].ToString()] != null)
+                        if(Convert.ToBoolean(Session[R["AdminRight"].ToString()]))
                         {
                             bRight = true;
                         }

@@ -66,6 +66,7 @@ namespace AjaxControlToolkit
         }
     }
 
+    [ParseChildren(false)]
     public class TabContainer : WebControl
     {
         public int ActiveTabIndex { get; set; }

@@ -23,7 +23,8 @@ namespace Web.app
 
         private void SaveRecord()
         {
-            if (int.Parse(this.txtNumRetry.Text) > 0 | this.txtNumRetry.Text == "")
+            int intNumRetry;
+            if (!int.TryParse(this.txtNumRetry.Text, out intNumRetry) | this.txtNumRetry.Text == "")
             {
                 this.txtNumRetry.Text = "1";
             }
@@ -77,9 +78,9 @@ namespace Web.app
 
         private void loadFields(DataRow currComp)
         {
-            this.tabRoboForm.Visible = (Session["RFConsole"] == null ? false : true);
-            this.tabGalraTro.Visible = (Session["GSConsole"] == null ? false : true);
-            this.tabFileCollaboration.Visible = (Session["FCConsole"] == null ? false : true);
+            this.tabRoboForm.Visible = Convert.ToBoolean(Session["RFConsole"]);
+            this.tabGalraTro.Visible = Convert.ToBoolean(Session["GSConsole"]);
+            this.tabFileCollaboration.Visible = Convert.ToBoolean(Session["FCConsole"]);
             string GSOnlineAPI = ConfigurationManager.AppSettings["GSOnlineAPI"];
 
             this.CID.Text = currComp["CID"].ToString();
@@ -100,7 +101,7 @@ namespace Web.app
             this.DistArchive.Text = currComp["DistArchive"].ToString();
             bl.loadChildDDL(int.Parse(Session["CID"].ToString()), ref this.ddlAuthType, "AuthType", (int.Parse(currComp["ATID"].ToString())), "");
 
-            if ((Session["GSConsole"] != null) & (GSOnlineAPI == "http://console.example/API/"))
+            if ((Convert.ToBoolean(Session["GSConsole"])) & (GSOnlineAPI == "http://console.example/API/"))
             {
                 this.ddlAuthType.Enabled = false;
             }
@@ -178,7 +179,7 @@ namespace Web.app
                 blC.trace(" ", boolDebug, strDebugLocation);
                 blC.trace("Company - btnSave_Click", boolDebug, strDebugLocation);
 
-                if (Session["RFConsole"] != null)
+                if (Convert.ToBoolean(Session["RFConsole"]))
                 {
                     string strFileName = this.UploadPUB.PostedFile.FileName;
                     if (this.UploadPUB.PostedFile.InputStream.Length > 0)

@@ -1,0 +1,1 @@
+<%@ Page Language="C#" MasterPageFile="~/appMaster.Master" Inherits="Web.app.jobs" Title="GalraTro Jobs" %>
