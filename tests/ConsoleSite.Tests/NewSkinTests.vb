@@ -48,4 +48,20 @@ Public Class NewSkinTests
         Assert.EndsWith("/login.aspx", viewer.Url.AbsolutePath)
     End Sub
 
+    <Fact>
+    Public Sub AConsoleAdministratorSwitchesTheCompany()
+        Using connection As New MySqlConnector.MySqlConnection(Configuration.ConfigurationManager.ConnectionStrings("JALVIRIO").ConnectionString)
+            connection.Open()
+            Call New MySqlConnector.MySqlCommand("SET SESSION sql_mode = 'NO_AUTO_VALUE_ON_ZERO'; INSERT IGNORE INTO Company (CID, CompanyName) VALUES (0, 'Valrabex Hosting')", connection).ExecuteNonQuery()
+        End Using
+        Dim bl As New BL.JALVIRIOConsoleBL
+        bl.updJALVIRIOUser(0, 0, "skinhost", "Skin Host", "skinhost@valrabex.test", "SkinHost1", "", "", "", "", "", "", "", "", "", "", 0)
+        bl.updJALVIRIOUserAdmin(bl.selJALVIRIOUser(0, 0, "skinhost").Tables(0).Rows(0)("UID"), "1")
+        Dim host As SiteSession = LogIn("skinhost", "SkinHost1").Get("app")
+        Assert.Contains("Skin Host (Valrabex Hosting)", host.Text)
+        host.Change("ddlCompanyList", "1")
+        Assert.EndsWith("/app/index.aspx", host.Url.AbsolutePath)
+        Assert.Contains("Skin Host (Valrabex Systems Inc.)", host.Text)
+    End Sub
+
 End Class
