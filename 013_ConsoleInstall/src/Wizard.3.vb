@@ -1,5 +1,4 @@
 Imports System.ComponentModel
-Imports System.Diagnostics
 Imports System.Drawing
 Imports System.Linq
 Imports System.Management
