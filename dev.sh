@@ -8,6 +8,10 @@
 #                    against their stand-ins
 #   ./dev.sh start   builds, readies the database, lays out the site in out/Web and serves it on
 #                    http://127.0.0.1:8080/ (fastcgi-mono-server4 behind nginx); ./dev.sh stop ends it
+#   ./dev.sh installer [/uninstall]
+#                    builds, lays out the installer's folder in out/installer (the wizard, its config,
+#                    ReadMe.txt, Database/ and the site as Web/) and starts it, under Xvfb when there
+#                    is no display
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
@@ -85,6 +89,9 @@ run_tests() {
     start_site >/dev/null
     export SITE_URL="http://127.0.0.1:$PORT/" MAIL_DIR="$PWD/$OUT/mail"
 
+    # The installer's wizard is a form: its tests need a display.
+    local xvfb=""
+    if [ -z "${DISPLAY:-}" ]; then Xvfb :97 -screen 0 1024x768x24 >/dev/null 2>&1 & xvfb=$!; export DISPLAY=:97; sleep 1; fi
     local runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
     local log=$(mktemp)
     local status=0
@@ -93,6 +100,7 @@ run_tests() {
     awk '/Total: +[0-9]+, Errors:/ { gsub(/[^0-9 ]/, " "); split($0, n, " +"); t += n[2]; e += n[3]; f += n[4]; s += n[5] }
          END { print t - e - f - s " passed, " e + f " failed, " s " skipped" }' "$log"
     rm -f "$log"
+    [ -n "$xvfb" ] && kill $xvfb
     stop_site
     return $status
 }
@@ -135,6 +143,24 @@ lay_out_site() {
         [ -e "$SITE$path" ] || { mkdir -p "$(dirname "$SITE$path")"; echo "This is a marker file: the page is precompiled into bin/." > "$SITE$path"; }
     done
     done
+}
+
+# The installer's folder as its package ships it, then the wizard. IIS's stand-in keeps its sites
+# and pools in out/installer-iis/iis-sites.xml.
+run_installer() {
+    local package=out/installer
+    rm -rf "$package"
+    mkdir -p "$package" out/installer-iis
+    cp -r 013_ConsoleInstall/src/bin/Debug/. "$package/"
+    cp ConsoleSite/ReadMe.txt "$package/"
+    cp -r Database "$package/"
+    OUT=$package SITE=$package/Web DB=JALVIRIO MAILPORT=2525 lay_out_site
+    export WEBADMIN_STORE=$PWD/out/installer-iis
+    if [ -z "${DISPLAY:-}" ]; then
+        xvfb-run -a -s "-screen 0 1024x768x24" mono "$package/ConsoleInstall.exe" "$@"
+    else
+        mono "$package/ConsoleInstall.exe" "$@"
+    fi
 }
 
 stop_site() {
@@ -202,6 +228,7 @@ case "${1:-build}" in
     db) ensure_db JALVIRIO ;;
     start) build && ensure_db JALVIRIO && lay_out_site && start_site ;;
     stop) stop_site ;;
+    installer) build && run_installer "${@:2}" ;;
     example) build && run_example ;;
-    *) echo "usage: $0 build|test|db|start|stop|example" >&2; exit 2 ;;
+    *) echo "usage: $0 build|test|db|start|stop|example|installer" >&2; exit 2 ;;
 esac
