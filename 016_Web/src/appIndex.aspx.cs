@@ -114,8 +114,7 @@ namespace Web
 
             int i, countNeverSynced, countMsgRFOld, countMsgGSOld;
 
-            // This tests for null only, so a flag stored as "False" still shows the panel. A
-            // missing flag would already have failed in the bool.Parse of the summary call.
+            // The panel shows only when the licence turns the console on.
             if (Convert.ToBoolean(Session["RFConsole"]))
             {
                 pnlRF.Visible = true;

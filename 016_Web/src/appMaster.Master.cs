@@ -72,7 +72,7 @@ namespace Web
                 {
                     case "HyperLink":
                         // Only hyperlinks matching a row can be enabled. A link with several rows
-                        // is enabled if any one of their rights is present.
+                        // is enabled if any one of their rights is on.
                         DataRow[] drRights = tblRights.Select("Link = '" + C.ID + "'");
 
                         for(int i = 0; i < drRights.Length; i++)
