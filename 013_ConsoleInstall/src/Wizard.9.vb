@@ -133,13 +133,17 @@ Partial Public Class Wizard
 #End Region
 
 #Region "SQL Database"
+    ''' <summary>The connection string's credentials: Windows authentication for a blank user.</summary>
+    Private Function SQLCredentials(ByVal strUser As String, ByVal strPass As String) As String
+        Return IIf(strUser = "", "Integrated Security=true", "User ID=" & strUser & ";Password=" & strPass & ";Integrated Security=false")
+    End Function
+
     ''' <summary>
     ''' Sets strSQLConnection for the server and database, whether or not they answer, then opens it.
     ''' A blank user connects with Windows authentication.
     ''' </summary>
     Private Function validateSQLServer(ByVal strServer As String, ByVal strDatabase As String, ByVal strUser As String, ByVal strPass As String) As Boolean
-        strSQLConnection = "server=" & strServer & ";database=" & strDatabase & ";" &
-            IIf(strUser = "", "Integrated Security=true", "User ID=" & strUser & ";Password=" & strPass & ";Integrated Security=false")
+        strSQLConnection = "server=" & strServer & ";database=" & strDatabase & ";" & SQLCredentials(strUser, strPass)
         If nz(strServer, "").Trim() = "" OrElse strServer.StartsWith(" - ") Then
             strErr &= vbCrLf & "Please select or enter a SQL Server."
             Return False
@@ -157,7 +161,7 @@ Partial Public Class Wizard
 
     Private Sub deleteSQLDatabase(ByVal strServer As String, ByVal strDatabase As String, ByVal strUser As String, ByVal strPass As String)
         trace("deleteSQLDatabase - " & strDatabase, boolDebug, strDebugLocation)
-        Using connection As New SqlConnection("server=" & strServer & ";" & IIf(strUser = "", "Integrated Security=true", "User ID=" & strUser & ";Password=" & strPass & ";Integrated Security=false"))
+        Using connection As New SqlConnection("server=" & strServer & ";" & SQLCredentials(strUser, strPass))
             connection.Open()
             Using command As New SqlCommand("DROP DATABASE [" & strDatabase.Replace("]", "]]") & "]", connection)
                 command.ExecuteNonQuery()

@@ -155,13 +155,13 @@ namespace Web.galratro
                 DataRow[] dOptions = tblTix.Select("tixCommand = '" + strKey + "'");
                 if (dOptions.Length > 0)
                 {
-                    DataRow[] dOption = tblTix.Select("tixCommand = '" + strKey + "' AND tixOption = '" + strValue.Replace("'", "''") + "'");
-                    if (dOption.Length == 0)
+                    DataRow dOption = Array.Find(dOptions, r => r["tixOption"].ToString() == strValue);
+                    if (dOption == null)
                     {
                         lstErrors.Add("Unknown value for " + oPair.Key + ": " + strValue);
                         continue;
                     }
-                    strValue = dOption[0]["cmdOption"].ToString();
+                    strValue = dOption["cmdOption"].ToString();
                 }
                 else if (dRow["FieldType"].ToString() == "CheckBox")
                 {
