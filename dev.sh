@@ -89,10 +89,19 @@ run_tests() {
     start_site >/dev/null
     export SITE_URL="http://127.0.0.1:$PORT/" MAIL_DIR="$PWD/$OUT/mail"
 
-    # The installer's wizard is a form: its tests need a display.
+    # The installer's wizard is a form: its tests need a display, and a SQL Server stand-in.
+    mkdir -p out/test/sqlserver
+    export SQLSERVER_STORE=$PWD/out/test/sqlserver
+    start_sql_server 14331 "$SQLSERVER_STORE"
+    rm -rf out/test/registry
+    windows_registry "$PWD/out/test/registry"
     local xvfb=""
     if [ -z "${DISPLAY:-}" ]; then Xvfb :97 -screen 0 1024x768x24 >/dev/null 2>&1 & xvfb=$!; export DISPLAY=:97; sleep 1; fi
-    local runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+    # The wizard installs from the folder of the program that runs it, so the runner runs from a
+    # laid-out installer package.
+    lay_out_installer out/test/installer
+    cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* out/test/installer/
+    local runner=out/test/installer/xunit.console.exe
     local log=$(mktemp)
     local status=0
     mono "$runner" tests/*/bin/Debug/*.Tests.dll -nocolor 2>&1 | tee "$log" || status=$?
@@ -101,6 +110,7 @@ run_tests() {
          END { print t - e - f - s " passed, " e + f " failed, " s " skipped" }' "$log"
     rm -f "$log"
     [ -n "$xvfb" ] && kill $xvfb
+    pkill -f "SqlServerStandIn.exe 14331" || true
     stop_site
     return $status
 }
@@ -145,22 +155,50 @@ lay_out_site() {
     done
 }
 
-# The installer's folder as its package ships it, then the wizard. IIS's stand-in keeps its sites
-# and pools in out/installer-iis/iis-sites.xml.
+# The installer's folder as its package ships it: the wizard and its config (Service/ holds the
+# service's), ReadMe.txt, Database/ and the site as Web/.
+lay_out_installer() {
+    rm -rf "$1"
+    mkdir -p "$1"
+    cp -r 013_ConsoleInstall/src/bin/Debug/. "$1/"
+    cp ConsoleSite/ReadMe.txt "$1/"
+    cp -r Database "$1/"
+    OUT=$1 SITE=$1/Web DB=JALVIRIO MAILPORT=2525 lay_out_site
+}
+
+# The wizard, from its package. The Windows hosts that it drives are stand-ins (stubs/) that keep
+# their state in out/installer-hosts: IIS's sites and pools (iis-sites.xml), the services
+# (services.txt), SQL Server's databases (databases.txt), which the SQL Server stand-in serves on
+# 127.0.0.1,14330 while the wizard runs, and the registry (registry/).
 run_installer() {
-    local package=out/installer
-    rm -rf "$package"
-    mkdir -p "$package" out/installer-iis
-    cp -r 013_ConsoleInstall/src/bin/Debug/. "$package/"
-    cp ConsoleSite/ReadMe.txt "$package/"
-    cp -r Database "$package/"
-    OUT=$package SITE=$package/Web DB=JALVIRIO MAILPORT=2525 lay_out_site
-    export WEBADMIN_STORE=$PWD/out/installer-iis
+    local package=out/installer hosts=$PWD/out/installer-hosts
+    lay_out_installer $package
+    mkdir -p "$hosts"
+    export WEBADMIN_STORE=$hosts SERVICES_STORE=$hosts SQLSERVER_STORE=$hosts
+    windows_registry "$hosts/registry"
+    start_sql_server 14330 "$hosts"
+    local status=0
     if [ -z "${DISPLAY:-}" ]; then
-        xvfb-run -a -s "-screen 0 1024x768x24" mono "$package/ConsoleInstall.exe" "$@"
+        xvfb-run -a -s "-screen 0 1024x768x24" mono "$package/ConsoleInstall.exe" "$@" || status=$?
     else
-        mono "$package/ConsoleInstall.exe" "$@"
+        mono "$package/ConsoleInstall.exe" "$@" || status=$?
     fi
+    pkill -f "SqlServerStandIn.exe 14330" || true
+    return $status
+}
+
+# Mono's registry in its own folder, with the key that every Windows has and the wizard reads:
+# Windows Installer's list of products (HKEY_CLASSES_ROOT\Installer\Products), empty.
+windows_registry() {
+    export MONO_REGISTRY_PATH=$1
+    mkdir -p "$1/ClassesRoot/installer/products"
+}
+
+# The SQL Server stand-in on a loopback port, with its store folder.
+start_sql_server() {
+    pkill -f "SqlServerStandIn.exe $1" || true
+    nohup mono stubs/SqlServer/bin/Debug/SqlServerStandIn.exe "$1" "$2" > "$2/sqlserver.log" 2>&1 &
+    sleep 1
 }
 
 stop_site() {

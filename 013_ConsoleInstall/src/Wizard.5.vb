@@ -253,15 +253,15 @@ Partial Public Class Wizard
       End Using
 
       ' This runs after the ServerManager commit so the new site already exists in the metabase.
-      ' AppPoolId is set to a pool with the same name as the website, so that pool should already
-      ' exist. The name match ignores case, and only the first match is changed.
+      ' AppPoolId is set to the pool that the install has just created. The name match ignores
+      ' case, and only the first match is changed.
       iis = GetObject("IIS://LocalHost/W3SVC")
       For Each obj In iis
          Select Case LCase(obj.class)
             Case LCase("IIsWebServer")
                Select Case LCase(obj.ServerComment)
                   Case LCase(strWebsiteName)
-                     obj.AppPoolId = strWebsiteName
+                     obj.AppPoolId = ddlAppPool.Text
 
                      obj.SetInfo()
 

@@ -30,6 +30,8 @@ namespace Microsoft.Web.Administration
         public ApplicationPoolProcessModel ProcessModel { get; } = new ApplicationPoolProcessModel();
 
         internal bool Deleted;
+        /// <summary>Started or Stopped: what the WMI stand-in (Management.cs) starts and stops.</summary>
+        internal string State = "Started";
 
         /// <summary>Marks the pool; CommitChanges leaves it out of the store.</summary>
         public void Delete()
@@ -46,6 +48,7 @@ namespace Microsoft.Web.Administration
 
     public class Site
     {
+        public long Id { get; internal set; }
         public string Name { get; internal set; }
         public string PhysicalPath { get; internal set; }
         public int Port { get; internal set; }
@@ -53,6 +56,8 @@ namespace Microsoft.Web.Administration
         public List<Application> Applications { get; } = new List<Application>();
 
         internal bool Deleted;
+        /// <summary>Started or Stopped: what the ADSI stand-in (DirectoryEntry.cs) starts and stops.</summary>
+        internal string State = "Started";
 
         /// <summary>Marks the site, so that a caller may delete while it walks the sites; CommitChanges leaves it out of the store.</summary>
         public void Delete()
@@ -84,7 +89,7 @@ namespace Microsoft.Web.Administration
         /// <summary>A site over the folder, with its root application in the default pool (DefaultAppPool).</summary>
         public Site Add(string name, string physicalPath, int port)
         {
-            Site site = new Site { Name = name, PhysicalPath = physicalPath, Port = port };
+            Site site = new Site { Id = this.Select(s => s.Id).DefaultIfEmpty().Max() + 1, Name = name, PhysicalPath = physicalPath, Port = port };
             site.Applications.Add(new Application { Path = "/", ApplicationPoolName = "DefaultAppPool" });
             Add(site);
             return site;
@@ -115,11 +120,12 @@ namespace Microsoft.Web.Administration
                 pool.ManagedPipelineMode = (ManagedPipelineMode)Enum.Parse(typeof(ManagedPipelineMode), (string)p.Attribute("pipeline"));
                 pool.ManagedRuntimeVersion = (string)p.Attribute("runtime");
                 pool.ProcessModel.IdentityType = (ProcessModelIdentityType)Enum.Parse(typeof(ProcessModelIdentityType), (string)p.Attribute("identity"));
-                pool.ProcessModel.IdleTimeout = TimeSpan.Parse((string)p.Attribute("idleTimeout"));
+                pool.ProcessModel.IdleTimeout = (TimeSpan)p.Attribute("idleTimeout");
+                pool.State = (string)p.Attribute("state");
             }
             foreach (XElement s in root.Elements("site"))
             {
-                Site site = new Site { Name = (string)s.Attribute("name"), PhysicalPath = (string)s.Attribute("physicalPath"),
+                Site site = new Site { Id = (long)s.Attribute("id"), State = (string)s.Attribute("state"), Name = (string)s.Attribute("name"), PhysicalPath = (string)s.Attribute("physicalPath"),
                     Port = (int)s.Attribute("port"), ServerAutoStart = (bool)s.Attribute("serverAutoStart") };
                 site.Applications.AddRange(s.Elements("application").Select(a => new Application { Path = (string)a.Attribute("path"), ApplicationPoolName = (string)a.Attribute("applicationPool") }));
                 Sites.Add(site);
@@ -133,8 +139,8 @@ namespace Microsoft.Web.Administration
                 ApplicationPools.Where(p => !p.Deleted).Select(p => new XElement("applicationPool", new XAttribute("name", p.Name), new XAttribute("autoStart", p.AutoStart),
                     new XAttribute("enable32Bit", p.Enable32BitAppOnWin64), new XAttribute("pipeline", p.ManagedPipelineMode),
                     new XAttribute("runtime", p.ManagedRuntimeVersion ?? ""), new XAttribute("identity", p.ProcessModel.IdentityType),
-                    new XAttribute("idleTimeout", p.ProcessModel.IdleTimeout))),
-                Sites.Where(s => !s.Deleted).Select(s => new XElement("site", new XAttribute("name", s.Name), new XAttribute("physicalPath", s.PhysicalPath),
+                    new XAttribute("idleTimeout", p.ProcessModel.IdleTimeout), new XAttribute("state", p.State))),
+                Sites.Where(s => !s.Deleted).Select(s => new XElement("site", new XAttribute("id", s.Id), new XAttribute("state", s.State), new XAttribute("name", s.Name), new XAttribute("physicalPath", s.PhysicalPath),
                     new XAttribute("port", s.Port), new XAttribute("serverAutoStart", s.ServerAutoStart),
                     s.Applications.Select(a => new XElement("application", new XAttribute("path", a.Path), new XAttribute("applicationPool", a.ApplicationPoolName))))))
                 .Save(StorePath);

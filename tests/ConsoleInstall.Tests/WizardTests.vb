@@ -95,6 +95,63 @@ Public Class WizardTests
         Assert.True(CBool([Call]("deleteFiles", folder & "RFService/", "*.*", True, True)))
     End Sub
 
+    ''' <summary>
+    ''' An install through the wizard's pages' fields, against the hosts' stand-ins: IIS's and the services'
+    ''' in this test's folder, and the SQL Server stand-in that ./dev.sh test starts (SQLSERVER_STORE).
+    ''' </summary>
+    Private Function Install(ByVal database As String) As Boolean
+        Environment.SetEnvironmentVariable("WEBADMIN_STORE", folder)
+        Environment.SetEnvironmentVariable("SERVICES_STORE", folder)
+        ' The wizard's folder is its package's, where it keeps its log (./dev.sh test runs the tests from a laid-out package).
+        GetType(ConsoleInstall.Wizard).GetField("strDebugLocation", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(wizard, Application.StartupPath & "/")
+        [Call]("buildTabs")
+        Dim servers As ComboBox = CType(Field("ddlServerName"), ComboBox)
+        servers.Text = CStr(servers.Items(1))
+        CType(Field("chkGalraTro"), CheckBox).Checked = True
+        Box("txtFolder").Text = folder & "Console"
+        Box("txtCID").Text = "1"
+        Box("txtDatabaseName").Text = database
+        Box("txtUserID").Text = "sa"
+        Box("txtPassword").Text = "Secret1"
+        Box("ddlWebsite").Text = "Install Test"
+        Box("ddlAppPool").Text = "InstallTestPool"
+        Return CBool([Call]("runInstall"))
+    End Function
+
+    Private Function Databases() As String()
+        Return File.ReadAllLines(Path.Combine(Environment.GetEnvironmentVariable("SQLSERVER_STORE"), "databases.txt"))
+    End Function
+
+    <Fact>
+    Public Sub AnInstallCreatesTheDatabaseThePoolAndTheSiteAndStopsAtTheServiceRegistration()
+        Dim database As String = "JALVIRIO_" & Guid.NewGuid().ToString("N")
+        Assert.False(Install(database))
+        Assert.Contains("InstallUtil.exe", CStr(Field("strErr")))
+        Assert.Contains(database, Databases())
+        Using manager As New Microsoft.Web.Administration.ServerManager
+            Assert.NotNull(manager.ApplicationPools("InstallTestPool"))
+            Assert.Equal("InstallTestPool", manager.Sites.Single(Function(s) s.Name = "Install Test").Applications(0).ApplicationPoolName)
+        End Using
+        Assert.Contains("database=" & database & ";", File.ReadAllText(folder & "Console/Service/JALVIRIOService.exe.config"))
+    End Sub
+
+    <Fact>
+    Public Sub AnUninstallRemovesTheServiceTheSiteThePoolTheDatabaseAndTheFiles()
+        Dim database As String = "JALVIRIO_" & Guid.NewGuid().ToString("N")
+        Install(database)
+        File.WriteAllText(folder & "services.txt", "JALVIRIOConsole" & vbTab & folder & "Console/Service/JALVIRIOService.exe" & vbTab & "Running")
+        ' /uninstall is a run of its own, which begins with no error.
+        GetType(ConsoleInstall.Wizard).GetField("strErr", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(wizard, "")
+        Assert.True(CBool([Call]("runUninstall")), CStr(Field("strErr")))
+        Assert.Equal("", File.ReadAllText(folder & "services.txt"))
+        Assert.DoesNotContain(database, Databases())
+        Using manager As New Microsoft.Web.Administration.ServerManager
+            Assert.Null(manager.ApplicationPools("InstallTestPool"))
+            Assert.Empty(manager.Sites)
+        End Using
+        Assert.False(Directory.Exists(folder & "Console"))
+    End Sub
+
     <Fact>
     Public Sub PoliciesNeedACompanyAndAnAddressOnlyForGalraTro()
         CType(Field("chkGalraTro"), CheckBox).Checked = False
