@@ -114,6 +114,13 @@ Public Class GalraTroConsole
         Dim ss As New CALRAZO.SharedEncryption
         blC.trace(" ", boolDebug, strDebugLocation)
         strRequestType = sf.GetMethod.Name
+        ' A client API page calls from its Page_Load: its request is read as the web method of the
+        ' same purpose reads it (get-jobs as GSGetJobList, new-user as GSNewUserSetup, the job-run
+        ' pages and update-log as GSUpdateStatus).
+        If strRequestType = "Page_Load" Then
+            Dim page As Type = sf.GetMethod.DeclaringType
+            strRequestType = If(GetType(API_default).IsAssignableFrom(page), "GSGetJobList", If(GetType(API_api_new_user).IsAssignableFrom(page), "GSNewUserSetup", "GSUpdateStatus"))
+        End If
 
         blC.trace("JALVIRIOToolBoxList v" & strServerVersion & " - " & strRequestType & " started", boolDebug, strDebugLocation)
         If ParseInput(strInput) = False Then
