@@ -246,7 +246,8 @@ http {
 CONF
     # The mail the console sends lands in $OUT/mail (stubs/Mail).
     nohup mono stubs/Mail/bin/Debug/MailStandIn.exe $MAILPORT "$PWD/$OUT/mail" > "$OUT/mail.log" 2>&1 &
-    # Relative data paths (the users' RoboForm folders of the first data) land under $OUT.
+    # Relative data paths (the first data's company and user folders) land under $OUT.
+    mkdir -p "$OUT/MPR" "$OUT/RFFiles/Server"
     local root=$PWD
     (cd "$OUT" && nohup fastcgi-mono-server4 /applications=/:$root/$SITE/ /socket=tcp:127.0.0.1:$((PORT + 1000)) > fastcgi.log 2>&1 &)
     nginx -c "$PWD/$OUT/nginx.conf"

@@ -58,7 +58,7 @@ BEGIN
             (SELECT COUNT(*) FROM vwUserRFFile f WHERE f.UID = u.UID) AS FileCount,
             (SELECT COUNT(*) FROM vwUserGSJob j WHERE j.UID = u.UID) AS JobCount
         FROM JALVIRIOUser u
-        WHERE (UID > 0 AND u.UID = UID) OR (UID = 0 AND (CID = 0 OR u.CID = CID) AND (UserName = '' OR u.UserName = UserName))
+        WHERE (UID > 0 AND u.UID = UID) OR (UID = 0 AND (CID = 0 OR u.CID = CID) AND ((UserName = '' AND u.DeletedDate IS NULL) OR u.UserName = UserName))
         ORDER BY u.UserName;
     WHEN 'SELECT_Archived' THEN
         SELECT u.UID, u.CID, u.UserName, u.DisplayName, u.Email, u.LastConnectDate, u.DeletedDate
@@ -572,7 +572,9 @@ BEGIN
 END;
 
 DROP PROCEDURE IF EXISTS spJALVIRIOConsole;
--- The console's summary (seven results, read by the dashboards) and the seat count (Auth).
+-- The console's summary (seven results, read by the dashboards) and the seat count (Auth). The issue
+-- counts are what the dashboards call them: users, and groups without users, that have nothing of
+-- the consoles' assigned (with GalraTro on, no jobs; with RoboForm alone, no RoboForm files).
 CREATE PROCEDURE spJALVIRIOConsole(IN Action VARCHAR(50), IN CID INT, IN RF BOOLEAN, IN GS BOOLEAN)
 BEGIN
     IF Action = 'Auth' THEN
@@ -580,10 +582,16 @@ BEGIN
     ELSE
         SELECT
             (SELECT COUNT(*) FROM JALVIRIOUser u WHERE u.CID = CID AND u.DeletedDate IS NULL) AS UserCount,
-            (SELECT COUNT(*) FROM JALVIRIOUser u WHERE u.CID = CID AND u.DeletedDate IS NULL AND (u.GSStatus LIKE '***%' OR u.RFStatus LIKE '***%')) AS UserIssueCount,
+            (SELECT COUNT(*) FROM JALVIRIOUser u WHERE u.CID = CID AND u.DeletedDate IS NULL
+                AND NOT IF(GS, EXISTS(SELECT 1 FROM vwUserGSJob j WHERE j.UID = u.UID), IF(RF, EXISTS(SELECT 1 FROM vwUserRFFile f WHERE f.UID = u.UID),
+                    EXISTS(SELECT 1 FROM vwUserGSJob j WHERE j.UID = u.UID) OR EXISTS(SELECT 1 FROM vwUserRFFile f WHERE f.UID = u.UID)
+                    OR EXISTS(SELECT 1 FROM vwUserFCFile c WHERE c.UID = u.UID)))) AS UserIssueCount,
             (SELECT COUNT(*) FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL) AS GroupCount,
             (SELECT COUNT(*) FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL
-                AND NOT EXISTS(SELECT 1 FROM UserGroup ug WHERE ug.GID = g.GID)) AS GroupIssueCount,
+                AND NOT EXISTS(SELECT 1 FROM UserGroup ug WHERE ug.GID = g.GID)
+                AND NOT IF(GS, EXISTS(SELECT 1 FROM GroupGSJob gj WHERE gj.GID = g.GID), IF(RF, EXISTS(SELECT 1 FROM GroupRFFile gf WHERE gf.GID = g.GID),
+                    EXISTS(SELECT 1 FROM GroupGSJob gj WHERE gj.GID = g.GID) OR EXISTS(SELECT 1 FROM GroupRFFile gf WHERE gf.GID = g.GID)
+                    OR EXISTS(SELECT 1 FROM GroupFCFile gc WHERE gc.GID = g.GID)))) AS GroupIssueCount,
             (SELECT COUNT(*) FROM RFFile f WHERE f.CID = CID AND f.RevokeDate IS NULL) AS RFFileCount,
             (SELECT COUNT(*) FROM RFFile f WHERE f.CID = CID AND f.RevokeDate IS NULL
                 AND NOT EXISTS(SELECT 1 FROM vwUserRFFile uf WHERE uf.FID = f.FID)) AS RFFileIssueCount,
@@ -794,9 +802,13 @@ BEGIN
         SELECT 'Company Default' AS TextField, 0 AS ValueField, IF(ID = 0, 'True', 'False') AS Selected
         UNION ALL SELECT a.AuthType, a.ATID, IF(a.ATID = ID, 'True', 'False') FROM AuthType a;
     WHEN 'FCFile_FileType' THEN
-        SELECT t.FileType AS TextField, t.FTID AS ValueField,
-            IF(EXISTS(SELECT 1 FROM FCFile c WHERE c.FCID = ID AND c.FTID = t.FTID), 'True', 'False') AS Selected
-        FROM FCFileType t ORDER BY t.FileType;
+        -- Entry 0 first: the page then takes the type from the file's extension.
+        SELECT l.TextField, l.ValueField, l.Selected FROM (
+            SELECT 0 AS Sort, '(by extension)' AS TextField, 0 AS ValueField, 'False' AS Selected
+            UNION ALL
+            SELECT 1, t.FileType, t.FTID, IF(EXISTS(SELECT 1 FROM FCFile c WHERE c.FCID = ID AND c.FTID = t.FTID), 'True', 'False')
+            FROM FCFileType t) l
+        ORDER BY l.Sort, l.TextField;
     WHEN 'FilePath' THEN
         SELECT '(server folder)' AS TextField, '' AS ValueField, 'False' AS Selected
         UNION SELECT DISTINCT f.FilePath, f.FilePath, 'False' FROM RFFile f WHERE f.CID = CID AND f.FilePath <> '';
@@ -814,11 +826,11 @@ BEGIN
     WHEN 'RFFile_Group' THEN
         SELECT g.GroupName AS TextField, g.GID AS ValueField,
             IF(EXISTS(SELECT 1 FROM GroupRFFile gf WHERE gf.FID = ID AND gf.GID = g.GID), 'True', 'False') AS Selected
-        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL ORDER BY g.GroupName;
+        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL AND g.GroupName LIKE Filter ORDER BY g.GroupName;
     WHEN 'FCFile_Group' THEN
         SELECT g.GroupName AS TextField, g.GID AS ValueField,
             IF(EXISTS(SELECT 1 FROM GroupFCFile gc WHERE gc.FCID = ID AND gc.GID = g.GID), 'True', 'False') AS Selected
-        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL ORDER BY g.GroupName;
+        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL AND g.GroupName LIKE Filter ORDER BY g.GroupName;
     WHEN 'User_List' THEN
         SELECT u.UserName AS TextField, u.UID AS ValueField, IF(u.UID = ID, 'True', 'False') AS Selected
         FROM JALVIRIOUser u WHERE u.CID = CID AND u.DeletedDate IS NULL AND u.UserName LIKE Filter ORDER BY u.UserName;

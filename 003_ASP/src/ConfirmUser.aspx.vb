@@ -43,6 +43,13 @@ Public Class ConfirmUser
                 strErr = "Invalid UserName and/or Password for this confirmation. Please check your credentials and try again."
                 Return
             End If
+            ' As the client API's confirmation (GSConfirmUser), only a company that the licence runs for GalraTro.
+            Dim company As DataRow = bl.selJALVIRIOCompany(CInt(Request.QueryString("CID"))).Tables(0).Rows(0)
+            If Not bl.RunCompany("GalraTro", CInt(Request.QueryString("CID")), company("CompanyName").ToString, Server.MapPath("JALVIRIOConsoleLicense.xml"), boolDebug, strDebugLocation) Then
+                strErr = "This software has expired or been moved to a different environment. Please contact Valrabex Systems to purchase the Production version or for more information regarding your license."
+                btnSendLicData.Visible = True
+                Return
+            End If
             Dim user As DataRow = bl.selJALVIRIOUser(CInt(Request.QueryString("UID")), CInt(Request.QueryString("CID")), "").Tables(0).Rows(0)
             Dim strResult As String = bl.ConfirmUser(Request.QueryString("UID"), CInt(Request.QueryString("CID")), user("UserName").ToString, Request.QueryString("Key"), "", boolDebug, strDebugLocation)
             If strResult = "ConfirmUser Complete" Then

@@ -78,6 +78,7 @@ Public Class DefaultNew
         If loginDataSet.Tables(1).Rows.Count > 0 Then
             'User was successfully authenticated
             Session("LoggedIn") = True
+            Session("Version") = CALRAZO.Common.ServerVersion
             Session("UID") = loginDataSet.Tables(1).Rows(0).Item("UID").ToString
             Session("CID") = loginDataSet.Tables(1).Rows(0).Item("CID").ToString
             ' This compares rather than assigns, so JALVIRIOAdmin is True only when the user's CID is
@@ -92,6 +93,8 @@ Public Class DefaultNew
             Session("User") = loginDataSet.Tables(1).Rows(0).Item("User").ToString
             Session("Group") = loginDataSet.Tables(1).Rows(0).Item("Group").ToString
             Session("Report") = loginDataSet.Tables(1).Rows(0).Item("Report").ToString
+            ' The report links open ReportViewer.aspx, whose right is the Report right.
+            Session("ReportViewer") = Session("Report")
             Session("Documentation") = True
             Session("Service") = loginDataSet.Tables(1).Rows(0).Item("Administrator").ToString 'Uses the same rights as Administrator
 

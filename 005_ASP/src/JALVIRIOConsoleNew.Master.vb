@@ -170,9 +170,9 @@ Public Partial Class JALVIRIOConsoleNew
                 ' Drops the last five characters (".aspx"), so "Company.aspx" becomes "Company".
                 ' That name is the session key granting access to the page.
                 strPageCurrent = Left(FI.Name, (Len(FI.Name) - 5))
-                ' Admin.aspx is open to every logged-in user. Other pages need their own session
-                ' flag or Administrator.
-                If UCase(strPageCurrent) <> UCase("Admin") Then
+                ' The dashboard, where the login sends every user, is open to every logged-in user.
+                ' Other pages need their own session flag or Administrator.
+                If UCase(strPageCurrent) <> UCase("Dashboard") Then
                     If Session(strPageCurrent) <> True And Session("Administrator") <> True Then
                         bl.ClearSession(Session)
                         Session("ErrText") = "You tried to access a page for which you do not have permission. Bad User!!!"

@@ -110,6 +110,7 @@ Partial Class galratro : Inherits System.Web.UI.Page : Implements System.Web.Ses
 			Session("User") = loginDataSet.Tables(1).Rows(0)("User").ToString
 			Session("Group") = loginDataSet.Tables(1).Rows(0)("Group").ToString
 			Session("Report") = loginDataSet.Tables(1).Rows(0)("Report").ToString
+			Session("ReportViewer") = Session("Report")
 			Session("Documentation") = True 'Enabled to all now
 			' Service and ActiveDirectory rights both copy the Administrator column.
 			Session("Service") = loginDataSet.Tables(1).Rows(0)("Administrator").ToString

@@ -16,7 +16,7 @@ Partial Public Class ReportViewer
             If reportLink <> "" Then
                 LoadReportViewer(reportLink)
             Else
-                Response.Redirect("../Report.aspx", True)
+                Response.Redirect("~/Admin/Report.aspx", True)
             End If
         End If
     End Sub

@@ -104,8 +104,12 @@ Public Class JALVIRIOCommon
         Using archive As ZipArchive = ZipFile.OpenRead(updateFolderName(strFolder) & strZipName)
             For Each entry As ZipArchiveEntry In archive.Entries
                 If entry.Name = "" Then Continue For
-                Dim strPath As String = updateFolderName(updateFolderName(strFolder) & Path.GetDirectoryName(entry.FullName.Replace("/", "\")))
-                Directory.CreateDirectory(strPath)
+                ' An entry at the root of the archive goes into strFolder itself; "" is the current folder.
+                Dim strPath As String = Path.Combine(strFolder, Path.GetDirectoryName(entry.FullName))
+                If strPath <> "" Then
+                    strPath = strPath.TrimEnd("\"c, "/"c) & Path.DirectorySeparatorChar
+                    Directory.CreateDirectory(strPath)
+                End If
                 entry.ExtractToFile(strPath & entry.Name, True)
                 files.Add(New XElement("File", New XAttribute("path", strPath), New XAttribute("FileName", entry.Name)))
             Next

@@ -483,7 +483,7 @@ Public Class JALVIRIOConsoleBL
         ctl.ClearSelection()
         For Each row As DataRow In db.ExecuteDataSet(sql).Tables(0).Rows
             Dim item As New ListItem(row("TextField").ToString, row("ValueField").ToString)
-            item.Selected = row("Selected").ToString = "True" And (TypeOf ctl Is CheckBoxList Or TypeOf ctl Is ListBox Or ctl.SelectedIndex = -1)
+            item.Selected = row("Selected").ToString = "True" And (TypeOf ctl Is CheckBoxList Or TypeOf ctl Is ListBox Or Not ctl.Items.Cast(Of ListItem).Any(Function(i) i.Selected))
             ctl.Items.Add(item)
         Next
     End Sub
@@ -520,7 +520,7 @@ Public Class JALVIRIOConsoleBL
 
     ''' <summary>
     ''' A page's grid rows as a DataView, ID first, sorted by sortExpr in sortDir and filtered by
-    ''' name (a LIKE pattern); for the history kinds id1 is the file.
+    ''' name (a LIKE pattern); for the history kinds the file's ID comes as strFilter, as the pages hand it over.
     ''' </summary>
     Public Function getSortableData(ByVal CID As Integer, ByVal strKind As String, ByVal strSortExpression As String, ByVal strSortDirection As String, ByVal id1 As Integer, ByVal id2 As Integer, ByVal strFilter As String) As DataView
         Dim table As DataTable
@@ -537,9 +537,9 @@ Public Class JALVIRIOConsoleBL
             Case "GSJob"
                 table = selGSJob(0, CID, "").Tables(0) : strNameColumn = "JobName"
             Case "RFFile_History"
-                table = da.Reports.GetRfFileHistoryReport(id1).Tables(0)
+                table = da.Reports.GetRfFileHistoryReport(CInt(strFilter)).Tables(0)
             Case "FCFile_History"
-                table = da.FCFile("History", id1, CID).Tables(0)
+                table = da.FCFile("History", CInt(strFilter), CID).Tables(0)
             Case "TemplateBuilder"
                 table = PasscardFields(CID, id1, id2)
             Case Else

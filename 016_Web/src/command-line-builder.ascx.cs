@@ -38,6 +38,9 @@ namespace Web
             {
                 //Load fields for folder builder
                 SetDefaultValues(this.Controls, new commandLineData().getData());
+                // As after a parsed /f, each folder's default URL is split into its file system and path.
+                folderbuilderLeft.updateFSFromPath();
+                folderbuilderRight.updateFSFromPath();
             }
         }
 
@@ -49,7 +52,7 @@ namespace Web
             {
                 String oControlType = oControl.GetType().UnderlyingSystemType.Name;
 
-                if (oControlType == "Panel" | oControlType == "galratro_folder_builder_ascx" | oControlType == "galratro_folder_options_ascx")
+                if (oControlType == "Panel" | oControlType == "usercontrols_folder_builder_ascx" | oControlType == "usercontrols_folder_options_ascx")
                 {
                     SetDefaultValues(oControl.Controls, tblFields);
                 } else if (oControlType == "TabContainer")

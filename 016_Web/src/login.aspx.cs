@@ -133,6 +133,7 @@ namespace Web
 				if (ds.Tables[1].Rows.Count > 0)
 				{
 					Session["LoggedIn"] = true;
+					Session["Version"] = CALRAZO.Common.ServerVersion;
 					Session["UID"] = ds.Tables[1].Rows[0]["UID"].ToString();
 					Session["CID"] = ds.Tables[1].Rows[0]["CID"].ToString();
 					// CID "0" marks the console administrator account.
@@ -146,6 +147,7 @@ namespace Web
 					Session["User"] = ds.Tables[1].Rows[0]["User"].ToString();
 					Session["Group"] = ds.Tables[1].Rows[0]["Group"].ToString();
 					Session["Report"] = ds.Tables[1].Rows[0]["Report"].ToString();
+					Session["ReportViewer"] = Session["Report"];
 					Session["Documentation"] = true;
 					// Service and ActiveDirectory access both follow the Administrator column.
 					Session["Service"] = ds.Tables[1].Rows[0]["Administrator"].ToString();

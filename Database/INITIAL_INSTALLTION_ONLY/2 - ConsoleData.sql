@@ -20,11 +20,13 @@ INSERT INTO FCDistributionType (DTID, DistributionType) VALUES
 INSERT INTO FCFileType (FTID, FileType, Extensions) VALUES
     (1, 'Document', '.doc,.docx,.odt,.txt'), (2, 'PDF', '.pdf'), (3, 'Spreadsheet', '.xls,.xlsx,.ods,.csv');
 
--- The time zone is named as this platform names its zones, as the settings pages offer them.
-INSERT INTO Company (CID, CompanyName, DomainName, RFServerMP, RFPVTPass, TimeZone) VALUES
-    (1, 'Valrabex Systems Inc.', 'valrabex.test', '599UoT/9k7SxNgqdl9CTOA==', '599UoT/9k7SxNgqdl9CTOA==', 'America/New_York');
+-- The time zone is named as this platform names its zones, as the settings pages offer them. The
+-- folders are relative to the site's working folder, with "/", which every platform takes.
+INSERT INTO Company (CID, CompanyName, DomainName, RFServerMP, RFPVTPass, TimeZone, RFMPRPath, RFPVTPath, RFServerFilePath) VALUES
+    (1, 'Valrabex Systems Inc.', 'valrabex.test', '599UoT/9k7SxNgqdl9CTOA==', '599UoT/9k7SxNgqdl9CTOA==', 'America/New_York',
+     'MPR/', 'RFFiles/', 'RFFiles/Server/');
 
 INSERT INTO JALVIRIOUser (UID, CID, UserName, DisplayName, Email, ConsolePassword, RFDataPath, RFMasterPassword, ATID) VALUES
-    (1, 1, 'admin', 'Administrator', 'admin@valrabex.test', 'Ep5pAd/TotNJxRKdqj2V4Q==', 'RFData\\admin\\', '599UoT/9k7SxNgqdl9CTOA==', 1);
+    (1, 1, 'admin', 'Administrator', 'admin@valrabex.test', 'Ep5pAd/TotNJxRKdqj2V4Q==', 'RFData/admin/', '599UoT/9k7SxNgqdl9CTOA==', 1);
 
 INSERT INTO UserRight (UID, RightID) SELECT 1, RightID FROM ConsoleRight;

@@ -125,4 +125,57 @@ Public Class ConsoleBLTests
         Assert.Equal("getGSJobList", New DataAccess().JALVIRIOUser("Status", 1, 1).Tables(0).Rows(0)("GSStatus"))
     End Sub
 
+    <Fact>
+    Public Sub SingleChoiceListsShowTheSavedItemAndAFilesHistoryIsItsOwn()
+        Dim bl As New JALVIRIOConsoleBL
+        bl.updFCFile(0, 1, "Docs/", "history.pdf", "", "", 2, "", 1, "", "")
+        Dim fcid As Integer = bl.selFCFile(0, 1, "").Tables(0).Select("FileName = 'history.pdf'")(0)("FCID")
+        Dim types As New DropDownList
+        bl.loadChildObject(1, types, "FCFile_FileType", fcid, "")
+        Assert.Equal("0", types.Items(0).Value)
+        Assert.Equal("2", types.SelectedValue)
+        Assert.Equal(0, bl.getSortableData(1, "FCFile_History", "", "ASC", 0, 0, fcid.ToString).Count)
+        Call New DataAccess().FCDistribution("INSERT", 1, fcid, "", 1)
+        Assert.Equal(1, bl.getSortableData(1, "FCFile_History", "", "ASC", 0, 0, fcid.ToString).Count)
+    End Sub
+
+    <Fact>
+    Public Sub ArchivedUsersLeaveTheListButAreFoundByNameAndAFilesGroupsFollowTheFilter()
+        Dim bl As New JALVIRIOConsoleBL
+        bl.updJALVIRIOUser(0, 1, "archived", "Archived", "archived@valrabex.test", "Pw1", "", "", "", "", "", "", "", "", "", "", 0)
+        Dim uid As Integer = bl.selJALVIRIOUser(0, 1, "archived").Tables(0).Rows(0)("UID")
+        bl.updJALVIRIOUser(uid, 1, "archived", "Archived", "archived@valrabex.test", "Pw1", "", "", "", "", "2026-01-01", "", "", "", "", "", 0)
+        Assert.Empty(bl.selJALVIRIOUser(0, 1, "").Tables(0).Select("UID = " & uid))
+        Assert.Equal(1, bl.selJALVIRIOUser(0, 1, "archived").Tables(0).Rows.Count)
+        bl.updJALVIRIOGroup(0, 1, "Filter North", "", "", "", "", "", "", "")
+        bl.updJALVIRIOGroup(0, 1, "Filter South", "", "", "", "", "", "", "")
+        For Each kind As String In {"RFFile_Group", "FCFile_Group"}
+            Dim groups As New CheckBoxList
+            bl.loadChildObject(1, groups, kind, 0, "Filter N%")
+            Assert.Equal({"Filter North"}, groups.Items.Cast(Of ListItem).Select(Function(i) i.Text).ToArray)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheDashboardCountsUsersAndGroupsWithNothingOfTheConsolesAssigned()
+        Using connection As New MySqlConnector.MySqlConnection(Configuration.ConfigurationManager.ConnectionStrings("JALVIRIO").ConnectionString)
+            connection.Open()
+            Call New MySqlConnector.MySqlCommand("INSERT INTO Company (CID, CompanyName) VALUES (77, 'Counted Co')", connection).ExecuteNonQuery()
+        End Using
+        Dim bl As New JALVIRIOConsoleBL
+        bl.updJALVIRIOUser(0, 77, "withjob", "With Job", "withjob@valrabex.test", "Pw1", "", "", "", "", "", "", "", "", "", "", 0)
+        bl.updJALVIRIOUser(0, 77, "idle", "Idle", "idle@valrabex.test", "Pw1", "", "", "", "", "", "", "", "", "", "", 0)
+        bl.updGSJob(0, 77, "Counted Job", "", 0, "", 0, 1, "job", "", 0, "", "")
+        Dim jid As String = bl.selGSJob(0, 77, "").Tables(0).Rows(0)("JID").ToString
+        bl.updJALVIRIOGroup(0, 77, "Job Group", "", "", "", "", jid, "", bl.selJALVIRIOUser(0, 77, "withjob").Tables(0).Rows(0)("UID").ToString)
+        bl.updJALVIRIOGroup(0, 77, "Empty Group", "", "", "", "", "", "", "")
+        Dim galratro As DataRow = bl.selJALVIRIOConsoleSummary(77, True, True).Tables(0).Rows(0)
+        Assert.Equal(1, CInt(galratro("UserIssueCount")))
+        Assert.Equal(1, CInt(galratro("GroupIssueCount")))
+        Dim roboForm As DataRow = bl.selJALVIRIOConsoleSummary(77, True, False).Tables(0).Rows(0)
+        Assert.Equal(2, CInt(roboForm("UserIssueCount")))
+        Assert.Equal(1, CInt(roboForm("GroupIssueCount")))
+        Assert.Equal(1, CInt(bl.selJALVIRIOConsoleSummary(77, False, False).Tables(0).Rows(0)("UserIssueCount")))
+    End Sub
+
 End Class

@@ -76,6 +76,28 @@ Public Class AdminPagesTests
     End Sub
 
     <Fact>
+    Public Sub ZipArchivesAreUnpackedIntoTheCompanysFolders()
+        Dim masterPasswords As SiteSession = Admin("UploadMPR.aspx").Upload("btnContinue", "UploadENC", "recovery.zip", Zip("valrabex.test-a_1.enp", "valrabex.test-b_1.enp"))
+        Assert.Contains("Your file (recovery.zip) has been succesfully uploaded and unpacked.", masterPasswords.Text)
+        Dim passcards As SiteSession = Admin("BulkImport.aspx").Upload("btnContinue", "UploadFile", "passcards.zip", Zip("Mail.rfp", "pvt.rfk", "Team/Bank.rfp"))
+        ' Unpacked, the passcards are checked against the server master password.
+        Assert.Contains("Please enter the Master Password for this file ( Mail.rfp )", passcards.Text)
+    End Sub
+
+    Private Shared Function Zip(ParamArray names() As String) As Byte()
+        Using stream As New MemoryStream
+            Using archive As New Compression.ZipArchive(stream, Compression.ZipArchiveMode.Create)
+                For Each name As String In names
+                    Using writer As New StreamWriter(archive.CreateEntry(name).Open())
+                        writer.Write(name)
+                    End Using
+                Next
+            End Using
+            Return stream.ToArray
+        End Using
+    End Function
+
+    <Fact>
     Public Sub TheAdminDocumentationPageHostsTheDocumentationControl()
         Assert.Contains("Management Console Installation:", Admin("Documentation.aspx").Text)
     End Sub

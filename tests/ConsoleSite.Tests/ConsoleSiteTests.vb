@@ -23,6 +23,7 @@ Public Class ConsoleSiteTests
         Dim mails() As String = Directory.GetFiles(MailDir).OrderBy(Function(f) File.GetLastWriteTime(f)).ToArray
         Assert.Equal(before + 1, mails.Length)
         Assert.Contains("License File String: | | ", File.ReadAllText(mails.Last))
+        Assert.Matches("Version: \d", File.ReadAllText(mails.Last))
         Assert.Contains(Refused, LogIn("Default.aspx", "admin", "Admin123").Text)
     End Sub
 
@@ -45,8 +46,10 @@ Public Class ConsoleSiteTests
 
         Dim da As New BL.DataAccess
         da.JALVIRIOUser("INSERT", 0, 1, "norights", "No Rights", "norights@valrabex.test", "NoRights1")
+        ' The dashboard, where the login leads, opens for every user; another page needs its right.
         Dim noRights As SiteSession = LogIn("index.aspx", "norights", "NoRights1").Get("Management/Dashboard.aspx")
-        Assert.Contains("You tried to access a page for which you do not have permission", noRights.Text)
+        Assert.Contains("No Rights", noRights.Text)
+        Assert.Contains("You tried to access a page for which you do not have permission", noRights.Get("Admin/User.aspx").Text)
     End Sub
 
     <Fact>
@@ -65,6 +68,8 @@ Public Class ConsoleSiteTests
         Dim admin As SiteSession = LogIn("index.aspx", "admin", "Admin123").Get("Management/Dashboard.aspx")
         Assert.Matches("\b" & users & "\s+Active Users", admin.Text)
         Assert.Contains("Your User count has exceeded your CAL count", admin.Text)
+        ' The licence's warnings are shown once, also after a plain postback.
+        Assert.Equal(2, admin.Post("__EVENTTARGET").Text.Split({"due to expire"}, StringSplitOptions.None).Length)
         admin.PostBack("btnLogout")
         Assert.EndsWith("/index.aspx", admin.Url.AbsolutePath)
         Assert.Contains("You are now logged out", admin.Text)
@@ -92,7 +97,7 @@ Public Class ConsoleSiteTests
     End Sub
 
     <Fact>
-    Public Sub ANewDeviceIsConfirmedByItsUsersConsoleLogin()
+    Public Sub ANewDeviceIsConfirmedByItsUsersConsoleLoginOnlyUnderALicence()
         Dim da As New BL.DataAccess
         da.JALVIRIOUser("INSERT", 0, 1, "device", "Device Owner", "device@valrabex.test", "Device1")
         Dim uid As String = da.JALVIRIOUser("SELECT", , 1, "device").Tables(0).Rows(0)("UID").ToString
@@ -102,7 +107,9 @@ Public Class ConsoleSiteTests
         page.Post("btnLogin", "Email", "admin", "Password", "Admin123")
         Assert.Contains("Invalid UserName and/or Password for this confirmation", page.Text)
         page.Post("btnLogin", "Email", "device", "Password", "Device1")
-        Assert.Contains("Your GalraTro device has been confirmed.", page.Text)
+        Assert.Contains("This software has expired", page.Text)
+        Assert.Contains("btnSendLicData", page.Html)
+        Assert.Equal("ConfirmUser Complete", New BL.JALVIRIOConsoleBL().ConfirmUser(uid, 1, "device", key, "", False, ""))
     End Sub
 
     <Fact>

@@ -28,6 +28,16 @@ Public Class GalraTroTests
     End Sub
 
     <Fact>
+    Public Sub AnUntouchedBuilderWritesTheDefaultsOfItsFieldsTable()
+        Dim builder As SiteSession = SiteSession.Administrator().Get("GSCommand.aspx").Post("btnCapture", "txtJobName", "Defaults")
+        Assert.DoesNotContain("/temp-dest-file1=no", builder.Html)
+        Assert.DoesNotContain("/utf8-1=no", builder.Html)
+        Assert.DoesNotContain("/pk1=Certificate", builder.Html)
+        ' The folder's default URL (file://) is My Computer with no path, which writes no folder.
+        Assert.DoesNotContain("/f1=", builder.Html)
+    End Sub
+
+    <Fact>
     Public Sub TheBuilderWritesFiltersAndSchedules()
         Dim builder As SiteSession = SiteSession.Administrator().Get("GSCommand.aspx")
         builder.Post("btnIncludeAdd", "txtEnterFilter", "name *.doc").Post("btnConfigScheduler")
@@ -68,6 +78,7 @@ Public Class GalraTroTests
 
         jobs.Post("btnNew").PostBack("btnTemplateSMB").Post("btnSave")
         Assert.Contains(">Template Network Share</td>", jobs.Html)
+        Assert.Contains("/f2=""smb://MyServer/MyShare/%USERNAME%/Desktop/testfolder1/""", New BL.JALVIRIOConsoleBL().selGSJob(0, 1, "").Tables(0).Select("JobName = 'Template Network Share'")(0)("Command"))
         jobs.Post("btnFilterList", "FilterList", "Template%").PostBack("grdList", "Select$0")
         Assert.Matches("value=""Template Network Share"" name=""[^""]*\$txtJobName""", jobs.Html)
         jobs.Post("btnDeleteJob")

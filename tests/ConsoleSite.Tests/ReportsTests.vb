@@ -8,6 +8,16 @@ Public Class ReportsTests
     End Function
 
     <Fact>
+    Public Sub TheReportRightOpensTheViewerWhichSendsAVisitWithoutAReportToTheMenu()
+        Dim bl As New BL.JALVIRIOConsoleBL
+        bl.updJALVIRIOUser(0, 1, "reporter", "Reporter", "reporter@valrabex.test", "Reporter1", "", "", "", "", "", "", "", "", "", "", 0)
+        bl.updJALVIRIOUserAdmin(bl.selJALVIRIOUser(0, 1, "reporter").Tables(0).Rows(0)("UID"), "5")
+        Dim reporter As SiteSession = New SiteSession().Get("index.aspx").Post("btnLogin", "Email", "reporter", "Password", "Reporter1")
+        Assert.DoesNotContain("Bad User", reporter.Get("Admin/ReportViewer.aspx?rptName=JALVIRIOUser_RF&.aspx").Text)
+        Assert.EndsWith("/Admin/Report.aspx", reporter.Get("Admin/ReportViewer.aspx").Url.AbsolutePath)
+    End Sub
+
+    <Fact>
     Public Sub TheReportGridShowsTheCompanysRowsOrNone()
         Dim users As SiteSession = Admin("Admin/ReportViewer.aspx?rptName=JALVIRIOUser_RF&.aspx")
         Assert.Contains("Roboform users", users.Text)

@@ -25,7 +25,7 @@ namespace Web
         {
             { "My Computer", new[] { "file:///", "file:///", "pnlCompress pnlFATNoReveal pnlCanNotSetMod" } },
             { "GalraTro Connect", new[] { "gsc://", "gsc://", "pnlUserName pnlPassword" } },
-            { "Windows Shares", new[] { "file://", "file://", "pnlUserName pnlPassword pnlCompress pnlCanNotSetMod" } },
+            { "Windows Shares", new[] { "smb://", "smb://", "pnlUserName pnlPassword pnlCompress pnlCanNotSetMod" } },
             { "mediaDevices", new[] { "mtp://", "mtp://", "" } },
             { "FTP", new[] { "ftp://", "ftps://", "pnlUserName pnlPassword pnlSecure pnlUTF8 pnlWinInet pnlProxy pnlDontCheckSSL pnlActiveFTP pnlMDTM pnlMLSDFileList pnlImplicitFTPS pnlListLACommand" } },
             { "WebDAV", new[] { "http://", "https://", "pnlUserName pnlPassword pnlSecure pnlWinInet pnlProxy pnlDontCheckSSL" } },
@@ -76,8 +76,9 @@ namespace Web
 
         /// <summary>
         /// After a command line has been parsed into txtFileSystem, picks the file system its
-        /// scheme names and leaves the path after the scheme in the text box. My Computer's file:///
-        /// comes before Windows Shares' file:// in the table, so it is tried first.
+        /// scheme names (a network share's is smb://, as GSJob.aspx's template writes it) and leaves
+        /// the path after the scheme in the text box. A bare scheme (the fields table's default,
+        /// file://) is the file system whose scheme begins so, with no path.
         /// </summary>
         public void updateFSFromPath()
         {
@@ -86,11 +87,12 @@ namespace Web
             {
                 for (int i = 0; i < 2; i++)
                 {
-                    if (path.StartsWith(fileSystem.Value[i], StringComparison.OrdinalIgnoreCase))
+                    if (path.StartsWith(fileSystem.Value[i], StringComparison.OrdinalIgnoreCase)
+                        || (path.EndsWith("://") && fileSystem.Value[i].StartsWith(path, StringComparison.OrdinalIgnoreCase)))
                     {
                         ddlFileSystem.SelectedValue = fileSystem.Key;
                         chkSecure.Checked = i == 1 && fileSystem.Value[1] != fileSystem.Value[0];
-                        txtFileSystem.Text = path.Substring(fileSystem.Value[i].Length);
+                        txtFileSystem.Text = path.Length > fileSystem.Value[i].Length ? path.Substring(fileSystem.Value[i].Length) : "";
                         ShowFileSystem();
                         return;
                     }
