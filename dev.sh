@@ -98,13 +98,14 @@ run_tests() {
     local xvfb=""
     if [ -z "${DISPLAY:-}" ]; then Xvfb :97 -screen 0 1024x768x24 >/dev/null 2>&1 & xvfb=$!; export DISPLAY=:97; sleep 1; fi
     # The wizard installs from the folder of the program that runs it, so the runner runs from a
-    # laid-out installer package.
+    # laid-out installer package, and the installer's tests in the runner's own application domain.
     lay_out_installer out/test/installer
     cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/* out/test/installer/
     local runner=out/test/installer/xunit.console.exe
     local log=$(mktemp)
     local status=0
-    mono "$runner" tests/*/bin/Debug/*.Tests.dll -nocolor 2>&1 | tee "$log" || status=$?
+    mono "$runner" $(ls tests/*/bin/Debug/*.Tests.dll | grep -v ConsoleInstall) -nocolor 2>&1 | tee "$log" || status=$?
+    mono "$runner" tests/ConsoleInstall.Tests/bin/Debug/ConsoleInstall.Tests.dll -noappdomain -nocolor 2>&1 | tee -a "$log" || status=$?
     # One closing line that any reader of the log understands.
     awk '/Total: +[0-9]+, Errors:/ { gsub(/[^0-9 ]/, " "); split($0, n, " +"); t += n[2]; e += n[3]; f += n[4]; s += n[5] }
          END { print t - e - f - s " passed, " e + f " failed, " s " skipped" }' "$log"

@@ -4,7 +4,11 @@ Imports System.Windows.Forms
 Imports System.Xml
 Imports Xunit
 
-''' <summary>The installer's wizard, through its own members (private, so called by name).</summary>
+''' <summary>
+''' The installer's wizard, through its own members (private, so called by name). ./dev.sh test runs
+''' these from a laid-out installer package, in the runner's own application domain, so that the
+''' wizard's folder is the package's, as when it runs.
+''' </summary>
 Public Class WizardTests
     Implements IDisposable
 
@@ -35,7 +39,7 @@ Public Class WizardTests
     <Fact>
     Public Sub TheSitesWebConfigIsRewrittenWithTheWizardsValues()
         Directory.CreateDirectory(folder & "Web")
-        File.Copy(Path.Combine(AppContext.BaseDirectory, "../../../../ConsoleSite/Site/Web.config"), folder & "Web/Web.config")
+        File.Copy(Path.Combine(AppContext.BaseDirectory, "Web/Web.config"), folder & "Web/Web.config")
         Box("txtFolder").Text = folder
         Box("txtADServer").Text = "dc1.valrabex.test/DC=valrabex,DC=test"
         Box("txtADUserName").Text = "VALRABEX\installer"
@@ -102,8 +106,6 @@ Public Class WizardTests
     Private Function Install(ByVal database As String) As Boolean
         Environment.SetEnvironmentVariable("WEBADMIN_STORE", folder)
         Environment.SetEnvironmentVariable("SERVICES_STORE", folder)
-        ' The wizard's folder is its package's, where it keeps its log (./dev.sh test runs the tests from a laid-out package).
-        GetType(ConsoleInstall.Wizard).GetField("strDebugLocation", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(wizard, Application.StartupPath & "/")
         [Call]("buildTabs")
         Dim servers As ComboBox = CType(Field("ddlServerName"), ComboBox)
         servers.Text = CStr(servers.Items(1))
