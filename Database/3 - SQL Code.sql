@@ -822,7 +822,7 @@ BEGIN
     WHEN 'User_Group' THEN
         SELECT g.GroupName AS TextField, g.GID AS ValueField,
             IF(EXISTS(SELECT 1 FROM UserGroup ug WHERE ug.UID = ID AND ug.GID = g.GID), 'True', 'False') AS Selected
-        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL ORDER BY g.GroupName;
+        FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL AND g.GroupName LIKE Filter ORDER BY g.GroupName;
     WHEN 'RFFile_Group' THEN
         SELECT g.GroupName AS TextField, g.GID AS ValueField,
             IF(EXISTS(SELECT 1 FROM GroupRFFile gf WHERE gf.FID = ID AND gf.GID = g.GID), 'True', 'False') AS Selected

@@ -47,7 +47,6 @@ Public Class ConfirmUser
             Dim company As DataRow = bl.selJALVIRIOCompany(CInt(Request.QueryString("CID"))).Tables(0).Rows(0)
             If Not bl.RunCompany("GalraTro", CInt(Request.QueryString("CID")), company("CompanyName").ToString, Server.MapPath("JALVIRIOConsoleLicense.xml"), boolDebug, strDebugLocation) Then
                 strErr = "This software has expired or been moved to a different environment. Please contact Valrabex Systems to purchase the Production version or for more information regarding your license."
-                btnSendLicData.Visible = True
                 Return
             End If
             Dim user As DataRow = bl.selJALVIRIOUser(CInt(Request.QueryString("UID")), CInt(Request.QueryString("CID")), "").Tables(0).Rows(0)

@@ -149,7 +149,7 @@ Public Class ConsoleBLTests
         Assert.Equal(1, bl.selJALVIRIOUser(0, 1, "archived").Tables(0).Rows.Count)
         bl.updJALVIRIOGroup(0, 1, "Filter North", "", "", "", "", "", "", "")
         bl.updJALVIRIOGroup(0, 1, "Filter South", "", "", "", "", "", "", "")
-        For Each kind As String In {"RFFile_Group", "FCFile_Group"}
+        For Each kind As String In {"User_Group", "RFFile_Group", "FCFile_Group"}
             Dim groups As New CheckBoxList
             bl.loadChildObject(1, groups, kind, 0, "Filter N%")
             Assert.Equal({"Filter North"}, groups.Items.Cast(Of ListItem).Select(Function(i) i.Text).ToArray)

@@ -108,7 +108,7 @@ Public Class ConsoleSiteTests
         Assert.Contains("Invalid UserName and/or Password for this confirmation", page.Text)
         page.Post("btnLogin", "Email", "device", "Password", "Device1")
         Assert.Contains("This software has expired", page.Text)
-        Assert.Contains("btnSendLicData", page.Html)
+        Assert.DoesNotContain("btnSendLicData", page.Html)
         Assert.Equal("ConfirmUser Complete", New BL.JALVIRIOConsoleBL().ConfirmUser(uid, 1, "device", key, "", False, ""))
     End Sub
 
