@@ -196,9 +196,18 @@ namespace CALRAZO
                 newStream.Write(postData, 0, postData.Length);
                 newStream.Close();
 
-                // The response is fetched only to confirm success. Its body is never read into
-                // strBody, and the response is never closed. bGetResponce has no effect.
-                HttpWebResponse HttpWResp = (HttpWebResponse)HttpWReq.GetResponse();
+                // The response confirms success. Its body is read into strBody when bGetResponce
+                // is set, and the response is always closed.
+                using (HttpWebResponse HttpWResp = (HttpWebResponse)HttpWReq.GetResponse())
+                {
+                    if (bGetResponce)
+                    {
+                        using (StreamReader sr = new StreamReader(HttpWResp.GetResponseStream()))
+                        {
+                            strBody = sr.ReadToEnd();
+                        }
+                    }
+                }
 
 
             }
