@@ -496,7 +496,7 @@ namespace Web
                                 TimeSpan time = TimeSpan.FromMinutes(Convert.ToDouble(strValue));
                                 if (oTextBox.ID.Equals("txtPeriodicallyHour"))
                                 {
-                                    oTextBox.Text = "" + time.Hours;
+                                    oTextBox.Text = "" + (int)time.TotalHours;
                                 }
                                 if (oTextBox.ID.Equals("txtPeriodicallyMinute"))
                                 {

@@ -25,6 +25,9 @@ Public Class GalraTroTests
         Assert.Contains("/dir=rtol", builder.Html)
         Assert.Contains("/exclude=&quot;*.tmp|*.bak&quot;", builder.Html)
         Assert.Contains("/timer-period=90", builder.Html)
+        ' A timer of a day or more keeps its whole hours.
+        builder.Post("btnParse", "txtCommand", " job ""Daily"" /sync /timer-period=1530").Post("btnCapture")
+        Assert.Contains("/timer-period=1530", builder.Html)
     End Sub
 
     <Fact>
