@@ -148,7 +148,7 @@ public class commandLineData
         tblFields.Rows.Add(new object[] { "txtSchedMonth", "TextBox", "/schedule-month=", "", "0", "Options" });
         tblFields.Rows.Add(new object[] { "txtSchedDoW", "TextBox", "/schedule-dow=", "", "0", "Options" });
         tblFields.Rows.Add(new object[] { "txtScriptPreAnalyze", "TextBox", "/pre-analyze-action=", "PreAnalyzeScriptOrEmail", "", "Options", true });
-        tblFields.Rows.Add(new object[] { "txtScriptPostAnalyze", "TextBox", "/post-analyze-action=", "PostAnalyzeScriptOrEmai", "", "Options", true });
+        tblFields.Rows.Add(new object[] { "txtScriptPostAnalyze", "TextBox", "/post-analyze-action=", "PostAnalyzeScriptOrEmail", "", "Options", true });
         tblFields.Rows.Add(new object[] { "txtScriptPostSync", "TextBox", "/post-sync-action=", "PostSyncScriptOrEmail", "", "Options", true });
         tblFields.Rows.Add(new object[] { "chkCopyTime", "CheckBox", "/copy-create-time=", "CopyCreateTime", "", "Options" });
         tblFields.Rows.Add(new object[] { "chkCopyMiscBits", "CheckBox", "/copy-attrs=", "CopyAttrs", "yes", "Options" });
@@ -156,7 +156,7 @@ public class commandLineData
         tblFields.Rows.Add(new object[] { "chkDetectACL", "CheckBox", "/compare-acl=", "CompareACL", "", "Options" });
         tblFields.Rows.Add(new object[] { "chkCopyOwner", "CheckBox", "/copy-owner=", "CopyOwner", "", "Options" });
         tblFields.Rows.Add(new object[] { "chkCopyExtended", "CheckBox", "/copy-ext-attrs=", "CopyExtendedAttrs", "", "Options" });
-        tblFields.Rows.Add(new object[] { "chkCompareExtended", "CheckBox", "/comapre-ext-attrs=", "CompareExtendedAttrs", "", "Options" });
+        tblFields.Rows.Add(new object[] { "chkCompareExtended", "CheckBox", "/compare-ext-attrs=", "CompareExtendedAttrs", "", "Options" });
         tblFields.Rows.Add(new object[] { "chkMoveMode", "CheckBox", "/move-mode=", "DeleteSourceAfterCopy", "", "Options" });
         tblFields.Rows.Add(new object[] { "chkDeleteEmpty", "CheckBox", "/delete-empty-folders-on-move=", "DeleteEmptyFoldersMove", "", "Options" });
         tblFields.Rows.Add(new object[] { "chkCopyLocked", "CheckBox", "/copy-locked=", "CopyLockedFiles", "yes", "Options" });

@@ -5,10 +5,11 @@ Imports Xunit
 Public Class GalraTroTests
 
     Private Shared ReadOnly Ticket As Byte() = Encoding.UTF8.GetBytes(String.Join(vbCrLf,
-        "; two jobs",
+        "; three jobs",
         "[Job]", "Name=Docs to FTP", "Url1=file:///home/docs", "Url2=ftp://files.example/docs", "UserID2=bob",
         "Direction=1", "ExcludeHidden=0", "FiltersExcluded=*.tmp|*.bak", "TimerIntervalHours=1", "TimerIntervalMinutes=30",
-        "[Job]", "Name=Photos", "Url1=file:///home/photos", "Direction=7", "Colour=blue"))
+        "[Job]", "Name=Photos", "Url1=file:///home/photos", "Direction=7", "Colour=blue",
+        "[Job]", "Name=Reports", "Url1=file:///home/reports", "PostAnalyzeScriptOrEmail=ops@example.com", "CompareExtendedAttrs=1"))
 
     <Fact>
     Public Sub TheBuilderParsesACommandBackIntoItsFormAndBuildsItAgain()
@@ -67,6 +68,9 @@ Public Class GalraTroTests
         Assert.Contains("2 Parse Error(s) Detected", parser.Html)
         Assert.Contains("Unknown value for Direction: 7", parser.Html)
         Assert.Contains("Unknown key: Colour", parser.Html)
+        parser.Change("ddlJob", "2")
+        Assert.Contains("/post-analyze-action=&quot;ops@example.com&quot; /compare-ext-attrs=yes", parser.Html)
+        Assert.Contains("No Parse Errors Detected!", parser.Html)
         Assert.Contains("<option value=""default"">Select a job</option>", New SiteSession().Get("FileParser.aspx").Upload("btnUpload", "Uploader", "empty.tix", Encoding.UTF8.GetBytes("Name=x")).Html)
     End Sub
 
