@@ -96,7 +96,11 @@ run_tests() {
     rm -rf out/test/registry
     windows_registry "$PWD/out/test/registry"
     local xvfb=""
-    if [ -z "${DISPLAY:-}" ]; then Xvfb :97 -screen 0 1024x768x24 >/dev/null 2>&1 & xvfb=$!; export DISPLAY=:97; sleep 1; fi
+    if [ -z "${DISPLAY:-}" ]; then
+        Xvfb :97 -screen 0 1024x768x24 >/dev/null 2>&1 & xvfb=$!; export DISPLAY=:97
+        # The display is there once its socket is; a first start on a new machine can take seconds.
+        for _ in $(seq 100); do [ -S /tmp/.X11-unix/X97 ] && break; sleep 0.2; done
+    fi
     # The wizard installs from the folder of the program that runs it, so the runner runs from a
     # laid-out installer package, and the installer's tests in the runner's own application domain.
     lay_out_installer out/test/installer
