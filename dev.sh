@@ -128,27 +128,20 @@ instance() {
     SITE=$OUT/Web
 }
 
-# The site folder: Web.config and the written markup, the first commit's markup at its virtual
-# paths, bin/, and a .compiled file that joins each compiled page class (namespace ASP) to the
+# The site folder: ConsoleSite/Site (Web.config and the markup, each file at its virtual path),
+# bin/, and a .compiled file that joins each compiled page class (namespace ASP) to the
 # virtual path its constructor names.
 lay_out_site() {
     rm -rf "$SITE"
-    mkdir -p "$SITE/bin" "$SITE/Management" "$SITE/Admin" "$SITE/API"
+    mkdir -p "$SITE/bin"
     cp ConsoleSite/bin/Debug/*.dll "$SITE/bin/"
     cp -r ConsoleSite/Site/. "$SITE/"
     sed -i "s/database=JALVIRIO;/database=$DB;/; s/port=\"2525\"/port=\"$MAILPORT\"/" "$SITE/Web.config"
     cp ConsoleSite/ReadMe.txt "$OUT/"
-    cp 001_ASP/src/Management/Dashboard.aspx "$SITE/Management/"
-    cp 003_ASP/src/index.aspx 003_ASP/src/Default.aspx "$SITE/"
-    cp 006_ASP/src/Documentation.aspx 006_ASP/src/Admin/ReportViewer.aspx 007_ASP/src/Admin/FCFile.aspx "$SITE/Admin/"
-    cp 011_ASP/src/*.aspx "$SITE/API/"
-    mkdir -p "$SITE/UserControls"
-    cp 003_ASP/src/GSCommand.aspx "$SITE/"
-    cp 008_Web/src/Web/folder-builder.ascx "$SITE/UserControls/"
     local assembly type path
     for assembly in JALVIRIOConsole JALVIRIOConsole.Web; do
     for type in $(ikdasm "$SITE/bin/$assembly.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)\( .*\)\?$/\1/p'); do
-        path=$(grep -rliE --include=*.vb --include=*.cs "Class $type\b" 0*_*/src | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
+        path=$(grep -rliE --include=*.vb --include=*.cs "Class $type\b" ConsoleSite ConsoleSite.Web | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
         [ -n "$path" ] || continue
         # The folder builder's compiled class takes its controls from its markup, compiled at run time.
         [ "$type" = usercontrols_folder_builder_ascx ] && continue
@@ -165,7 +158,7 @@ lay_out_site() {
 lay_out_installer() {
     rm -rf "$1"
     mkdir -p "$1"
-    cp -r 013_ConsoleInstall/src/bin/Debug/. "$1/"
+    cp -r ConsoleInstall/bin/Debug/. "$1/"
     cp ConsoleSite/ReadMe.txt "$1/"
     cp -r Database "$1/"
     OUT=$1 SITE=$1/Web DB=JALVIRIO MAILPORT=2525 lay_out_site
