@@ -141,7 +141,7 @@ lay_out_site() {
     local assembly type path
     for assembly in JALVIRIOConsole JALVIRIOConsole.Web; do
     for type in $(ikdasm "$SITE/bin/$assembly.dll" | sed -n 's/^\.class .* ASP\.\([A-Za-z0-9_]*\)\( .*\)\?$/\1/p'); do
-        path=$(grep -rliE --include=*.vb --include=*.cs "Class $type\b" ConsoleSite ConsoleSite.Web | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
+        path=$(grep -rliE --include=*.vb --include=*.cs "Class $type\b" ConsoleSite/ASP ConsoleSite.Web/ASP | xargs grep -ho 'AppRelativeVirtualPath = "~/[^"]*"' | head -1 | sed 's/.*"~\(.*\)"/\1/')
         [ -n "$path" ] || continue
         # The folder builder's compiled class takes its controls from its markup, compiled at run time.
         [ "$type" = usercontrols_folder_builder_ascx ] && continue
