@@ -251,7 +251,7 @@ Public Class JALVIRIOConsole
             If Session("CID") = "0" Then
                 Call CompanyZeroMenu()
             Else
-                mnuNav.Enabled = True : mnuNavAdmin.Enabled = True
+                mnuNav.Enabled = True : mnuNavAdmin.Enabled = blC.nz(Session("Administrator"), False)
             End If
 
             imgLogo.ImageUrl = "images/ValrabexLogo.jpg"

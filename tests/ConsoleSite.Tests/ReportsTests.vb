@@ -15,6 +15,8 @@ Public Class ReportsTests
         Dim reporter As SiteSession = New SiteSession().Get("index.aspx").Post("btnLogin", "Email", "reporter", "Password", "Reporter1")
         Assert.DoesNotContain("Bad User", reporter.Get("Admin/ReportViewer.aspx?rptName=JALVIRIOUser_RF&.aspx").Text)
         Assert.EndsWith("/Admin/Report.aspx", reporter.Get("Admin/ReportViewer.aspx").Url.AbsolutePath)
+        ' A user who is not an administrator sees the administrative tools disabled.
+        Assert.Contains("id=""ctl00_mnuNavAdmin"" class=""aspNetDisabled menu""", reporter.Html)
     End Sub
 
     <Fact>
