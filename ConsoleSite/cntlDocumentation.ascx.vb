@@ -60,7 +60,7 @@ Partial Public Class cntlDocumentation
                     releaseDate = IO.File.GetLastWriteTimeUtc(System.IO.Directory.GetParent(System.IO.Directory.GetParent(System.AppDomain.CurrentDomain.BaseDirectory).ToString()).ToString & "\ReadMe.txt")
 
                     ' A file written on day 1 is shown automatically through day 8.
-                    If DateAdd(DateInterval.Day, 7, releaseDate) >= Now() Then
+                    If DateAdd(DateInterval.Day, 7, releaseDate) >= DateTime.UtcNow Then
                         Me.ShowHideReleaseNotes()
                     End If
                 End If
