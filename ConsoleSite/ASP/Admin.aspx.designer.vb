@@ -35,8 +35,8 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control2() As LiteralControl
             Dim ctrl As New LiteralControl(vbCrLf &
-                "    <script type='text/javascript' src='../javascripts/jquery-ui.min.js'></script>" & vbCrLf &
                 "    <script type='text/javascript' src='../javascripts/jquery.js'></script>" & vbCrLf &
+                "    <script type='text/javascript' src='../javascripts/jquery-ui.min.js'></script>" & vbCrLf &
                 "    <script type=""text/javascript"" src=""../javascripts/jquery.jqplot.min.js""></script>" & vbCrLf &
                 "    <script type=""text/javascript"" src=""../javascripts/jqplot.pieRenderer.min.js""></script>" & vbCrLf &
                 "    <script type=""text/javascript"" src=""../javascripts/jqplot.barRenderer.min.js""></script>" & vbCrLf &
@@ -895,7 +895,7 @@ Namespace ASP
                 "                </div>" & vbCrLf &
                 "            " & vbCrLf &
                 "                <div class='alert alert-info widget' >" & vbCrLf &
-                "                    <div class=""gray widget-header"">Currently Running Jobs</div>" & vbCrLf &
+                "                    <div class=""gray widget-header"">Active RF Templates</div>" & vbCrLf &
                 "                    <div class=""widget-value"" >")
             Me.__PageInspector_SetTraceData(New Object() {ctrl, Nothing, 7618, 231, True})
             Return ctrl
