@@ -204,6 +204,16 @@ Partial Class Admin_Admin
 
         Dim da As New BL.DataAccess()
 
+        lblRemainingUsersWarning.Text = ""
+        lblErrUser.Text = ""
+        lblErrGroup.Text = ""
+        lblErrRFFile.Text = ""
+        lblErrGSJob.Text = ""
+        lblErrRecentGSJob.Text = ""
+        lblErrCurrentGSJob.Text = ""
+        lblErrMissedGSJob.Text = ""
+        lblErCountGSJob.Text = ""
+
         ' This default keeps Integer.Parse below from failing on an empty count. With one user it
         ' gives 0 remaining and no warning.
         If blC.nz(lblActiveCAL.Text, "") = "" Then
