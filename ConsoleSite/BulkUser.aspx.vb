@@ -25,7 +25,7 @@ Public Partial Class Admin_BulkUser
     Protected Sub btnContinue_Click(sender As Object, e As EventArgs) Handles btnContinue.Click
 
 
-        Dim csvFile As Microsoft.VisualBasic.FileIO.TextFieldParser
+        Dim csvFile As Microsoft.VisualBasic.FileIO.TextFieldParser = Nothing
         Dim lineData() As String
         Dim dsUserCheck, dsUserUpdate As DataSet
         Dim dsGroupCheck As DataSet
@@ -119,7 +119,7 @@ Public Partial Class Admin_BulkUser
             ' Uploads are stored there.
             strAvFilePath = bl.selJALVIRIOCompany(Session("CID")).Tables(0).Rows(0).Item("RFServerFilePath").ToString
 
-            strFileName = UploadFile.PostedFile.FileName
+            strFileName = Replace(UploadFile.PostedFile.FileName, "/", "\")
             lngFileLength = UploadFile.PostedFile.InputStream.Length
 
             blC.trace(" ", boolDebug, strDebugLocation)
@@ -292,7 +292,7 @@ Public Partial Class Admin_BulkUser
 
 
                                 'Add Group Info to GroupTable
-                                strGroups = strGroupList.Split("|")
+                                strGroups = strGroupList.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
 
                                 For Each strGroup In strGroups
 
@@ -376,7 +376,7 @@ Public Partial Class Admin_BulkUser
                                 intATID = CInt(tblUser.Rows(u).Item("ATID").ToString)
 
                                 strGroupIDs = ""
-                                strGroups = tblUser.Rows(u).Item("GroupList").ToString.Split("|")
+                                strGroups = tblUser.Rows(u).Item("GroupList").ToString.Split(New Char() {"|"c}, StringSplitOptions.RemoveEmptyEntries)
 
                                 For Each strGroup In strGroups
                                     ' Find always succeeds here, because every name in a row's
@@ -387,9 +387,10 @@ Public Partial Class Admin_BulkUser
                                 Next
 
                                 ' Drops the trailing comma, so "4,9," becomes "4,9". The string is
-                                ' never empty, because splitting always yields at least one
-                                ' element.
-                                strGroupIDs = Left(strGroupIDs, Len(strGroupIDs) - 1)
+                                ' empty when the user lists no groups.
+                                If strGroupIDs <> "" Then
+                                    strGroupIDs = Left(strGroupIDs, Len(strGroupIDs) - 1)
+                                End If
 
                                 blC.trace("   updJALVIRIOUser - : UID: " & intUID & " | UserName: " & strUserName, boolDebug, strDebugLocation)
                                 bl.updJALVIRIOUser(intUID, Session("CID"), strUserName, strDisplayName, strEMail, strConsolePassword, blC.updateFolderName(strUserPath), strRFMasterPassword, strGSPassword, strLastConnectDate, strDeletedDate, strGroupIDs, strFIDs, strJIDs, strFCIDs, strDeviceName, intATID)
@@ -413,6 +414,9 @@ Public Partial Class Admin_BulkUser
             ' then shows whatever strErr holds.
             blC.ProcessUnhandledException(eObj, strErr)
         Finally
+            If csvFile IsNot Nothing Then
+                csvFile.Close()
+            End If
             ' A non-empty strErr is shown through the validator and hides the results label.
             ' Otherwise the results label is shown.
             If strErr <> "" Then

@@ -53,6 +53,8 @@ Public Class AdminPagesTests
         Assert.Contains("Misformed Line: bad - Expected 5 or 6 Fields | Found 2 Fields", page.Text)
         Assert.Contains("This file will exceed your valid number of Client Access Licenses", page.Text)
         Assert.Equal(0, New BL.JALVIRIOConsoleBL().findDupJALVIRIOUser(0, 1, "jbulk", "").Tables(0).Rows.Count)
+        ' A client path with forward slashes is cut to the file's name, as one with backslashes is.
+        Assert.Contains("The following Errors were found in the file (users.csv)", Admin("BulkUser.aspx").Upload("btnContinue", "UploadFile", "C:/Users/jo/users.csv", csv).Text)
     End Sub
 
     <Fact>
