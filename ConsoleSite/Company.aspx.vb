@@ -29,6 +29,7 @@ Partial Class Admin_Company
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
         Finally
+            smtp.Dispose()
             If strErr <> "" Then
                 valUser.ErrorMessage = strErr
                 valUser.IsValid = False
@@ -81,8 +82,8 @@ Partial Class Admin_Company
     End Sub
 
     Protected Sub btnConfirmPass_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnConfirmPass.Click
-        ValidateFiles()
         pnlPassword.Visible = False
+        ValidateFiles()
     End Sub
 
     Protected Sub btnCancelPass_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancelPass.Click
@@ -296,7 +297,7 @@ Partial Class Admin_Company
 
     End Sub
     Protected Sub ddlTimeZone_SelectedIndexChanged(sender As Object, e As EventArgs)
-        If ddlTimeZone.SelectedIndex > 0 Then
+        If ddlTimeZone.SelectedIndex >= 0 Then
             calculateTime()
         End If
     End Sub
