@@ -230,6 +230,7 @@ Partial Public Class Admin_Group
             ' An empty filter leaves the list as it is. It does not clear an earlier filter.
             If FilterList.Text <> "" Then
                 Session("SortExpression") = String.Empty
+                ViewState("ListFilter") = FilterList.Text
                 getDataList(Session("SortExpression"), 0, FilterList.Text)
             End If
         Catch ex As Exception
@@ -330,7 +331,7 @@ Partial Public Class Admin_Group
         Try
             lblInfo.Text = ""
 
-            getDataList(Session("SortExpression"), e.NewPageIndex)
+            getDataList(Session("SortExpression"), e.NewPageIndex, CStr(ViewState("ListFilter")))
 
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
@@ -345,7 +346,7 @@ Partial Public Class Admin_Group
     Protected Sub grdList_Sorting(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewSortEventArgs) Handles grdList.Sorting
         Try
             Session("SortExpression") = e.SortExpression
-            getDataList(Session("SortExpression"), 0)
+            getDataList(Session("SortExpression"), 0, CStr(ViewState("ListFilter")))
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
         Finally
@@ -398,7 +399,7 @@ Partial Public Class Admin_Group
         ' Paging restarts at 0 because the old index may not exist at the new size. For example,
         ' 95 rows on page 9 at size 10 have only 2 pages at size 50.
         grdList.PageSize = CInt(ddlPageSize.SelectedValue)
-        getDataList(Session("SortExpression"), 0)
+        getDataList(Session("SortExpression"), 0, CStr(ViewState("ListFilter")))
     End Sub
 
 End Class
