@@ -53,8 +53,8 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function BuildHeadLiteral() As LiteralControl
             Dim literal As New LiteralControl(vbCrLf &
-                "    <script type='text/javascript' src='../javascripts/jquery-ui.min.js'></script>" & vbCrLf &
                 "    <script type='text/javascript' src='../javascripts/jquery.js'></script>" & vbCrLf &
+                "    <script type='text/javascript' src='../javascripts/jquery-ui.min.js'></script>" & vbCrLf &
                 "    <link rel=""stylesheet"" href=""../stylesheets/jquery-ui.min.css"" />" & vbCrLf &
                 "    <link rel=""stylesheet"" href=""../stylesheets/main.css""/>" & vbCrLf &
                 "    <link href=""/../netdna.bootstrapcdn.com/font-awesome/4.1.0/css/font-awesome.min.css"" rel=""stylesheet""/>" & vbCrLf)
