@@ -23,8 +23,8 @@ Partial Class Admin_BulkImport
             blC.trace("BulkImport - btnContinue_Click", boolDebug, strDebugLocation)
             Dim RFServerFilePath As String = bl.selJALVIRIOCompany(Session("CID")).Tables(0).Rows(0).Item("RFServerFilePath").ToString
             Dim fileName, fileExt As String
-            fileName = UploadFile.PostedFile.FileName
-            ' Cuts everything up to the last backslash, so a full client path such as
+            fileName = UploadFile.PostedFile.FileName.Replace("/", "\")
+            ' Cuts everything up to the last backslash or forward slash, so a full client path such as
             ' "C:\data\set.zip" becomes "set.zip".
             intTotalCount = InStr(fileName, "\")
             Do While intTotalCount > 0
