@@ -240,8 +240,8 @@ Partial Public Class Admin_FCFile
 
         ' The physical file is deleted only when it resolves inside the folder and exists; the
         ' record is revoked either way.
-        If IsPathInFolder(GetDefaultDirectory(), FileName.Text) AndAlso System.IO.File.Exists(GetDefaultDirectory() & FileName.Text) Then
-            System.IO.File.Delete(GetDefaultDirectory() & FileName.Text)
+        If IsPathInFolder(blC.updateFolderName(GetDefaultDirectory()), FileName.Text) AndAlso System.IO.File.Exists(blC.updateFolderName(GetDefaultDirectory()) & FileName.Text) Then
+            System.IO.File.Delete(blC.updateFolderName(GetDefaultDirectory()) & FileName.Text)
         End If
 
         DeleteRecord()
