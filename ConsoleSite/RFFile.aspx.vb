@@ -80,6 +80,9 @@ Partial Public Class Admin_RFFile
                             valUser.IsValid = True
                             pnlPassword.Visible = True
                             Return False
+                        Else
+                            strErr = valUser.ErrorMessage
+                            Return False
                         End If
                     Else
                         ' With the server copy gone, the delete panel opens with Keep hidden,
