@@ -24,7 +24,7 @@ Partial Public Class Admin_Report
         ' Value converts to Integer implicitly, so list values must be numeric IDs.
         Dim UID As Integer = ddlUser.SelectedItem.Value
         Dim UserName As String = ddlUser.SelectedItem.Text
-        Response.Redirect(ResolveUrl("ReportViewer.aspx?rptName=UserHistory&UID=" & UID.ToString & "&UserName=" & UserName & "&.aspx"))
+        Response.Redirect(ResolveUrl("ReportViewer.aspx?rptName=UserHistory&UID=" & UID.ToString & "&UserName=" & Server.UrlEncode(UserName) & "&.aspx"))
     End Sub
 
     Protected Sub fileHist_Click(sender As Object, e As EventArgs) Handles fileHist.Click
@@ -38,6 +38,6 @@ Partial Public Class Admin_Report
     Protected Sub ddlFile_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ddlFile.SelectedIndexChanged
         Dim intFileID As Integer = ddlFile.SelectedItem.Value
         Dim strFileName As String = ddlFile.SelectedItem.Text
-        Response.Redirect(ResolveUrl("ReportViewer.aspx?rptName=FileHistory&FID=" & intFileID.ToString & "&FileName=" & strFileName & "&.aspx"))
+        Response.Redirect(ResolveUrl("ReportViewer.aspx?rptName=FileHistory&FID=" & intFileID.ToString & "&FileName=" & Server.UrlEncode(strFileName) & "&.aspx"))
     End Sub
 End Class
