@@ -113,6 +113,11 @@ Partial Public Class Admin_TemplateBuilder
         Try
             ' The sort column is kept in Session so that paging and saving reuse it. A new sort
             ' always starts again at page 0.
+            If CStr(Session("SortExpression")) = e.SortExpression AndAlso Me.SortDirection = "ASC" Then
+                Me.SortDirection = "DESC"
+            Else
+                Me.SortDirection = "ASC"
+            End If
             Session("SortExpression") = e.SortExpression
             getDataList(Session("SortExpression"), 0, ddlUser.SelectedValue, ddlPasscard.SelectedValue)
         Catch ex As Exception
@@ -231,6 +236,7 @@ Partial Public Class Admin_TemplateBuilder
     Protected Sub ddlPageSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ddlPageSize.SelectedIndexChanged
         ' The selected value is a string and is converted to the integer PageSize.
         grdList.PageSize = ddlPageSize.SelectedValue
+        getDataList(Session("SortExpression"), 0, ddlUser.SelectedValue, ddlPasscard.SelectedValue)
     End Sub
 
 End Class
