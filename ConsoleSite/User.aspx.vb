@@ -228,7 +228,7 @@ Partial Class Admin_User
                     blC.trace(" RFOnlineAPI - ADD", boolDebug, strDebugLocation)
                     consoleBL.RFOnlineAPI("ADD", strRFOnlineAPI, strSigninUser, ConsolePassword.Text, EMail.Text, DisplayName.Text, "")
                 End If
-                If Session("CurrPassword") <> ConsolePassword.Text Then
+                If ConsolePassword.Text <> "" AndAlso Session("CurrPassword") <> ConsolePassword.Text Then
                     blC.trace(" RFOnlineAPI - CHANGE PASSWORD", boolDebug, strDebugLocation)
                     consoleBL.RFOnlineAPI("CHANGE PASSWORD", strRFOnlineAPI, "", ConsolePassword.Text, "", "", Session("CurrPassword"))
                 End If
@@ -639,11 +639,11 @@ Partial Class Admin_User
 
     Protected Sub grdList_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles grdList.PageIndexChanging
         lblInfo.Text = ""
-        getDataList(Session("SortExpression"), e.NewPageIndex)
+        getDataList(Session("SortExpression"), e.NewPageIndex, FilterList.Text)
     End Sub
     Protected Sub grdList_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs) Handles grdList.Sorting
         Session("SortExpression") = e.SortExpression.ToString()
-        getDataList(Session("SortExpression"), 0)
+        getDataList(Session("SortExpression"), 0, FilterList.Text)
     End Sub
 
     Protected Sub btnRFFileMoveRight_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRFFileMoveRight.Click
@@ -693,7 +693,7 @@ Partial Class Admin_User
     End Function
     Protected Sub ddlPageSize_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ddlPageSize.SelectedIndexChanged
         grdList.PageSize = ddlPageSize.SelectedValue
-        getDataList(Session("SortExpression"), 0)
+        getDataList(Session("SortExpression"), 0, FilterList.Text)
     End Sub
 
 End Class
