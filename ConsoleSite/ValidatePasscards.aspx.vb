@@ -13,6 +13,7 @@ Public Class Admin_ValidatePasscards
     Dim bl As New JALVIRIOConsoleBL
     Dim blC As New JALVIRIOCommon
     Dim strErr As String = ""
+    Private Shared ReadOnly validationFileLock As New Object
 
     Protected ReadOnly Property Profile() As System.Web.Profile.DefaultProfile
         Get
@@ -47,6 +48,7 @@ Public Class Admin_ValidatePasscards
         serverFilePath = dsComp.Tables(0).Rows(0).Item("RFServerFilePath")
         serverMP = dsComp.Tables(0).Rows(0).Item("RFServerMP")
 
+        SyncLock validationFileLock
         'Clean earlier passcard file (if it exists)
         If My.Computer.FileSystem.FileExists(listFile) Then My.Computer.FileSystem.DeleteFile(listFile)
 
@@ -89,6 +91,7 @@ Public Class Admin_ValidatePasscards
         If Not My.Computer.FileSystem.FileExists(listFile) Then My.Computer.FileSystem.WriteAllText(listFile, "ERROR: Could not read any files!" & vbCrLf, True)
 
         boxResults.Text = My.Computer.FileSystem.ReadAllText(listFile)
+        End SyncLock
         pnlResults.Visible = True
 
     End Sub
