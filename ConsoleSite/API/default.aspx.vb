@@ -42,10 +42,9 @@ Partial Public Class API_default
                         ' The row's filter is checked against the caller's IP address.
                         If cGS.ProccessFilter(dr("Filter").ToString, Context.Request.UserHostAddress) Then
                             tmpCmd = dr("Command").ToString
-                            ' Keeps only the text after "/sync" (5 characters), so "x /sync /a"
-                            ' becomes " /a". With no "/sync", InStr gives 0 and the first four
-                            ' characters are dropped.
-                            tmpCmd = " " & Mid(dr("Command").ToString, InStr(dr("Command").ToString, "/sync") + 5)
+                            ' Keeps only the text after the job's action, "/sync" (5 characters)
+                            ' or "/analyze" (8), so "x /sync /a" becomes " /a".
+                            If InStr(tmpCmd, "/sync") > 0 Then tmpCmd = " " & Mid(tmpCmd, InStr(tmpCmd, "/sync") + 5) Else tmpCmd = " " & Mid(tmpCmd, InStr(tmpCmd, "/analyze") + 8)
                             retString = retString & "job """ & dr("JID").ToString() & ":" & dr("JobName").ToString() & """ " & tmpCmd & " /create-if-not-found=yes " & vbCrLf
                             ' Each listed job gets state 1 with a fresh GUID.
                             s_jalvirio.updGSStatus(cGS.drUser.Item("UID").ToString, dr("JID").ToString, cGS.intCID, 1, Guid.NewGuid.ToString(), boolDebugMode, strDebugLocation)
