@@ -96,7 +96,9 @@ Partial Public Class Wizard
          If deChild.SchemaClassName = "IIsWebServer" AndAlso deChild.Properties("ServerComment").Item(0).ToString = strWebsiteName Then
             rtn = deChild.Name
          End If
+         deChild.Dispose()
       Next
+      de.Dispose()
       trace("  strWebsiteID: " & rtn, boolDebug, strDebugLocation)
 
       Return rtn
@@ -207,7 +209,7 @@ Partial Public Class Wizard
    Private Sub deleteAppPool(ByVal strAppPool As String)
       trace(" deleteAppPool - strAppPool: " & strAppPool, boolDebug, strDebugLocation)
       Using manager As New ServerManager
-         For Each site As Microsoft.Web.Administration.Site In manager.Sites
+         For Each site As Microsoft.Web.Administration.Site In manager.Sites.ToList()
             trace("  Website: " & site.Name, boolDebug, strDebugLocation)
 
             Dim apps = site.Applications
@@ -218,8 +220,6 @@ Partial Public Class Wizard
             If apps.All(Function(a) a.ApplicationPoolName.ToLower = strAppPool.ToLower) AndAlso apps.Any Then
                trace("  Website.Delete", boolDebug, strDebugLocation)
                site.Delete()
-
-               manager.CommitChanges()
             End If
          Next
 
@@ -228,9 +228,9 @@ Partial Public Class Wizard
          If appPool IsNot Nothing Then
             trace("  AppPool.Delete", boolDebug, strDebugLocation)
             appPool.Delete()
-
-            manager.CommitChanges()
          End If
+
+         manager.CommitChanges()
 
       End Using
    End Sub
@@ -354,7 +354,7 @@ Partial Public Class Wizard
    End Function
 
    Function IsPathAURL(ByVal sPath As String) As Boolean
-      Return IsUri(sPath)
+      Return IsUri(sPath) AndAlso Uri.IsWellFormedUriString(sPath, UriKind.Absolute)
    End Function
 
 #End Region

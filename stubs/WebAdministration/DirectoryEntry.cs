@@ -39,7 +39,7 @@ namespace System.DirectoryServices
         }
     }
 
-    public class DirectoryEntry : IEnumerable
+    public class DirectoryEntry : IEnumerable, IDisposable
     {
         readonly string[] segments;
 
@@ -116,6 +116,11 @@ namespace System.DirectoryServices
         public IEnumerator GetEnumerator()
         {
             return Children.GetEnumerator();
+        }
+
+        /// <summary>An entry holds no handle here: the store is read and written as each member runs.</summary>
+        public void Dispose()
+        {
         }
     }
 }
