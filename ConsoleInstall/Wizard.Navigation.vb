@@ -139,16 +139,14 @@ Inherits System.Windows.Forms.Form
         Try
             boolCancelTabChange = False
             tabNavigation("Previous")
-            boolCancelTabChange = True
-        Catch ex As Exception : strErr += vbNewLine + ex.Message : Finally : displayErr() : End Try
+        Catch ex As Exception : strErr += vbNewLine + ex.Message : Finally : boolCancelTabChange = True : displayErr() : End Try
     End Sub
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         strErr = ""
         Try
             boolCancelTabChange = False
             tabNavigation("Next")
-            boolCancelTabChange = True
-        Catch ex As Exception : strErr += vbNewLine + ex.Message : Finally : displayErr() : End Try
+        Catch ex As Exception : strErr += vbNewLine + ex.Message : Finally : boolCancelTabChange = True : displayErr() : End Try
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         strErr = ""
