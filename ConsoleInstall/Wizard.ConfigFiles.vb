@@ -187,10 +187,10 @@ Partial Public Class Wizard
                 For Each oXmlNode In oXmlNodeList
                     If oXmlNodeList.Count = 1 Then
                         For Each node In oXmlNode.ChildNodes
-                            ' And evaluates both operands, so every child element here needs a
-                            ' name attribute, not only the add elements. Only the provider named
+                            ' AndAlso reads the name attribute only on add elements, so other
+                            ' children are skipped. Only the provider named
                             ' MembershipProvider is changed.
-                            If node.Name = "add" And node.Attributes.GetNamedItem("name").Value = "MembershipProvider" Then
+                            If node.Name = "add" AndAlso node.Attributes.GetNamedItem("name").Value = "MembershipProvider" Then
                                 node.Attributes.GetNamedItem("connectionUsername").Value = txtADUserName.Text
                                 node.Attributes.GetNamedItem("connectionPassword").Value = txtADPassword.Text
                                 ' The password is masked in the trace; the user name is written as
