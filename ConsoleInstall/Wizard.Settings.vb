@@ -50,26 +50,29 @@ Partial Public Class Wizard
 
         trace(" saveSettings", boolDebug, strDebugLocation)
 
+        Dim baseKey As Microsoft.Win32.RegistryKey
+        ' getSettings picks the registry view the same way; both must agree or the values written
+        ' here won't be read back.
+        If Environment.Is64BitOperatingSystem Then
+            baseKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry64)
+        Else
+            baseKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32)
+        End If
+
         ' The whole key is removed first, so values no longer written here don't survive from an
         ' older install. A missing key is ignored, and any other failure is swallowed so the
         ' rewrite still goes ahead.
         Try
-            My.Computer.Registry.LocalMachine.DeleteSubKey(strMainKey, False)
+            baseKey.DeleteSubKey(strMainKey, False)
         Catch ex As Exception
         End Try
 
 
         'Save the setting in the registry at the end of install
-        Dim regKey As Microsoft.Win32.RegistryKey
+        Dim regKey As Microsoft.Win32.RegistryKey = Nothing
 
-        My.Computer.Registry.LocalMachine.CreateSubKey(strMainKey)
-        ' getSettings picks the registry view the same way; both must agree or the values written
-        ' here won't be read back.
-        If Environment.Is64BitOperatingSystem Then
-            regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry64).OpenSubKey(strMainKey, True)
-        Else
-            regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32).OpenSubKey(strMainKey, True)
-        End If
+        Try
+        regKey = baseKey.CreateSubKey(strMainKey)
 
         regKey.SetValue("LatestVersionInstalled", strVersion)
         ' Boolean values are written as REG_SZ "True"/"False", and text boxes as REG_SZ, so every
@@ -106,7 +109,10 @@ Partial Public Class Wizard
         regKey.SetValue("SMTPUserName", txtSMTPUserName.Text)
         regKey.SetValue("SMTPPassword", txtSMTPPassword.Text)
 
-        regKey.Close()
+        Finally
+            If regKey IsNot Nothing Then regKey.Close()
+            baseKey.Close()
+        End Try
 
     End Sub
 
@@ -126,7 +132,8 @@ Partial Public Class Wizard
         Dim strMainKey As String = "SOFTWARE\Valrabex Systems\JALVIRIOConsole\ServerInstall"
 
         'get data from registry
-        Dim regKey As Microsoft.Win32.RegistryKey
+        Dim regKey As Microsoft.Win32.RegistryKey = Nothing
+        Dim baseKey As Microsoft.Win32.RegistryKey = Nothing
         Dim fdialog As New OpenFileDialog
 
         trace(" getSettings", boolDebug, strDebugLocation)
@@ -137,10 +144,11 @@ Partial Public Class Wizard
         Try
             'getting the settings from the registry
             If Environment.Is64BitOperatingSystem Then
-                regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry64).OpenSubKey(strMainKey, False)
+                baseKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry64)
             Else
-                regKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32).OpenSubKey(strMainKey, False)
+                baseKey = Microsoft.Win32.RegistryKey.OpenBaseKey(Microsoft.Win32.RegistryHive.LocalMachine, Microsoft.Win32.RegistryView.Registry32)
             End If
+            regKey = baseKey.OpenSubKey(strMainKey, False)
 
             strLatestVersionInstalled = regKey.GetValue("LatestVersionInstalled")
             ' Booleans were saved as the text "True" or "False", so the text converts back; an
@@ -160,7 +168,7 @@ Partial Public Class Wizard
             intRFDebugMode = nz(regKey.GetValue("RFDebugMode"), 0)
             ' A stored "RFService\" is read as "Service\"; any other value is kept as is.
             strRFDebugLocation = IIf(regKey.GetValue("RFDebugLocation") = "RFService\", "Service\", regKey.GetValue("RFDebugLocation"))
-            intCPUThrottle = regKey.GetValue("CPUThrottle")
+            intCPUThrottle = nz(regKey.GetValue("CPUThrottle"), 300)
             strRFOnlineAPI = regKey.GetValue("RFOnlineAPI")
             strLiceFileLoc = regKey.GetValue("LiceFileLoc")
             intProcessBundle = nz(regKey.GetValue("ProcessBundle"), 10)
@@ -182,7 +190,11 @@ Partial Public Class Wizard
             strSettingsType = "Registry"
 
         Catch ex As Exception
-
+            trace(" getSettings - registry read error: " & ex.Message, boolDebug, strDebugLocation)
+            strLatestVersionInstalled = ""
+        Finally
+            If regKey IsNot Nothing Then regKey.Close()
+            If baseKey IsNot Nothing Then baseKey.Close()
         End Try
 
         ' A missing version is the signal to fall back: first a config file next to the debug
@@ -194,7 +206,7 @@ Partial Public Class Wizard
                 'Open an existing config file
                 With fdialog
                     .Title = "Select your previous Config file"
-                    .InitialDirectory = 17
+                    .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyComputer)
                     .Filter = "config files (*.config)|*.config|All files (*.*)|*.*"
                     .FilterIndex = 1
                     ' Restores the process's current directory after the dialog closes, so
