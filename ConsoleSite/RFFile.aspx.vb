@@ -159,8 +159,8 @@ Partial Public Class Admin_RFFile
     Protected Sub btnRemoveFile_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnRemoveFile.Click
         ' The server file is deleted only for a plain name that exists. The record is revoked
         ' either way.
-        If IsPlainFileName(FileName.Text) AndAlso File.Exists(GetDefaultDirectory & FileName.Text) Then
-            File.Delete(GetDefaultDirectory & FileName.Text)
+        If IsPlainFileName(FileName.Text) AndAlso File.Exists(blC.updateFolderName(GetDefaultDirectory) & FileName.Text) Then
+            File.Delete(blC.updateFolderName(GetDefaultDirectory) & FileName.Text)
         End If
         DeleteRecord()
         lblInfo.Text = "RoboForm File '" & FileName.Text & "' has been removed from the Server and Revoked."
