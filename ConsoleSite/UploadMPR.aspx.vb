@@ -31,14 +31,14 @@ Public Class Admin_UploadMPR
             ' Expects at least one company row; an empty result throws here and goes to the Catch.
             strFolder = objJalvirioCompany.Tables(0).Rows(0).Item("RFMPRPath").ToString()
 
-            strFileName = Me.UploadENC.PostedFile.FileName
+            strFileName = Replace(Me.UploadENC.PostedFile.FileName, "/", "\")
             intLengthFname = InStr(strFileName, "\")
             ' Get Debug info from webconfig
             boolDebug = CBool(System.Configuration.ConfigurationManager.AppSettings("DebugMode"))
             strDebugLocation = System.Configuration.ConfigurationManager.AppSettings("DebugLocation")
 
-            ' Keeps only the text after the last backslash, because some browsers send the full
-            ' client path; "C:\a\b.zip" becomes "b.zip". Names without a backslash pass unchanged.
+            ' Keeps only the text after the last backslash or forward slash, because some browsers
+            ' send the full client path; "C:\a\b.zip" becomes "b.zip". Names without one pass unchanged.
             While (intLengthFname > 0)
                 strFileName = Mid(strFileName, intLengthFname + 1)
                 intLengthFname = InStr(strFileName, "\")
