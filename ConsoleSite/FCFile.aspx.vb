@@ -470,7 +470,7 @@ Partial Public Class Admin_FCFile
 
         Try
             lblInfo.Text = ""
-            getDataList(Session("SortExpression"), e.NewPageIndex)
+            getDataList(Session("SortExpression"), e.NewPageIndex, FilterList.Text)
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
         Finally
@@ -488,7 +488,7 @@ Partial Public Class Admin_FCFile
 
         Try
             Session("SortExpression") = e.SortExpression
-            getDataList(Session("SortExpression"), 0)
+            getDataList(Session("SortExpression"), 0, FilterList.Text)
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
         Finally
@@ -530,7 +530,7 @@ Partial Public Class Admin_FCFile
         ' The new size is applied before rebinding, and the list goes back to page 0 so the index
         ' stays within the new page count.
         grdList.PageSize = CInt(ddlPageSize.SelectedValue)
-        getDataList(Session("SortExpression"), 0)
+        getDataList(Session("SortExpression"), 0, FilterList.Text)
 
     End Sub
 End Class

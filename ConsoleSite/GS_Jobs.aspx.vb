@@ -190,7 +190,7 @@ Partial Class Admin_GSJob
 
             'reset textbox from last possible record  
             lblInfo.Text = ""
-            getDataList(Session("SortExpression") , e.NewPageIndex)
+            getDataList(Session("SortExpression") , e.NewPageIndex, FilterList.Text)
 
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
@@ -207,7 +207,7 @@ Partial Class Admin_GSJob
         Try
 
             Session("SortExpression") = e.SortExpression
-            getDataList(Session("SortExpression") , 0)
+            getDataList(Session("SortExpression") , 0, FilterList.Text)
 
 
         Catch ex As Exception
@@ -453,7 +453,7 @@ Partial Class Admin_GSJob
 
     Protected Sub ddlPageSize_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ddlPageSize.SelectedIndexChanged
         grdList.PageSize = CInt(ddlPageSize.SelectedValue)
-        getDataList(Session("SortExpression") , 0)
+        getDataList(Session("SortExpression") , 0, FilterList.Text)
     End Sub
 
     Protected Sub btnGSCommand_Click(sender As Object, e As EventArgs) Handles btnGSCommand.Click

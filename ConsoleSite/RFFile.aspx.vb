@@ -375,7 +375,7 @@ Partial Public Class Admin_RFFile
         blC.trace(" Passcard - grdList_PageIndexChanging", boolDebug, strDebugLocation)
         Try
             lblInfo.Text = ""
-            getDataList(Session("SortExpression"), e.NewPageIndex)
+            getDataList(Session("SortExpression"), e.NewPageIndex, FilterList.Text)
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
         Finally
@@ -391,7 +391,7 @@ Partial Public Class Admin_RFFile
         blC.trace(" Passcard - grdList_Sorting", boolDebug, strDebugLocation)
         Try
             Session("SortExpression") = e.SortExpression
-            getDataList(Session("SortExpression"), 0)
+            getDataList(Session("SortExpression"), 0, FilterList.Text)
         Catch ex As Exception
             blC.ProcessUnhandledException(ex, strErr)
         Finally
@@ -481,6 +481,6 @@ Partial Public Class Admin_RFFile
     Protected Sub ddlPageSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ddlPageSize.SelectedIndexChanged
         ' Returns to page 0, since the old page index may exceed the new page count.
         grdList.PageSize = ddlPageSize.SelectedValue
-        getDataList(Session("SortExpression"), 0)
+        getDataList(Session("SortExpression"), 0, FilterList.Text)
     End Sub
 End Class
