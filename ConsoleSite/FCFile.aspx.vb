@@ -487,6 +487,11 @@ Partial Public Class Admin_FCFile
         blC.trace(" File Collaboration - grdList_Sorting", boolDebug, strDebugLocation)
 
         Try
+            If CStr(Session("SortExpression")) = e.SortExpression AndAlso Me.SortDirection = "ASC" Then
+                Me.SortDirection = "DESC"
+            Else
+                Me.SortDirection = "ASC"
+            End If
             Session("SortExpression") = e.SortExpression
             getDataList(Session("SortExpression"), 0, FilterList.Text)
         Catch ex As Exception

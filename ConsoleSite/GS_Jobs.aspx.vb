@@ -206,6 +206,11 @@ Partial Class Admin_GSJob
     Protected Sub jobList_Sort(sender As Object, e As GridViewSortEventArgs) Handles grdList.Sorting
         Try
 
+            If CStr(Session("SortExpression")) = e.SortExpression AndAlso Me.SortDirection = "ASC" Then
+                Me.SortDirection = "DESC"
+            Else
+                Me.SortDirection = "ASC"
+            End If
             Session("SortExpression") = e.SortExpression
             getDataList(Session("SortExpression") , 0, FilterList.Text)
 

@@ -345,6 +345,11 @@ Partial Public Class Admin_Group
 
     Protected Sub grdList_Sorting(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewSortEventArgs) Handles grdList.Sorting
         Try
+            If CStr(Session("SortExpression")) = e.SortExpression AndAlso Me.SortDirection = "ASC" Then
+                Me.SortDirection = "DESC"
+            Else
+                Me.SortDirection = "ASC"
+            End If
             Session("SortExpression") = e.SortExpression
             getDataList(Session("SortExpression"), 0, CStr(ViewState("ListFilter")))
         Catch ex As Exception

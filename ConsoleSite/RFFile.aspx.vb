@@ -390,6 +390,11 @@ Partial Public Class Admin_RFFile
         blC.trace(" ", boolDebug, strDebugLocation)
         blC.trace(" Passcard - grdList_Sorting", boolDebug, strDebugLocation)
         Try
+            If CStr(Session("SortExpression")) = e.SortExpression AndAlso Me.SortDirection = "ASC" Then
+                Me.SortDirection = "DESC"
+            Else
+                Me.SortDirection = "ASC"
+            End If
             Session("SortExpression") = e.SortExpression
             getDataList(Session("SortExpression"), 0, FilterList.Text)
         Catch ex As Exception

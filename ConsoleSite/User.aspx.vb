@@ -642,6 +642,11 @@ Partial Class Admin_User
         getDataList(Session("SortExpression"), e.NewPageIndex, FilterList.Text)
     End Sub
     Protected Sub grdList_Sorting(ByVal sender As Object, ByVal e As GridViewSortEventArgs) Handles grdList.Sorting
+        If CStr(Session("SortExpression")) = e.SortExpression AndAlso Me.SortDirection = "ASC" Then
+            Me.SortDirection = "DESC"
+        Else
+            Me.SortDirection = "ASC"
+        End If
         Session("SortExpression") = e.SortExpression.ToString()
         getDataList(Session("SortExpression"), 0, FilterList.Text)
     End Sub
