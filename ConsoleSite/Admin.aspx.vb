@@ -157,7 +157,7 @@ Partial Class Admin_Admin
         Dim dateReadMe As Date = File.GetLastWriteTimeUtc(Directory.GetParent(Directory.GetParent(AppDomain.CurrentDomain.BaseDirectory).ToString).ToString & "\ReadMe.txt")
 
         ' The release note stays visible for 7 days after ReadMe.txt was last written.
-        If DateAdd("d", 7, dateReadMe) >= Now Then
+        If DateAdd("d", 7, dateReadMe) >= DateTime.UtcNow Then
             lblReleaseNotes.Text = "<li> * New Release ( " & dateReadMe.ToString("d") & " ):" & buildLink("AdminPage", "Documentation") & "</li>"
             pnlInfo.Visible = True
         End If

@@ -272,7 +272,7 @@ Public Partial Class JALVIRIOConsoleNew
         ' GetLastWriteTimeUtc returns a 1601 date for a missing file, so no banner shows.
         ' Otherwise the banner shows for seven days after ReadMe.txt was written.
         Dim datTest As Date = System.IO.File.GetLastWriteTimeUtc(Directory.GetParent(Directory.GetParent(AppDomain.CurrentDomain.BaseDirectory).ToString()).ToString() & "\ReadMe.txt")
-        If DateAdd(DateInterval.Day, 7, datTest) >= Now Then
+        If DateAdd(DateInterval.Day, 7, datTest) >= DateTime.UtcNow Then
             lblReleaseNotes.Text = "<li> * New Release ( " & datTest.ToString("d") & " ):" & buildLink("AdminPage", "Documentation") & "</li>"
             pnlInfo.Visible = True
         End If
