@@ -199,8 +199,8 @@ Partial Public Class Admin_TemplateBuilder
     ''' </summary>
     Public Sub getDataList(ByVal SortExpression, ByVal PageIndex, ByVal UID, ByVal PID)
         lblInfo.Text = ""
-        Dim CALRAZO As BL.JALVIRIOConsoleBL = New BL.JALVIRIOConsoleBL()
-        grdList.DataSource = CALRAZO.getSortableData(Session("CID"), "TemplateBuilder", SortExpression, Me.SortDirection, UID, PID, "")
+        Dim BL As BL.JALVIRIOConsoleBL = New BL.JALVIRIOConsoleBL()
+        grdList.DataSource = BL.getSortableData(Session("CID"), "TemplateBuilder", SortExpression, Me.SortDirection, UID, PID, "")
         grdList.PageIndex = PageIndex
         grdList.DataBind()
         pnlList.Visible = True
