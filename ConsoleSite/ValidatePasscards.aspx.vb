@@ -32,7 +32,7 @@ Public Class Admin_ValidatePasscards
     ''' strength", and shows it in the results box.
     ''' </summary>
     Protected Sub validateFiles_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnValidate.Click
-        Dim rspsk As New ROBOFORMLib.RfPasscard
+        Dim passcard As New ROBOFORMLib.RfPasscard
         Dim i As Integer
         Dim ds, dsComp As DataSet
         Dim listFile, listFileAppend, listFileStart As String
@@ -60,7 +60,7 @@ Public Class Admin_ValidatePasscards
             Try
                 ' Any COMException while loading is recorded as a wrong master password, and that
                 ' file gets no strength check.
-                rspsk.LoadFromFile(serverFilePath & ds.Tables(0).Rows(i - 1).Item("FileName"), dsComp.Tables(0).Rows(0).Item("RFServerMP"))
+                passcard.LoadFromFile(serverFilePath & ds.Tables(0).Rows(i - 1).Item("FileName"), dsComp.Tables(0).Rows(0).Item("RFServerMP"))
             Catch ex As System.Runtime.InteropServices.COMException
                 My.Computer.FileSystem.WriteAllText(listFile, listFileAppend & ", WRONG_SERVER_MASTER_PW" & vbCrLf, True)
                 Continue For
@@ -70,7 +70,7 @@ Public Class Admin_ValidatePasscards
             listFileStart = listFileAppend
             'For each field that holds a password we check if it's a strong pw
             'The result is added to the check file
-            For Each fld As ROBOFORMLib.RfPasscardField In rspsk.Fields
+            For Each fld As ROBOFORMLib.RfPasscardField In passcard.Fields
                 ' Matching is case-sensitive. Each matching field appends its rating with no
                 ' separator, so two matching fields give e.g. "STRONGWEAK".
                 If fld.Name.ToString.Contains("password") Or fld.Name.ToString.Contains("_pass") Or fld.Name.ToString.Contains("pswrd") Then
