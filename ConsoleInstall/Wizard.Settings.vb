@@ -72,42 +72,42 @@ Partial Public Class Wizard
         Dim regKey As Microsoft.Win32.RegistryKey = Nothing
 
         Try
-        regKey = baseKey.CreateSubKey(strMainKey)
+            regKey = baseKey.CreateSubKey(strMainKey)
 
-        regKey.SetValue("LatestVersionInstalled", strVersion)
-        ' Boolean values are written as REG_SZ "True"/"False", and text boxes as REG_SZ, so every
-        ' value here reads back as a string.
-        regKey.SetValue("GalraTro", chkGalraTro.Checked)
-        regKey.SetValue("RoboForm", chkRoboForm.Checked)
-        regKey.SetValue("InstallLocation", txtFolder.Text)
-        regKey.SetValue("GSPolicySource", strGSPolicySource)
-        regKey.SetValue("CID", txtCID.Text)
-        regKey.SetValue("ServerName", ddlServerName.Text)
-        regKey.SetValue("DatabaseName", txtDatabaseName.Text)
-        regKey.SetValue("UserID", txtUserID.Text)
-        regKey.SetValue("Password", txtPassword.Text)
-        regKey.SetValue("TimerInterval", txtTimerInterval.Text)
-        regKey.SetValue("RFDebugMode", txtRFDebugMode.Text)
-        regKey.SetValue("RFDebugLocation", txtRFDebugLocation.Text)
-        regKey.SetValue("CPUThrottle", txtCPUThrottle.Text)
-        regKey.SetValue("RFOnlineAPI", txtRFOnlineAPI.Text)
-        regKey.SetValue("LiceFileLoc", txtLiceFileLoc.Text)
-        regKey.SetValue("ProcessBundle", txtProcessBundle.Text)
-        regKey.SetValue("ProcessLimit", txtProcessLimit.Text)
-        regKey.SetValue("Website", ddlWebsite.Text)
-        regKey.SetValue("AppPool", ddlAppPool.Text)
-        regKey.SetValue("WebDebugMode", txtWebDebugMode.Text)
-        regKey.SetValue("WebDebugLocation", txtWebDebugLocation.Text)
-        regKey.SetValue("GSOnlineAPI", txtGSOnlineAPI.Text)
-        ' FormatADServer is applied on save and on both read paths, so the stored and displayed
-        ' forms match.
-        regKey.SetValue("ADServer", FormatADServer(txtADServer.Text))
-        regKey.SetValue("ADUserName", txtADUserName.Text)
-        regKey.SetValue("ADPassword", txtADPassword.Text)
-        regKey.SetValue("SMTPFrom", txtSMTPFrom.Text)
-        regKey.SetValue("SMTPHost", txtSMTPHost.Text)
-        regKey.SetValue("SMTPUserName", txtSMTPUserName.Text)
-        regKey.SetValue("SMTPPassword", txtSMTPPassword.Text)
+            regKey.SetValue("LatestVersionInstalled", strVersion)
+            ' Boolean values are written as REG_SZ "True"/"False", and text boxes as REG_SZ, so every
+            ' value here reads back as a string.
+            regKey.SetValue("GalraTro", chkGalraTro.Checked)
+            regKey.SetValue("RoboForm", chkRoboForm.Checked)
+            regKey.SetValue("InstallLocation", txtFolder.Text)
+            regKey.SetValue("GSPolicySource", strGSPolicySource)
+            regKey.SetValue("CID", txtCID.Text)
+            regKey.SetValue("ServerName", ddlServerName.Text)
+            regKey.SetValue("DatabaseName", txtDatabaseName.Text)
+            regKey.SetValue("UserID", txtUserID.Text)
+            regKey.SetValue("Password", txtPassword.Text)
+            regKey.SetValue("TimerInterval", txtTimerInterval.Text)
+            regKey.SetValue("RFDebugMode", txtRFDebugMode.Text)
+            regKey.SetValue("RFDebugLocation", txtRFDebugLocation.Text)
+            regKey.SetValue("CPUThrottle", txtCPUThrottle.Text)
+            regKey.SetValue("RFOnlineAPI", txtRFOnlineAPI.Text)
+            regKey.SetValue("LiceFileLoc", txtLiceFileLoc.Text)
+            regKey.SetValue("ProcessBundle", txtProcessBundle.Text)
+            regKey.SetValue("ProcessLimit", txtProcessLimit.Text)
+            regKey.SetValue("Website", ddlWebsite.Text)
+            regKey.SetValue("AppPool", ddlAppPool.Text)
+            regKey.SetValue("WebDebugMode", txtWebDebugMode.Text)
+            regKey.SetValue("WebDebugLocation", txtWebDebugLocation.Text)
+            regKey.SetValue("GSOnlineAPI", txtGSOnlineAPI.Text)
+            ' FormatADServer is applied on save and on both read paths, so the stored and displayed
+            ' forms match.
+            regKey.SetValue("ADServer", FormatADServer(txtADServer.Text))
+            regKey.SetValue("ADUserName", txtADUserName.Text)
+            regKey.SetValue("ADPassword", txtADPassword.Text)
+            regKey.SetValue("SMTPFrom", txtSMTPFrom.Text)
+            regKey.SetValue("SMTPHost", txtSMTPHost.Text)
+            regKey.SetValue("SMTPUserName", txtSMTPUserName.Text)
+            regKey.SetValue("SMTPPassword", txtSMTPPassword.Text)
 
         Finally
             If regKey IsNot Nothing Then regKey.Close()
