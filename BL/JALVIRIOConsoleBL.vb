@@ -347,7 +347,7 @@ Public Class JALVIRIOConsoleBL
     End Function
 
     Public Function selRFFile_History(ByVal FID As Integer, ByVal CID As Integer, ByVal strFileName As String) As DataSet
-        Return da.Reports.GetRfFileHistoryReport(FID)
+        Return da.Reports.GetRfFileHistoryReport(FID, CID)
     End Function
 
     Public Function findDupRFFile(ByVal FID As Integer, ByVal CID As Integer, ByVal strFileName As String) As DataSet
@@ -537,7 +537,7 @@ Public Class JALVIRIOConsoleBL
             Case "GSJob"
                 table = selGSJob(0, CID, "").Tables(0) : strNameColumn = "JobName"
             Case "RFFile_History"
-                table = da.Reports.GetRfFileHistoryReport(CInt(strFilter)).Tables(0)
+                table = da.Reports.GetRfFileHistoryReport(CInt(strFilter), CID).Tables(0)
             Case "FCFile_History"
                 table = da.FCFile("History", CInt(strFilter), CID).Tables(0)
             Case "TemplateBuilder"

@@ -44,11 +44,12 @@ Public Class ReportBuilder
     End Function
 
     ''' <summary>
-    ''' Keyed by file id under parameter FID rather than by company.
+    ''' Keyed by file id under parameter FID, within the company CID.
     ''' </summary>
-    Public Function GetRfFileHistoryReport(fileId As Integer) As DataSet
+    Public Function GetRfFileHistoryReport(fileId As Integer, companyId As Integer) As DataSet
         Dim cmd As DbCommand = _db.GetStoredProcCommand("spReportRfFileHistory")
         _db.AddInParameter(cmd, "FID", DbType.[Int32], fileId)
+        _db.AddInParameter(cmd, "CID", DbType.[Int32], companyId)
 
         Return _db.ExecuteDataSet(cmd)
     End Function
@@ -56,6 +57,7 @@ Public Class ReportBuilder
     Public Function GetRfUserHistoryReport(userId As Integer, companyId As Integer) As DataSet
         Dim cmd As DbCommand = _db.GetStoredProcCommand("spReportRfUserHistory")
         _db.AddInParameter(cmd, "UID", DbType.[Int32], userId)
+        _db.AddInParameter(cmd, "CID", DbType.[Int32], companyId)
 
         Return _db.ExecuteDataSet(cmd)
     End Function

@@ -48,7 +48,7 @@ Partial Public Class Admin_ReportSimple
 
         Select Case rptToRun
             Case "FileHistory"
-                Dim data = dataAccess.Reports.GetRfFileHistoryReport(Request.QueryString("FID"))
+                Dim data = dataAccess.Reports.GetRfFileHistoryReport(Request.QueryString("FID"), cid)
                 BuildReportView(data, "Roboform file history", Server.HtmlEncode(Request.QueryString("FileName")))
 
             Case "UserHistory"

@@ -52,7 +52,7 @@ Partial Public Class ReportViewer
                 BuildReportView(da.Reports.GetRfFilesReport(CID), "RoboForm Files", "Active")
 
             Case "FileHistory"
-                BuildReportView(da.Reports.GetRfFileHistoryReport(CInt(Request.QueryString("FID"))), "Roboform File History", Request.QueryString("FileName"))
+                BuildReportView(da.Reports.GetRfFileHistoryReport(CInt(Request.QueryString("FID")), CID), "Roboform File History", Request.QueryString("FileName"))
 
             Case "GsUser"
                 BuildReportView(da.Reports.GetGsUsersReport(CID), "GalraTro Users", "Active Users")

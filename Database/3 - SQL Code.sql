@@ -753,18 +753,18 @@ CREATE PROCEDURE spReportRfGroups(IN CID INT)
     FROM JALVIRIOGroup g WHERE g.CID = CID AND g.DeletedDate IS NULL ORDER BY g.GroupName;
 
 DROP PROCEDURE IF EXISTS spReportRfFileHistory;
-CREATE PROCEDURE spReportRfFileHistory(IN FID INT)
+CREATE PROCEDURE spReportRfFileHistory(IN FID INT, IN CID INT)
     SELECT u.UserName AS `User`, f.FileName AS `File`, d.FileDate AS `File Date`, d.DistributionDate AS Distributed,
         d.Creator, d.OneTime AS `One Time`, d.Revoke, d.Used
     FROM RFDistribution d JOIN JALVIRIOUser u ON u.UID = d.UID JOIN RFFile f ON f.FID = d.FID
-    WHERE d.FID = FID ORDER BY d.DistributionDate DESC, d.RFDID DESC;
+    WHERE d.FID = FID AND f.CID = CID ORDER BY d.DistributionDate DESC, d.RFDID DESC;
 
 DROP PROCEDURE IF EXISTS spReportRfUserHistory;
-CREATE PROCEDURE spReportRfUserHistory(IN UID INT)
+CREATE PROCEDURE spReportRfUserHistory(IN UID INT, IN CID INT)
     SELECT f.FileName AS `File`, u.UserName AS `User`, d.FileDate AS `File Date`, d.DistributionDate AS Distributed,
         d.Creator, d.OneTime AS `One Time`, d.Revoke, d.Used
     FROM RFDistribution d JOIN JALVIRIOUser u ON u.UID = d.UID JOIN RFFile f ON f.FID = d.FID
-    WHERE d.UID = UID ORDER BY d.DistributionDate DESC, d.RFDID DESC;
+    WHERE d.UID = UID AND u.CID = CID ORDER BY d.DistributionDate DESC, d.RFDID DESC;
 
 -- The dashboard charts (PlotDataAcessor): each row is one point, label first.
 DROP PROCEDURE IF EXISTS spDashboardGsJobsRunCountByDays;

@@ -28,6 +28,22 @@ Public Class ReportsTests
         Assert.Contains("Currently Running", runs.Text)
         Assert.DoesNotContain("<td>", runs.Html.Substring(runs.Html.IndexOf("JobStatusValue")).Split({"</table>"}, StringSplitOptions.None)(0))
         Assert.Contains("This report is not yet configured", runs.Get("Admin/ReportViewer.aspx?rptName=Nothing&.aspx").Text)
+
+        ' A file or user of another company, named in the address, shows no history here.
+        Using connection As New MySqlConnector.MySqlConnection(Configuration.ConfigurationManager.ConnectionStrings("JALVIRIO").ConnectionString)
+            connection.Open()
+            Call New MySqlConnector.MySqlCommand("INSERT IGNORE INTO Company (CID, CompanyName) VALUES (2, 'Other Tenant')", connection).ExecuteNonQuery()
+        End Using
+        Dim bl As New BL.JALVIRIOConsoleBL
+        bl.updJALVIRIOUser(0, 2, "tenant2", "Tenant Two", "tenant2@other.test", "Tenant2", "", "", "", "", "", "", "", "", "", "", 0)
+        bl.updRFFile(0, 2, "/tmp/", "tenant2.rfp", "", "", "", "", "")
+        Dim uid As Integer = bl.selJALVIRIOUser(0, 2, "tenant2").Tables(0).Rows(0)("UID")
+        Dim fid As Integer = bl.findDupRFFile(0, 2, "tenant2.rfp").Tables(0).Rows(0)("FID")
+        Call New BL.DataAccess().RFDistribution("INSERT", uid, fid)
+        Assert.Equal(1, bl.selRFFile_History(fid, 2, "").Tables(0).Rows.Count)
+        Assert.DoesNotContain("tenant2", runs.Get("Admin/ReportViewer.aspx?rptName=FileHistory&FID=" & fid & "&.aspx").Html)
+        Assert.DoesNotContain("tenant2", runs.Get("Admin/reports/JALVIRIOReportSimple.aspx?rptName=FileHistory&FID=" & fid).Html)
+        Assert.DoesNotContain("tenant2", runs.Get("Admin/reports/JALVIRIOReportSimple.aspx?rptName=UserHistory&UID=" & uid).Html)
     End Sub
 
     <Fact>
