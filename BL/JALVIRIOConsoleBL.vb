@@ -165,10 +165,15 @@ Public Class JALVIRIOConsoleBL
         Return da.JALVIRIOCompany("SELECT", CID)
     End Function
 
-    ''' <summary>Saves the company's settings; EnableADLink, which the settings pages don't show, keeps its value.</summary>
+    ''' <summary>Saves the company's settings; EnableADLink, which the settings pages don't show, keeps its value, and so does
+    ''' a password left empty, as the pages never send the stored ones back.</summary>
     Public Sub updJALVIRIOCompany(ByVal CID As Integer, ByVal CompanyName As String, ByVal DomainName As String, ByVal RFLicCount As Integer, ByVal RFAllowNoEnc As Boolean, ByVal RFMPRPath As String, ByVal RFPVTPath As String, ByVal RFPVTPass As String, ByVal RFServerFilePath As String, ByVal RFServerMP As String, ByVal RFProcessedDate As String, ByVal GSLicCount As Integer, ByVal DeletedDate As String, ByVal DistArchive As Integer, ByVal ATID As Integer, ByVal TimeZone As String, ByVal OverwriteFiles As Integer, ByVal CheckDeviceName As Boolean, ByVal SendEmail As Boolean, ByVal FCCommand As String, ByVal NumRetry As Integer, ByVal BackupCount As Integer)
         Dim current As DataTable = selJALVIRIOCompany(CID).Tables(0)
         Dim boolEnableADLink As Boolean = current.Rows.Count > 0 AndAlso CBool(current.Rows(0)("EnableADLink"))
+        If current.Rows.Count > 0 Then
+            RFPVTPass = blC.nz(RFPVTPass, current.Rows(0)("RFPVTPass"))
+            RFServerMP = blC.nz(RFServerMP, current.Rows(0)("RFServerMP"))
+        End If
         da.JALVIRIOCompany("UPDATE", CID, CompanyName, DomainName, RFLicCount, RFAllowNoEnc, RFMPRPath, RFPVTPath, RFPVTPass, RFServerFilePath, RFServerMP, blC.nz(RFProcessedDate, ""), GSLicCount, DeletedDate, DistArchive, ATID, TimeZone, Math.Abs(OverwriteFiles), CheckDeviceName, SendEmail, FCCommand, NumRetry, BackupCount, boolEnableADLink)
     End Sub
 

@@ -109,6 +109,7 @@ Partial Class Admin_Company
         txtRFFileName.Text = ""
         Dim currComp As DataRow = bl.selJALVIRIOCompany(Session("CID")).Tables(0).Rows(0)
         Dim currPub As String = currComp("RFServerMP").ToString
+        RFServerMP.Text = blC.nz(RFServerMP.Text, currPub)
         Dim filePath As String = blC.updateFolderName(currComp("RFServerFilePath").ToString)
 
         Dim currFiles As DataTable = bl.selRFFile(0, Session("CID"), "").Tables(0)
@@ -233,9 +234,9 @@ Partial Class Admin_Company
         ddlRFAllowNoEnc.SelectedValue = blC.nz(currComp("RFAllowNoEnc").ToString, "False")
         RFMPRPath.Text = currComp("RFMPRPath").ToString
         RFPVTPath.Text = currComp("RFPVTPath").ToString
-        RFPVTPass.Attributes.Add("Value", currComp("RFPVTPass").ToString)
+        RFPVTPass.Text = currComp("RFPVTPass").ToString
         RFServerFilePath.Text = currComp("RFServerFilePath").ToString
-        RFServerMP.Attributes.Add("Value", currComp("RFServerMP").ToString)
+        RFServerMP.Text = currComp("RFServerMP").ToString
         DistArchive.Text = currComp("DistArchive").ToString
         bl.loadChildObject(Session("CID"), ddlAuthType, "AuthType", CInt(currComp("ATID").ToString), "")
         Dim strOnlineAPI As String = ConfigurationManager.AppSettings("GSOnlineAPI")
@@ -285,12 +286,12 @@ Partial Class Admin_Company
             lblRFServerFilePathValid.ForeColor = Drawing.Color.Red
         End If
 
-        lblRFPVTPassValid.Text = bl.VerifyInfo("Password", RFPVTPass.Attributes("Value"), "")
+        lblRFPVTPassValid.Text = bl.VerifyInfo("Password", RFPVTPass.Text, "")
         If lblRFPVTPassValid.Text <> "Verified" Then
             lblRFPVTPassValid.ForeColor = Drawing.Color.Red
         End If
 
-        lblRFServerMPValid.Text = bl.VerifyInfo("Password", RFServerMP.Attributes("Value"), "")
+        lblRFServerMPValid.Text = bl.VerifyInfo("Password", RFServerMP.Text, "")
         If lblRFServerMPValid.Text <> "Verified" Then
             lblRFServerMPValid.ForeColor = Drawing.Color.Red
         End If

@@ -59,11 +59,11 @@ namespace Web.app
             if (this.lblRFServerFilePathValid.Text != "Verified") this.lblRFServerFilePathValid.ForeColor = System.Drawing.Color.Red;
 
             this.lblRFPVTPassValid.ForeColor = System.Drawing.Color.Blue;
-            this.lblRFPVTPassValid.Text = bl.VerifyInfo("Password", this.RFPVTPass.Attributes["Value"], "");
+            this.lblRFPVTPassValid.Text = bl.VerifyInfo("Password", this.RFPVTPass.Text, "");
             if (this.lblRFPVTPassValid.Text != "Verified") this.lblRFPVTPassValid.ForeColor = System.Drawing.Color.Red;
 
             this.lblRFServerMPValid.ForeColor = System.Drawing.Color.Blue;
-            this.lblRFServerMPValid.Text = bl.VerifyInfo("Password", this.RFServerMP.Attributes["Value"], "");
+            this.lblRFServerMPValid.Text = bl.VerifyInfo("Password", this.RFServerMP.Text, "");
             if (this.lblRFServerMPValid.Text != "Verified") this.lblRFServerMPValid.ForeColor = System.Drawing.Color.Red;
 
         }
@@ -118,9 +118,9 @@ namespace Web.app
             this.ddlRFAllowNoEnc.SelectedValue = blC.nz(currComp["RFAllowNoEnc"].ToString(), "False");
             this.RFMPRPath.Text = currComp["RFMPRPath"].ToString();
             this.RFPVTPath.Text = currComp["RFPVTPath"].ToString();
-            this.RFPVTPass.Attributes.Add("Value",currComp["RFPVTPass"].ToString());
+            this.RFPVTPass.Text = currComp["RFPVTPass"].ToString();
             this.RFServerFilePath.Text = currComp["RFServerFilePath"].ToString();
-            this.RFServerMP.Attributes.Add("Value", currComp["RFServerMP"].ToString());
+            this.RFServerMP.Text = currComp["RFServerMP"].ToString();
             this.OverwriteFiles.Checked = (currComp["OverwriteFiles"].ToString() == "1" ? true : false);
 
             this.VerifyValues();

@@ -21,10 +21,16 @@ Public Class AdminPagesTests
 
     <Fact>
     Public Sub CompanySettingsAreSavedAndTheDirectoryAndMailAreTested()
+        Dim bl As New BL.JALVIRIOConsoleBL
+        Dim stored As DataRow = bl.selJALVIRIOCompany(1).Tables(0).Rows(0)
+        bl.updJALVIRIOCompany(1, stored("CompanyName"), stored("DomainName"), 0, False, stored("RFMPRPath"), stored("RFPVTPath"), "PvtSecret9", stored("RFServerFilePath"), "", "", 0, "", 30, 1, stored("TimeZone"), 0, True, True, "", 0, 0)
         Dim company As SiteSession = Admin("Company.aspx")
+        ' The stored passwords are neither sent in the page nor lost when it is saved without them.
+        Assert.DoesNotContain("PvtSecret9", Encoding.UTF8.GetString(Convert.FromBase64String(RegularExpressions.Regex.Match(company.Html, "id=""__VIEWSTATE"" value=""([^""]*)""").Groups(1).Value)))
         company.Post("btnSave", "DistArchive", "45")
         Assert.Contains("has been saved", company.Text)
-        Assert.Equal(45, New BL.JALVIRIOConsoleBL().selJALVIRIOCompany(1).Tables(0).Rows(0)("DistArchive"))
+        Assert.Equal(45, bl.selJALVIRIOCompany(1).Tables(0).Rows(0)("DistArchive"))
+        Assert.Equal("PvtSecret9", bl.selJALVIRIOCompany(1).Tables(0).Rows(0)("RFPVTPass"))
         company.Post("btnSave", "DistArchive", "400")
         Assert.Contains("Disribution Archive Days must be an integer value between 1 and 365.", company.Text)
         company.Post("btnTestAD", "txtConnectionUserName", "jsmith@valrabex.test", "txtConnectionPassword", "Smith2026")
