@@ -229,9 +229,7 @@ public class commandLineData
         tixConversion.Rows.Add(new object[] { "AutoResolveConflicts", "0", "no" });
         tixConversion.Rows.Add(new object[] { "AutoResolveConflicts", "1", "left" });
         tixConversion.Rows.Add(new object[] { "AutoResolveConflicts", "2", "right" });
-        // This row repeats code "2" for AutoResolveConflicts, so a lookup by key and code returns
-        // two rows here.
-        tixConversion.Rows.Add(new object[] { "AutoResolveConflicts", "2", "newer" });
+        tixConversion.Rows.Add(new object[] { "AutoResolveConflicts", "3", "newer" });
 
         tixConversion.Rows.Add(new object[] { "LinksOption", "0", "ignore" });
         tixConversion.Rows.Add(new object[] { "LinksOption", "1", "copy-asis" });

@@ -9,7 +9,7 @@ Public Class GalraTroTests
         "[Job]", "Name=Docs to FTP", "Url1=file:///home/docs", "Url2=ftp://files.example/docs", "UserID2=bob",
         "Direction=1", "ExcludeHidden=0", "FiltersExcluded=*.tmp|*.bak", "TimerIntervalHours=1", "TimerIntervalMinutes=30",
         "[Job]", "Name=Photos", "Url1=file:///home/photos", "Direction=7", "Colour=blue",
-        "[Job]", "Name=Reports", "Url1=file:///home/reports", "PostAnalyzeScriptOrEmail=ops@example.com", "CompareExtendedAttrs=1"))
+        "[Job]", "Name=Reports", "Url1=file:///home/reports", "PostAnalyzeScriptOrEmail=ops@example.com", "CompareExtendedAttrs=1", "AutoResolveConflicts=3"))
 
     <Fact>
     Public Sub TheBuilderParsesACommandBackIntoItsFormAndBuildsItAgain()
@@ -69,7 +69,7 @@ Public Class GalraTroTests
         Assert.Contains("Unknown value for Direction: 7", parser.Html)
         Assert.Contains("Unknown key: Colour", parser.Html)
         parser.Change("ddlJob", "2")
-        Assert.Contains("/post-analyze-action=&quot;ops@example.com&quot; /compare-ext-attrs=yes", parser.Html)
+        Assert.Contains("/post-analyze-action=&quot;ops@example.com&quot; /compare-ext-attrs=yes /autoresolve=newer", parser.Html)
         Assert.Contains("No Parse Errors Detected!", parser.Html)
         Assert.Contains("<option value=""default"">Select a job</option>", New SiteSession().Get("FileParser.aspx").Upload("btnUpload", "Uploader", "empty.tix", Encoding.UTF8.GetBytes("Name=x")).Html)
     End Sub
