@@ -72,7 +72,13 @@ Partial Public Class Wizard
         Dim regKey As Microsoft.Win32.RegistryKey = Nothing
 
         Try
-            regKey = baseKey.CreateSubKey(strMainKey)
+            ' The key holds the passwords below, so only administrators and the system may open it.
+            Dim regSecurity As New Security.AccessControl.RegistrySecurity
+            regSecurity.SetAccessRuleProtection(True, False)
+            For Each sid As Security.Principal.WellKnownSidType In {Security.Principal.WellKnownSidType.BuiltinAdministratorsSid, Security.Principal.WellKnownSidType.LocalSystemSid}
+                regSecurity.AddAccessRule(New Security.AccessControl.RegistryAccessRule(New Security.Principal.SecurityIdentifier(sid, Nothing), Security.AccessControl.RegistryRights.FullControl, Security.AccessControl.InheritanceFlags.ContainerInherit, Security.AccessControl.PropagationFlags.None, Security.AccessControl.AccessControlType.Allow))
+            Next
+            regKey = baseKey.CreateSubKey(strMainKey, Microsoft.Win32.RegistryKeyPermissionCheck.Default, regSecurity)
 
             regKey.SetValue("LatestVersionInstalled", strVersion)
             ' Boolean values are written as REG_SZ "True"/"False", and text boxes as REG_SZ, so every
